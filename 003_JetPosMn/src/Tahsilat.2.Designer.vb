@@ -1,0 +1,55 @@
+Partial Class Tahsilat
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents L_Kalan As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents L_Odenen As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents L_Tutar As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents But_Klv1 As JetPosMn.ButKlv
+    Friend WithEvents Tsayi1 As eyaz.Tsayi
+    Friend WithEvents Tsayi4 As eyaz.Tsayi
+    Friend WithEvents Tsayi7 As eyaz.Tsayi
+    Friend WithEvents Tsayi8 As eyaz.Tsayi
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Tsayi9 As eyaz.Tsayi
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Tsayi11 As eyaz.Tsayi
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents Lbl_CariBakiye As System.Windows.Forms.Label
+    Friend WithEvents FlyoutPanel1 As DevExpress.Utils.FlyoutPanel
+    Friend WithEvents FlyoutPanelControl1 As DevExpress.Utils.FlyoutPanelControl
+    Friend WithEvents btnPcbVazgec As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pcbLira200 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents pcbLira100 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents pcbLira50 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents pcbLira20 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents pcbLira10 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents pcbLira5 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents EyazPanel1 As eyaz.eyazPanel
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Klavyenumpadsiz1 As eyaz.eklavye
+    Friend WithEvents TextBox2 As eyaz.Tmetin
+    Friend WithEvents NakitGrup As eyaz.eyazPanel
+End Class

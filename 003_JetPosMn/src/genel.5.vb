@@ -1,0 +1,350 @@
+Imports System.IO
+Imports System.Data.SqlClient
+Imports System.Text
+Imports System.Globalization.CultureInfo
+Imports System.Math
+Imports eyaz.eyazdll4
+Imports EYS = eyaz.eyazdll4
+Imports Ionic.Zip
+Imports EFYS
+Imports System.Reflection
+Imports FastReport
+Imports System.Data.OleDb
+Imports System.Runtime.InteropServices
+Imports System.Security.Cryptography
+Imports DevExpress.XtraEditors
+
+Module genel
+
+#Region "JETPOSMN"
+
+    Public tempPath As String
+
+#End Region
+
+#Region "TYPES"
+
+    Structure Kdv_Kisim 'Kdv grupları için kullanılacak
+        Dim Oran As Double
+        Dim Barkod As String
+    End Structure
+    Class Vol_Bilgi
+        Public Vol_Adi As String
+        Public Vol_Nosu As String
+        Public Vol_Md5 As String
+    End Class
+
+#End Region
+
+#Region "Fatura ID Olustur"
+    ''' <summary>
+    ''' Builds the next e-invoice number from the company's series, the year taken from Tarih and
+    ''' the stored counter, and saves the new counter before returning. Each call moves the counter
+    ''' by one and writes it, including when geriAl steps it back.
+    ''' </summary>
+    Function FaturaIDOlustur(Tarih As String, Optional geriAl As Boolean = False) As String
+        Dim dtFirma As New DataTable
+        Dim sorgu As String
+        Dim FatSeri As String = ""
+        Dim FatId As String
+        Dim dizi(2) As String 'Tarih için 
+        Dim YeniFatNo As String = ""
+
+        ' Tarih must be in DD.MM.YYYY form. Only the third part, the year, goes into the number.
+        ' With fewer than three parts, dizi(2) throws.
+        dizi = Tarih.Split(".") ' tarihi nokta olan yerden ayırıyoruz. 
+        'tarih parametresi GG.AA.YYYY formatındadır.
+
+        sorgu = ""
+
+        'FATURA SERİ
+        sorgu = "SELECT a_fatseri , a_fatno"
+        sorgu = sorgu & " FROM tbl_efirma"
+        sorgu = sorgu & " WHERE a_id =" & KUL.FIRMA
+        dtFirma = SQL_TABLO(sorgu, "T", False, False, False)
+
+        ' An empty series falls back to the fixed prefix "GIB".
+        If NULA(dtFirma, 0, "a_fatseri") <> "" Then
+            'eFatura seri nosu eski eFatuara geriye dönük çalışmak istenilirse buradan alınır. 
+            'eskiden 2017 öncesi Dr Gİb kodlaması sadece GİB olduğu için
+            FatSeri = NULA(dtFirma, 0, "a_fatseri")
+        Else
+            'Bir sorun varsa eskiden eski e-fatura için o seriyi alması için kodlandığı için bu aşamaya gelirse parametre
+            'de seri olsa görmezden gelip sadece GİB alsın.
+            FatSeri = "GIB"
+        End If
+
+        ' artık fatura no bir sequance almadan tbl_eFirmadan çeker
+        '16.08.2017 tarihinde gib yılın her ayını 1 seriye tabi tutmak için uygulamış bu sebeple fatura serisi sıfıra döner bu sebepten her ayın başında erp aya göre tablodaki ilgili veya o anın ayına göre seriyi oluştursun arından devam şeklinde yapargerekiyor
+        'biz de buna göre atama yaptık aylık seride ilgili aldığımız denemde faturanın seri nosu ve içeriysek kalınan tarihten itibaren devam senariosu yapıyoruz
+        '----------------------------------------------
+        '1.  FATURANIN SERİ NOSU 
+        '----------------------------------------------
+        If geriAl = False Then
+            ' The counter comes back as text, so its length sets how many zeros are padded in
+            ' below.
+            YeniFatNo = NULN(dtFirma, 0, "a_fatno") + 1 'Bir sonraki eFatura no
+        Else
+            ' geriAl gives the previous number and also saves it, so the next normal call issues
+            ' the same number again.
+            YeniFatNo = NULN(dtFirma, 0, "a_fatno") - 1 'Bir önceki eFatura no
+        End If
+
+        ' The counter is saved before the ID is built, so the number is taken even if the caller
+        ' never uses the returned ID. It is written as a Unicode string literal.
+        sorgu = "UPDATE tbl_efirma"
+        sorgu = sorgu & " SET"
+        sorgu = sorgu & " a_fatno=N'" & YeniFatNo & "'"
+        sorgu = sorgu & " WHERE a_id=" & KUL.FIRMA
+        SQL_KOS(sorgu, False)
+
+        'İstediğimiz faturanın ID'sini üret
+        FatId = FatSeri & dizi(2) & New String("0", 9 - YeniFatNo.Length) & YeniFatNo
+
+        Return FatId
+    End Function
+
+#End Region
+
+#Region "Arşiv ID Olusturma"
+    ''' <summary>
+    ''' Same steps as FaturaIDOlustur, but for e-archive invoices. It uses a_arsivseri and
+    ''' a_arsivno, so the two counters run independently on the same company row.
+    ''' </summary>
+    Function ArsivIDOlustur(Tarih As String, Optional geriAl As Boolean = False) As String
+        Dim dt, dtFirma As New DataTable
+        Dim sorgu As String
+        Dim FatSeri As String = ""
+        Dim FatId As String
+        Dim dizi(2) As String 'Tarih için 
+        Dim YeniFatNo As String = ""
+
+        ' The year is the third dot-separated part of Tarih. Input without two dots throws when
+        ' dizi(2) is read.
+        dizi = Tarih.Split(".") ' tarihi nokta olan yerden ayırıyoruz. 
+        'tarih parametresi GG.AA.YYYY formatındadır.
+
+        sorgu = ""
+
+        'FATURA SERİ
+        sorgu = "SELECT a_arsivseri, a_arsivno " & vbCrLf
+        sorgu = sorgu & " FROM tbl_efirma" & vbCrLf
+        sorgu = sorgu & " WHERE a_id = " & KUL.FIRMA
+        dtFirma = SQL_TABLO(sorgu, "T", False, False, False)
+
+        ' An empty archive series also falls back to "GIB", the same prefix the e-invoice path
+        ' uses.
+        If NULA(dtFirma, 0, "a_arsivseri") <> "" Then
+            'eFatura seri nosu eski eFatuara geriye dönük çalışmak istenilirse buradan alınır. 
+            'eskiden 2017 öncesi Dr Gİb kodlaması sadece GİB olduğu için
+            FatSeri = NULA(dtFirma, 0, "a_arsivseri")
+        Else
+            'Bir sorun varsa eskiden eski e-fatura için o seriyi alması için kodlandığı için bu aşamaya gelirse parametre
+            'de seri olsa görmezden gelip sadece GİB alsın.
+            FatSeri = "GIB"
+        End If
+
+        ' artık fatura no bir sequance almadan tbl_eFirmadan çeker
+        '16.08.2017 tarihinde gib yılın her ayını 1 seriye tabi tutmak için uygulamış bu sebeple fatura serisi sıfıra döner bu sebepten her ayın başında erp aya göre tablodaki ilgili veya o anın ayına göre seriyi oluştursun arından devam şeklinde yapargerekiyor
+        'biz de buna göre atama yaptık aylık seride ilgili aldığımız denemde faturanın seri nosu ve içeriysek kalınan tarihten itibaren devam senariosu yapıyoruz
+        '----------------------------------------------
+        '1.  FATURANIN SERİ NOSU 
+        '----------------------------------------------
+        If geriAl = False Then
+            YeniFatNo = NULN(dtFirma, 0, "a_arsivno") + 1 'Bir sonraki eFatura no
+        Else
+            ' Stepping back is saved as well, so the same archive number is issued again on the
+            ' next call.
+            YeniFatNo = NULN(dtFirma, 0, "a_arsivno") - 1 'Bir önceki eFatura no
+        End If
+
+        ' The counter is written before the ID is returned, so a failure after this point still
+        ' uses up the number.
+        sorgu = "UPDATE tbl_efirma" & vbCrLf
+        sorgu = sorgu & " SET" & vbCrLf
+        sorgu = sorgu & " a_arsivno = N'" & YeniFatNo & "'" & vbCrLf
+        sorgu = sorgu & " WHERE a_id = " & KUL.FIRMA
+        SQL_KOS(sorgu, False)
+
+        'İstediğimiz faturanın ID'sini üret
+        FatId = FatSeri & dizi(2) & New String("0", 9 - YeniFatNo.Length) & YeniFatNo
+        Return FatId
+    End Function
+#End Region
+
+    Sub EFaturaCSS_Olustur()
+        Dim SCSS As String = ""
+        ' Parts are joined with no line breaks, so the whole stylesheet is written as one line.
+        ' Each declaration must keep its own ";" and each block its own closing brace.
+        SCSS += "body {"
+        SCSS += vbTab & "background-color: #FFFFFF;"
+        SCSS += vbTab & "font-family: 'Tahoma', ""Times New Roman"", Times, serif;"
+        SCSS += vbTab & "font-size: 11px;"
+        SCSS += vbTab & "color: #666666;"
+        SCSS += "}"
+        SCSS += "h1, h2 {"
+        SCSS += vbTab & "padding-bottom: 3px;"
+        SCSS += vbTab & "padding-top: 3px;"
+        SCSS += vbTab & "margin-bottom: 5px;"
+        SCSS += vbTab & "text-transform: uppercase;"
+        SCSS += vbTab & "font-family: Arial, Helvetica, sans-serif;"
+        SCSS += "}"
+        SCSS += "h1 {"
+        SCSS += vbTab & "font-size: 1.4em;"
+        SCSS += vbTab & "text-transform:none;"
+        SCSS += "}"
+        SCSS += "h2 {"
+        SCSS += vbTab & "font-size: 1em;"
+        SCSS += vbTab & "color: brown;"
+        SCSS += "}"
+        SCSS += "h3 {"
+        SCSS += vbTab & "font-size: 1em;"
+        SCSS += vbTab & "color: #333333;"
+        SCSS += vbTab & "text-align: justify;"
+        SCSS += vbTab & "margin: 0;"
+        SCSS += vbTab & "padding: 0;"
+        SCSS += "}"
+        SCSS += "h4 {"
+        SCSS += vbTab & "font-size: 1.1em;"
+        SCSS += vbTab & "font-style: bold;"
+        SCSS += vbTab & "font-family: Arial, Helvetica, sans-serif;"
+        SCSS += vbTab & "color: #000000;"
+        SCSS += vbTab & "margin: 0;"
+        SCSS += vbTab & "padding: 0;"
+        SCSS += "}"
+        SCSS += "hr{"
+        SCSS += "    height:2px;"
+        SCSS += vbTab & "color: #000000;"
+        SCSS += vbTab & "background-color: #000000;"
+        SCSS += vbTab & "border-bottom: 1px solid #000000;"
+        SCSS += "}"
+        SCSS += "p, ul, ol {"
+        SCSS += vbTab & "margin-top: 1.5em;"
+        SCSS += "}"
+        SCSS += "ul, ol {"
+        SCSS += vbTab & "margin-left: 3em;"
+        SCSS += "}"
+        SCSS += "blockquote {"
+        SCSS += vbTab & "margin-left: 3em;"
+        SCSS += vbTab & "margin-right: 3em;"
+        SCSS += vbTab & "font-style: italic;"
+        SCSS += "}"
+        SCSS += "a {"
+        SCSS += vbTab & "text-decoration: none;"
+        SCSS += vbTab & "color: #70A300;"
+        SCSS += "}"
+        SCSS += "a:hover {"
+        SCSS += vbTab & "border: none;"
+        SCSS += vbTab & "color: #70A300;"
+        SCSS += "}"
+        SCSS += "#despatchTable{"
+        SCSS += vbTab & "border-collapse:collapse;"
+        SCSS += vbTab & "font-size:11px;"
+        SCSS += vbTab & "float:right;"
+        SCSS += vbTab & "border-color:gray;"
+        SCSS += "} "
+        SCSS += "#ettnTable{"
+        SCSS += vbTab & "border-collapse:collapse;"
+        SCSS += vbTab & "font-size:11px;"
+        SCSS += vbTab & "border-color:gray;"
+        SCSS += "}"
+        SCSS += "#customerPartyTable{"
+        SCSS += vbTab & "border-width: 0px;"
+        SCSS += vbTab & "border-spacing: ;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: gray;"
+        SCSS += vbTab & "border-collapse: collapse;"
+        SCSS += vbTab & "background-color: "
+        SCSS += "}"
+        SCSS += "#customerIDTable{"
+        SCSS += vbTab & "border-width: 2px;"
+        SCSS += vbTab & "border-spacing: ;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: gray;"
+        SCSS += vbTab & "border-collapse: collapse;"
+        SCSS += vbTab & "background-color: "
+        SCSS += "}"
+        SCSS += "#customerIDTableTd{"
+        SCSS += vbTab & "border-width: 2px;"
+        SCSS += vbTab & "border-spacing: ;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: gray;"
+        SCSS += vbTab & "border-collapse: collapse;"
+        SCSS += vbTab & "background-color: "
+        SCSS += "}"
+        SCSS += "#lineTable{"
+        SCSS += vbTab & "border-width:2px;"
+        SCSS += vbTab & "border-spacing: ;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: black;"
+        SCSS += vbTab & "border-collapse: collapse;"
+        SCSS += vbTab & "background-color: ;"
+        SCSS += "}"
+        SCSS += "#lineTableTd{"
+        SCSS += vbTab & "border-width: 1px;"
+        SCSS += vbTab & "padding: 1px;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: black;"
+        SCSS += vbTab & "background-color: white;"
+        SCSS += "}"
+        SCSS += "#lineTableTr{"
+        SCSS += vbTab & "border-width: 1px;"
+        SCSS += vbTab & "padding: 0px;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: black;"
+        SCSS += vbTab & "background-color: white;"
+        SCSS += vbTab & "-moz-border-radius: ;"
+        SCSS += "}"
+        SCSS += "#lineTableDummyTd {"
+        SCSS += vbTab & "border-width: 1px;"
+        SCSS += vbTab & "border-color:white;"
+        SCSS += vbTab & "padding: 1px;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: black;"
+        SCSS += vbTab & "background-color: white;"
+        SCSS += "}"
+        SCSS += "#lineTableBudgetTd{"
+        SCSS += "border-width: 2px;"
+        SCSS += vbTab & "border-spacing:0px;"
+        SCSS += vbTab & "padding: 1px;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: black;"
+        SCSS += vbTab & "background-color: white;"
+        SCSS += vbTab & "-moz-border-radius: ;"
+        SCSS += "}"
+        SCSS += "#notesTable{"
+        SCSS += vbTab & "border-width: 2px;"
+        SCSS += vbTab & "border-spacing: ;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: black;"
+        SCSS += vbTab & "border-collapse: collapse;"
+        SCSS += vbTab & "background-color:"
+        SCSS += "}"
+        SCSS += "#notesTableTd{"
+        SCSS += vbTab & "border-width: 0px;"
+        SCSS += vbTab & "border-spacing: ;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: black;"
+        SCSS += vbTab & "border-collapse: collapse;"
+        SCSS += vbTab & "background-color:"
+        SCSS += "}"
+        SCSS += "table{"
+        SCSS += vbTab & "border-spacing:0px;"
+        SCSS += "}"
+        SCSS += "#budgetContainerTable{"
+        SCSS += vbTab & "border-width: 0px;"
+        SCSS += vbTab & "border-spacing: 0px;"
+        SCSS += vbTab & "border-style: inset;"
+        SCSS += vbTab & "border-color: black;"
+        SCSS += vbTab & "border-collapse: collapse;"
+        SCSS += vbTab & "background-color: ;"
+        SCSS += "}"
+        SCSS += "td{"
+        SCSS += "border-color:gray;"
+        SCSS += "}"
+        ' Encoding.Default is the machine's ANSI code page, so readers of this file must decode it
+        ' with that same code page.
+        IO.File.WriteAllText(tempPath & "\ubl.css", SCSS, System.Text.Encoding.Default)
+    End Sub
+
+End Module
