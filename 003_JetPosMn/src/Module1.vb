@@ -1,4 +1,7 @@
 ' The terminal's own settings (branch, warehouse, cash desk, banks, city, currency ids, the local and central connections), set at start.
+Imports System.Globalization
+Imports System.Threading
+
 Module Module1
     Public DEPO_LOCAL As Integer
     Public SUBE_LOCAL As Integer
@@ -10,4 +13,54 @@ Module Module1
     Public LSEHIR As String = ""
     Public L_SQL As String = ""
     Public T_SQL As String = ""
+
+    ''' <summary>
+    ''' What the program does before the sales screen opens: culture, connections, company and terminal settings,
+    ''' the e-invoice settings of the company, the licence, the user, and the SQL error logger.
+    ''' </summary>
+    Sub Baslat()
+        ' Turkish dates (dd.MM.yyyy) with "." as the decimal separator, as the amounts pasted into SQL text need.
+        Dim kultur As New CultureInfo("tr-TR")
+        kultur.NumberFormat.NumberDecimalSeparator = "."
+        kultur.NumberFormat.NumberGroupSeparator = ","
+        kultur.NumberFormat.CurrencyDecimalSeparator = "."
+        kultur.NumberFormat.CurrencyGroupSeparator = ","
+        CultureInfo.DefaultThreadCurrentCulture = kultur
+        Thread.CurrentThread.CurrentCulture = kultur
+
+        SQL_SAGLAYICI = My.Settings.SQL_Saglayici
+        B_SQL = My.Settings.B_SQL
+        L_SQL = If(My.Settings.L_SQL = "", B_SQL, My.Settings.L_SQL)
+        T_SQL = If(My.Settings.T_SQL = "", B_SQL, My.Settings.T_SQL)
+
+        KUL.tfrm = My.Settings.KUL_tfrm
+        KUL.tper = My.Settings.KUL_tper
+        KUL.tfrm_M = My.Settings.KUL_tfrm_M
+        KUL.FIRMA = My.Settings.KUL_FIRMA
+
+        DEPO_LOCAL = My.Settings.DEPO_LOCAL
+        SUBE_LOCAL = My.Settings.SUBE_LOCAL
+        LKASA1 = My.Settings.LKASA1
+        LBANKA1 = My.Settings.LBANKA1
+        LBANKA2 = My.Settings.LBANKA2
+        KUR_EURO_ID = My.Settings.KUR_EURO_ID
+        KUR_DOLAR_ID = My.Settings.KUR_DOLAR_ID
+        LSEHIR = My.Settings.LSEHIR
+
+        EntegreFirma = Val(VT_BILGI("tbl_efirma", "a_id", "a_entegrefirma", KUL.FIRMA))
+        EntegreKul = VT_BILGI("tbl_efirma", "a_id", "a_entegrekul", KUL.FIRMA)
+        EntegreSifre = VT_BILGI("tbl_efirma", "a_id", "a_entegresifre", KUL.FIRMA)
+        KUL.FIRMA_EFatura = EntegreFirma
+        EFYSKontrol = My.Settings.EFYSKontrol
+        EFYSMail = My.Settings.EFYSMail
+        EFYSSeriNo = My.Settings.EFYSSeriNo
+
+        demo_mod = Not Lisan_Aktivasyon()
+
+        Kul_Yetki_Yukle(B_SQL, KUL.tfrm)
+
+        SQL_TH = New Thread(AddressOf SQL_Hatalarini_Yakala)
+        SQL_TH.IsBackground = True
+        SQL_TH.Start()
+    End Sub
 End Module
