@@ -146,8 +146,9 @@ namespace SqlStandIn
             sql = Metin.Replace(sql, m => { metinler.Add(m.Value); return "\u0001" + (metinler.Count - 1) + "\u0002"; });
 
             sql = IsNull.Replace(sql, "IFNULL(");
-            // a + 'x' + b: a date plus a time is a date-time on SQL Server, anything else is text joined.
-            sql = Birlestir.Replace(sql, m => string.Format("COALESCE(TIMESTAMP({0},{2}),CONCAT({0},{1},{2}))", m.Groups[1].Value, m.Groups[2].Value, m.Groups[3].Value));
+            // a + 'x' + b joins text; with a date on the left SQL Server adds the time to the date, given
+            // here as the text 'yyyy-MM-dd hh:mm:ss' (DATE() of a text that is no date is NULL).
+            sql = Birlestir.Replace(sql, m => string.Format("IFNULL(CONCAT(DATE({0}),{1},{2}),CONCAT({0},{1},{2}))", m.Groups[1].Value, m.Groups[2].Value, m.Groups[3].Value));
             // SELECT TOP n ... becomes SELECT ... LIMIT n at the end of that SELECT (the statement or its brackets).
             Match t;
             while ((t = Top.Match(sql)).Success)
