@@ -42,7 +42,7 @@ namespace SqlStandIn
         internal static string Cevir(string sqlServer)
         {
             var kaynak = new DbConnectionStringBuilder { ConnectionString = sqlServer };
-            var hedef = new MySqlConnectionStringBuilder { SslMode = MySqlSslMode.None, GuidFormat = MySqlGuidFormat.None };
+            var hedef = new MySqlConnectionStringBuilder { SslMode = MySqlSslMode.None, GuidFormat = MySqlGuidFormat.None, NoBackslashEscapes = true };
             foreach (string anahtar in kaynak.Keys)
             {
                 string deger = Convert.ToString(kaynak[anahtar]);
