@@ -18,7 +18,6 @@ namespace SqlStandIn
         public override DbCommand CreateCommand() { return new StandInCommand(); }
         public override DbParameter CreateParameter() { return new MySqlParameter(); }
         public override DbDataAdapter CreateDataAdapter() { return new StandInDataAdapter(); }
-        public override DbConnectionStringBuilder CreateConnectionStringBuilder() { return new DbConnectionStringBuilder(); }
     }
 
     /// <summary>Fills through the stand-in's commands (DbDataAdapter does all the work).</summary>
@@ -51,7 +50,8 @@ namespace SqlStandIn
                     case "datasource": case "server": case "address": case "addr": case "networkaddress":
                         deger = Regex.Replace(deger, @"^tcp:", "", RegexOptions.IgnoreCase);
                         string[] parca = deger.Split(',');
-                        hedef.Server = parca[0].Split('\\')[0] == "." ? "127.0.0.1" : parca[0].Split('\\')[0];
+                        string sunucu = parca[0].Split('\\')[0].Trim();
+                        hedef.Server = sunucu == "." ? "127.0.0.1" : sunucu;
                         if (parca.Length > 1) hedef.Port = uint.Parse(parca[1].Trim());
                         break;
                     case "initialcatalog": case "database": hedef.Database = deger; break;
