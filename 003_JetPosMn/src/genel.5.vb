@@ -18,7 +18,6 @@ Module genel
 
 #Region "JETPOSMN"
 
-    Public tempPath As String
 
 #End Region
 
