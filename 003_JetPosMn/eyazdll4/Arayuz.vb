@@ -1,4 +1,5 @@
-' The library's screen helpers: the message box (MKUTU), translations (Lisan_Yukle, Sozlukde_Bul) and the mouse cursor (FARE).
+' The library's screen helpers: the message box (MKUTU), translations (Lisan_Yukle, Sozlukde_Bul), the mouse cursor (FARE)
+' and reading a grid's rows (NULA/NULN/NULD on an XGrid).
 Imports System.IO
 
 Partial Public Module eyazdll4
@@ -74,4 +75,25 @@ Partial Public Module eyazdll4
     Public Sub FARE(ByVal frm As Form, ByVal durum As Integer)
         frm.Cursor = If(durum = 0, Cursors.Default, Cursors.WaitCursor)
     End Sub
+
+    ''' <summary>The field of the grid's row satir (as shown) as text; "" for DBNull or a missing row.</summary>
+    Public Function NULA(ByVal grid As XGrid, ByVal satir As Integer, ByVal kolon As String) As String
+        Dim t As DataTable = Nothing
+        Dim i As Integer = grid.Tablo_Satiri(satir, t)
+        Return NULA(t, i, kolon)
+    End Function
+
+    ''' <summary>The field of the grid's row satir as a whole number; 0 for DBNull or a missing row.</summary>
+    Public Function NULN(ByVal grid As XGrid, ByVal satir As Integer, ByVal kolon As String) As Long
+        Dim t As DataTable = Nothing
+        Dim i As Integer = grid.Tablo_Satiri(satir, t)
+        Return NULN(t, i, kolon)
+    End Function
+
+    ''' <summary>The field of the grid's row satir as a number; 0 for DBNull or a missing row.</summary>
+    Public Function NULD(ByVal grid As XGrid, ByVal satir As Integer, ByVal kolon As String) As Double
+        Dim t As DataTable = Nothing
+        Dim i As Integer = grid.Tablo_Satiri(satir, t)
+        Return NULD(t, i, kolon)
+    End Function
 End Module

@@ -121,7 +121,7 @@ Public Class XGrid
 
     ''' <summary>Index of the row shown at satir in the DataTable it comes from (given back in tablo); -1 when there is none.</summary>
     Friend Function Tablo_Satiri(ByVal satir As Integer, ByRef tablo As DataTable) As Integer
-        tablo = New DataTable
+        tablo = Nothing
         If satir < 0 OrElse satir >= GridControl1.Rows.Count Then Return -1
         Dim v As DataRowView = TryCast(GridControl1.Rows(satir).DataBoundItem, DataRowView)
         If v Is Nothing Then Return -1
