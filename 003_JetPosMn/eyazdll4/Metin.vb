@@ -1,13 +1,7 @@
-' The library's plain text, number and check helpers, and the language/answer words.
+' The library's plain text, number and check helpers.
 Imports System.Globalization
 
 Partial Public Module eyazdll4
-    ''' <summary>The language the texts are shown in.</summary>
-    Public L_LISAN As String = "TR"
-    ''' <summary>The answers a yes/no message box returns.</summary>
-    Public XL_Evet As String = "Evet"
-    Public XL_Hayir As String = "Hayır"
-
     ''' <summary>A number shown with group separators turned back into text Val reads (1,234.50 to 1234.50).</summary>
     Public Function V_SIL(ByVal metin As String) As String
         Dim nf As NumberFormatInfo = CultureInfo.CurrentCulture.NumberFormat
