@@ -11,12 +11,19 @@ Public Class GenelTests
         kultur.NumberFormat.NumberGroupSeparator = ","
         Thread.CurrentThread.CurrentCulture = kultur
         Dim ayar = Global.JetPosMn.My.MySettings.Default
-        SQL_SAGLAYICI = ayar.SQL_Saglayici
-        B_SQL = ayar.B_SQL
-        KUL.tfrm = ayar.KUL_tfrm
-        KUL.tper = ayar.KUL_tper
-        KUL.FIRMA = ayar.KUL_FIRMA
+        SQL_SAGLAYICI = Ayar_Oku("SQL_Saglayici", ayar.SQL_Saglayici)
+        B_SQL = Ayar_Oku("B_SQL", ayar.B_SQL)
+        KUL.tfrm = Ayar_Oku("KUL_tfrm", ayar.KUL_tfrm)
+        KUL.tper = Ayar_Oku("KUL_tper", ayar.KUL_tper)
+        KUL.FIRMA = Val(Ayar_Oku("KUL_FIRMA", ayar.KUL_FIRMA))
     End Sub
+
+    ''' <summary>A program setting as this test assembly's .config gives it (under Mono, My.Settings reads the runner's own .config).</summary>
+    Private Shared Function Ayar_Oku(ByVal ad As String, ByVal varsayilan As String) As String
+        Dim bolum = TryCast(Configuration.ConfigurationManager.GetSection("applicationSettings/JetPosMn.My.MySettings"), Configuration.ClientSettingsSection)
+        Dim ayar = If(bolum Is Nothing, Nothing, bolum.Settings.Get(ad))
+        Return If(ayar Is Nothing, varsayilan, ayar.Value.ValueXml.InnerText)
+    End Function
 
     ''' <summary>Runs a statement whose values are parameters @p0, @p1, ...</summary>
     Private Sub Yaz(ByVal sql As String, ByVal ParamArray degerler() As Object)
