@@ -174,7 +174,7 @@ Partial Module genel
                 ' prefix, KUL.tper.
                 Sorgu = "SELECT COUNT(a_id) AS adet  FROM   " & KUL.tper & "stkcmas"
                 dtx = SQL_TABLO(Sorgu)
-                If NULN(dtx, 0, "adet") > 20 Then Return True
+                Return NULN(dtx, 0, "adet") > 20
         End Select
         Return True
     End Function
