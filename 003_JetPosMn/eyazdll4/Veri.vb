@@ -133,7 +133,7 @@ Partial Public Module eyazdll4
             Return True
         Catch ex As Exception
             Hata_Kaydet(ex, baglantiStr, sql)
-            If mesaj Then MsgBox(ex.Message, MsgBoxStyle.Critical, "Hata")
+            If mesaj Then MKUTU(ex.Message, "T", "Hata")
             Return False
         End Try
     End Function
