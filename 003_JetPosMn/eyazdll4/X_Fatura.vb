@@ -111,7 +111,7 @@ Public Class X_Fatura
             Kdv_Tutari = kurus(matrah * kdv, 2)
             Otv_Tutari = kurus(matrah * Satir_Ozel_Tuketim_Vergisi_Orani / 100, 2)
             Oiv_Tutari = kurus(matrah * Satir_Ozel_Iletisim_Vergi_Orani / 100, 2)
-            Tutar = kurus(matrah + Kdv_Tutari + Otv_Tutari + Oiv_Tutari, 2)
+            Tutar = kurus(matrah * (1 + kdv) + Otv_Tutari + Oiv_Tutari, 2)
             Kalem_Iskonto = kurus((brut - net) / (1 + kdv), 2)
             Iskonto_Tutari = kurus(brut / (1 + kdv) - matrah, 2)
         End Sub
@@ -154,7 +154,8 @@ Public Class X_Fatura
         Dim tarih As Object = Tarih_Deg(B.Tarihi)
         Dim bugun As Object = Tarih_Deg(TTAR.TARIH), zaman As String = Saat()
         Hata_text = Tx_Yap(Sub(tr)
-                               id = Sonraki_Id(tr, KUL.tper & "stkcmas", B.Fatura_Turu)
+                               ' Numbered past both the documents and the movements of the type, as TSAY.MAX_FIS_SCFAT does.
+                               id = Math.Max(Sonraki_Id(tr, KUL.tper & "stkcmas", B.Fatura_Turu), Sonraki_Id(tr, KUL.tper & "stkhmas", B.Fatura_Turu))
                                Tx_Ekle(tr, KUL.tper & "stkcmas", "a_tur, a_id, a_kod, a_bno, a_ack, a_tarih, a_irsaliye, a_irsaliyetar, a_vadetarihi, a_cari_id, a_ambar_id, a_giskonto, a_isktop, a_kdvtop, a_otvtop, a_tuttop, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime, a_bloke, a_kesin, a_ciktur, a_fcari, a_fadres1, a_fadres2, a_fvno, a_fvda, a_ka, a_personel, a_fattur, a_katur, a_kayer, a_taksay, a_komtut, a_kdvtevora, a_kdvtevtut, a_yer, a_yerid, a_yertur, a_dkatur, a_dkayer, a_dtaksay, a_oivt, a_did, a_dkur, a_dtut, a_sube_id, a_kalisktop",
                                        B.Fatura_Turu, id, B.Islem_Nosu, B.Belge_Nosu, B.Aciklaması, tarih, B.Irsaliye_Nosu, Tarih_Deg(B.Irsaliye_Tarihi),
                                        Tarih_Deg(B.Vade_Tarihi), B.Cari_Id, B.Depo_Id, B.Genel_Iskontosu, isktop, kdvtop, otvtop, tuttop, B.CUser, bugun, zaman,
