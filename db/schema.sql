@@ -259,3 +259,5 @@ CREATE TABLE tbl_001_01_nakitgc (
 CREATE TABLE tbl_001_01_maxid (
     a_id INT NOT NULL, a_deger INT, PRIMARY KEY (a_id)
 );
+-- The invoice types the program posts: sales (10) go out of stock, returns (12) come in.
+INSERT INTO tbl_001_01_maxid (a_id, a_deger) VALUES (10, -1), (12, 1);
