@@ -55,7 +55,7 @@ Public Class X_Fatura
         Public CUser As Long
         ''' <summary>1 lets Fatura_Sil delete a blocked (a_bloke) document.</summary>
         Public Her_Turlu_Sil As Integer
-        ''' <summary>The customer card's e-invoice flag (cari.a_efat); 2 = e-archive.</summary>
+        ''' <summary>The customer card's e-invoice status (cari.a_efatkontrol: 1 registered user, 2 standard = e-archive).</summary>
         Public Efatura As Integer
     End Class
 
@@ -139,7 +139,7 @@ Public Class X_Fatura
     ''' <summary>Writes the header and the lines as a new document (not approved) and returns its id; 0 on failure.</summary>
     Public Function Fatura_Ekle() As Long
         Dim B As Veri_Baslik = Fatura_Baslik
-        Dim id As Long = 0
+        Dim id As Long = 0, efat As Integer = 0
         Dim tuttop, isktop, kalisk, kdvtop, otvtop, oivt As Double
         For Each d As Veri_Detay In Satirlar
             d.Hesapla()
@@ -167,23 +167,25 @@ Public Class X_Fatura
                                For s As Integer = 0 To Satirlar.Count - 1
                                    Satir_Yaz(tr, KUL.tper & "stkcdet", B.Fatura_Turu, id, s + 1, tarih, B.Cari_Id, B.Sube_Id, Satirlar(s))
                                Next
+                               efat = Cari_Efatura(tr, B.Cari_Id)
                            End Sub)
         If Hata_text <> "" Then Return 0
         F_Tur = B.Fatura_Turu : F_Id = id
-        B.Efatura = Cari_Efatura(B.Cari_Id)
+        B.Efatura = efat
         Return id
     End Function
 
-    Private Shared Function Cari_Efatura(ByVal cari As Long) As Integer
-        Dim sonuc As Integer = 0
-        Tx_Yap(Sub(tr) sonuc = NULN(Tx_Tablo(tr, "SELECT a_efat FROM " & KUL.tfrm & "cari WHERE a_id = @p0", cari), 0, "a_efat"))
-        Return sonuc
+    Private Shared Function Cari_Efatura(ByVal tr As Islem, ByVal cari As Long) As Integer
+        Return NULN(Tx_Tablo(tr, "SELECT a_efatkontrol FROM " & KUL.tfrm & "cari WHERE a_id = @p0", cari), 0, "a_efatkontrol")
     End Function
 
     ''' <summary>Loads the header of document tur/id; the later calls work on it.</summary>
     Public Function Fatura_Bul(ByVal tur As Long, ByVal id As Long) As Boolean
-        Dim dt As DataTable = Nothing
-        Hata_text = Tx_Yap(Sub(tr) dt = Tx_Tablo(tr, "SELECT * FROM " & KUL.tper & "stkcmas WHERE a_tur = @p0 AND a_id = @p1", tur, id))
+        Dim dt As DataTable = Nothing, efat As Integer = 0
+        Hata_text = Tx_Yap(Sub(tr)
+                               dt = Tx_Tablo(tr, "SELECT * FROM " & KUL.tper & "stkcmas WHERE a_tur = @p0 AND a_id = @p1", tur, id)
+                               efat = Cari_Efatura(tr, NULN(dt, 0, "a_cari_id"))
+                           End Sub)
         If Hata_text = "" AndAlso dt.Rows.Count = 0 Then Hata_text = tur & "/" & id & " nolu fatura bulunamadı."
         If Hata_text <> "" Then Return False
         F_Tur = tur : F_Id = id
@@ -192,7 +194,7 @@ Public Class X_Fatura
             .Fatura_Turu = tur, .Islem_Nosu = NULA(dt, 0, "a_kod"), .Belge_Nosu = NULA(dt, 0, "a_bno"), .Aciklaması = NULA(dt, 0, "a_ack"),
             .Cari_Id = NULN(dt, 0, "a_cari_id"), .Depo_Id = NULN(dt, 0, "a_ambar_id"), .Sube_Id = NULN(dt, 0, "a_sube_id"),
             .Doviz_Id = NULN(dt, 0, "a_did"), .Doviz_Kuru = NULD(dt, 0, "a_dkur"), .Bloke = NULN(dt, 0, "a_bloke"), .CUser = NULN(dt, 0, "a_cuser"),
-            .Efatura = Cari_Efatura(NULN(dt, 0, "a_cari_id"))}
+            .Efatura = efat}
         Return True
     End Function
 

@@ -18,7 +18,7 @@ Public Class FaturaTests
         KUL.tfrm = Ayar_Oku("KUL_tfrm", ayar.KUL_tfrm)
         KUL.tper = Ayar_Oku("KUL_tper", ayar.KUL_tper)
         Yaz("DELETE FROM " & KUL.tfrm & "cari WHERE a_id = @p0 OR a_kod LIKE 'TST-IS-%'", CARI)
-        Yaz("INSERT INTO " & KUL.tfrm & "cari (a_id, a_kod, a_adi, a_efat, a_efatkontrol) VALUES (@p0, 'TST-IS-1', N'Test Müşteri', 2, 2)", CARI)
+        Yaz("INSERT INTO " & KUL.tfrm & "cari (a_id, a_kod, a_adi, a_efat, a_efatkontrol) VALUES (@p0, 'TST-IS-1', N'Test Müşteri', 0, 2)", CARI)
         Yaz("DELETE FROM " & KUL.tfrm & "stok WHERE a_id IN (@p0, @p1, @p2)", STOK, PAKET, PAKET + 1)
         Yaz("INSERT INTO " & KUL.tfrm & "stok (a_id, a_kod, a_adi, a_birim, a_sakdvor) VALUES (@p0, 'TST-IS-S', N'Test Ürün', 'ADET', 18)", STOK)
         Yaz("INSERT INTO " & KUL.tfrm & "stok (a_id, a_kod, a_adi, a_birim, a_sakdvor) VALUES (@p0, 'TST-IS-P', N'Test Paket', 'ADET', 18)", PAKET)
