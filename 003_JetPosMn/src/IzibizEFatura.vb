@@ -72,9 +72,10 @@ Class IzibizEFatura
         Dim resultor = New izibiz_login.LoginResponse()
         resultor = loginService.Login(loginRequest)
 
-        'after we login we make sure we mset both sessıon ıd's to the resies session id
+        'after we login we make sure we mset all sessıon ıd's to the resies session id
         requestHeader.SESSION_ID = resultor.SESSION_ID
         requestHeaderArsiv.SESSION_ID = resultor.SESSION_ID
+        requestHeaderAuthentication.SESSION_ID = resultor.SESSION_ID
 
     End Sub
     Public Sub logout()
