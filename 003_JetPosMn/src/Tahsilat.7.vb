@@ -74,8 +74,8 @@ Partial Public Class Tahsilat
                 Call Xml_Hazirla(Tur, Id, EFATURA, Butunler, Kdvleri, KdvTutarlari, "E-ARŞİV", 0, 0)
                 EFsonuc = EFATURA.Fatura_XLM_Olustur(1, "E-ARŞİV", EFCevap, "", "")
                 If EFsonuc = "" Then
-                    ' An empty result from Fatura_XLM_Olustur means success, so only then is the
-                    ' next archive number generated and the service response shown.
+                    ' An empty result from Fatura_XLM_Olustur means failure, so only then is the
+                    ' archive number it took given back and the service response shown.
                     Call ArsivIDOlustur(Date.Now.ToShortDateString(), True)
                     Call MKUTU(EFCevap, "T", "Bilgi")
                     GoTo CIK
@@ -91,7 +91,7 @@ CIK:
     End Function
 
     ''' <summary>
-    ''' Sends a standard e-invoice only for integrator 2; an empty result means it was sent.
+    ''' Sends a standard e-invoice only for integrator 2; an empty result means it was not sent.
     ''' </summary>
     Private Function EFaturaGonder(Tur As Integer, Id As Integer) As String
         EFaturaGonder = ""
@@ -106,7 +106,7 @@ CIK:
                 Call Xml_Hazirla(Tur, Id, EFATURA, Butunler, Kdvleri, KdvTutarlari, "E-FATURA", 0, 0)
                 EFaturaGonder = EFATURA.Fatura_XLM_Olustur(1, "E-FATURA", EFCevap, "", "")
                 If EFaturaGonder = "" Then
-                    ' The invoice number is renewed here only when the EFYS path is off.
+                    ' The invoice number is given back here only when the EFYS path is off.
                     If EFYSKontrol = False Then
                         Call FaturaIDOlustur(Date.Now.ToShortDateString(), True)
                     End If

@@ -346,4 +346,88 @@ Module genel
         IO.File.WriteAllText(tempPath & "\ubl.css", SCSS, System.Text.Encoding.Default)
     End Sub
 
+    ''' <summary>
+    ''' Writes the invoice design general.xslt beside ubl.css: the company's own design (ozelarsiv.xslt for
+    ''' e-archive, ozelfatura.xslt otherwise) when there is one, else the default one below, which shows the
+    ''' supplier, the customer, the lines, the taxes and the totals of a UBL-TR invoice.
+    ''' </summary>
+    Sub EFaturaXLST_Olustur(ByVal FaturaTur As String, ByVal Tur As String)
+        Dim Ozel As String = tempPath & If(FaturaTur = "E-ARŞİV", "\ozelarsiv.xslt", "\ozelfatura.xslt")
+        If IO.File.Exists(Ozel) Then
+            IO.File.Copy(Ozel, tempPath & "\general.xslt", True)
+            Exit Sub
+        End If
+        Dim Baslik As String = If(FaturaTur = "E-ARŞİV", "e-Arşiv Fatura", "e-Fatura")
+        Dim XSLT = <?xml version="1.0" encoding="UTF-8"?>
+                   <xsl:stylesheet version="1.0" xmlns:xsl="http://www.w3.org/1999/XSL/Transform"
+                       xmlns:inv="urn:oasis:names:specification:ubl:schema:xsd:Invoice-2"
+                       xmlns:cac="urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2"
+                       xmlns:cbc="urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComponents-2"
+                       exclude-result-prefixes="inv cac cbc">
+                       <xsl:output method="html" encoding="UTF-8" indent="yes"/>
+                       <xsl:template match="cac:Party">
+                           <h4><xsl:value-of select="cac:PartyName/cbc:Name"/><xsl:for-each select="cac:Person"><xsl:value-of select="cbc:FirstName"/> <xsl:value-of select="cbc:FamilyName"/></xsl:for-each></h4>
+                           <xsl:for-each select="cac:PostalAddress">
+                               <xsl:value-of select="cbc:StreetName"/> No:<xsl:value-of select="cbc:BuildingNumber"/><br/>
+                               <xsl:value-of select="cbc:PostalZone"/> <xsl:value-of select="cbc:CitySubdivisionName"/> / <xsl:value-of select="cbc:CityName"/> <xsl:value-of select="cac:Country/cbc:Name"/><br/>
+                           </xsl:for-each>
+                           Tel: <xsl:value-of select="cac:Contact/cbc:Telephone"/> Faks: <xsl:value-of select="cac:Contact/cbc:Telefax"/><br/>
+                           E-Posta: <xsl:value-of select="cac:Contact/cbc:ElectronicMail"/><br/>
+                           Vergi Dairesi: <xsl:value-of select="cac:PartyTaxScheme/cac:TaxScheme/cbc:Name"/><br/>
+                           <xsl:for-each select="cac:PartyIdentification/cbc:ID"><xsl:value-of select="@schemeID"/>: <xsl:value-of select="."/><br/></xsl:for-each>
+                       </xsl:template>
+                       <xsl:template match="/inv:Invoice">
+                           <html>
+                               <head><title><%= Baslik %></title><link rel="stylesheet" type="text/css" href="ubl.css"/></head>
+                               <body style="width:700px">
+                                   <table width="100%"><tr>
+                                       <td width="40%" valign="top"><xsl:apply-templates select="cac:AccountingSupplierParty/cac:Party"/></td>
+                                       <td width="20%" align="center" valign="top"><img src="geliridaresi.jpg" width="91" height="91" alt=""/><h1><%= Baslik %></h1></td>
+                                       <td width="40%" valign="top">
+                                           <table id="despatchTable" border="1">
+                                               <tr><td>Özelleştirme No:</td><td><xsl:value-of select="cbc:CustomizationID"/></td></tr>
+                                               <tr><td>Senaryo:</td><td><xsl:value-of select="cbc:ProfileID"/></td></tr>
+                                               <tr><td>Fatura Tipi:</td><td><xsl:value-of select="cbc:InvoiceTypeCode"/></td></tr>
+                                               <tr><td>Fatura No:</td><td><xsl:value-of select="cbc:ID"/></td></tr>
+                                               <tr><td>Fatura Tarihi:</td><td><xsl:value-of select="cbc:IssueDate"/> <xsl:value-of select="cbc:IssueTime"/></td></tr>
+                                               <xsl:for-each select="cac:DespatchDocumentReference"><tr><td>İrsaliye No:</td><td><xsl:value-of select="cbc:ID"/> <xsl:value-of select="cbc:IssueDate"/></td></tr></xsl:for-each>
+                                           </table>
+                                       </td>
+                                   </tr></table>
+                                   <hr/>
+                                   <table id="customerPartyTable"><tr><td><h4>SAYIN</h4><xsl:apply-templates select="cac:AccountingCustomerParty/cac:Party"/></td></tr></table>
+                                   <table id="ettnTable"><tr><td>ETTN:</td><td><xsl:value-of select="cbc:UUID"/></td></tr></table>
+                                   <table id="lineTable" width="100%" border="1">
+                                       <tr id="lineTableTr"><td>Sıra No</td><td>Mal Hizmet</td><td>Miktar</td><td>Birim Fiyat</td><td>İskonto</td><td>KDV Oranı</td><td>KDV Tutarı</td><td>Mal Hizmet Tutarı</td></tr>
+                                       <xsl:for-each select="cac:InvoiceLine">
+                                           <tr id="lineTableTr">
+                                               <td id="lineTableTd"><xsl:value-of select="cbc:ID"/></td>
+                                               <td id="lineTableTd"><xsl:value-of select="cac:Item/cbc:Name"/></td>
+                                               <td id="lineTableTd" align="right"><xsl:value-of select="cbc:InvoicedQuantity"/> <xsl:value-of select="cbc:InvoicedQuantity/@unitCode"/></td>
+                                               <td id="lineTableTd" align="right"><xsl:value-of select="cac:Price/cbc:PriceAmount"/></td>
+                                               <td id="lineTableTd" align="right"><xsl:value-of select="cac:AllowanceCharge/cbc:Amount"/></td>
+                                               <td id="lineTableTd" align="right">%<xsl:value-of select="cac:TaxTotal/cac:TaxSubtotal/cbc:Percent"/></td>
+                                               <td id="lineTableTd" align="right"><xsl:value-of select="cac:TaxTotal/cbc:TaxAmount"/></td>
+                                               <td id="lineTableTd" align="right"><xsl:value-of select="cbc:LineExtensionAmount"/></td>
+                                           </tr>
+                                       </xsl:for-each>
+                                   </table>
+                                   <table id="budgetContainerTable" align="right" border="1">
+                                       <tr><td id="lineTableBudgetTd">Mal Hizmet Toplam Tutarı</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cac:LegalMonetaryTotal/cbc:LineExtensionAmount"/></td></tr>
+                                       <tr><td id="lineTableBudgetTd">Toplam İskonto</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cac:LegalMonetaryTotal/cbc:AllowanceTotalAmount"/></td></tr>
+                                       <xsl:for-each select="cac:TaxTotal/cac:TaxSubtotal | cac:WithholdingTaxTotal/cac:TaxSubtotal">
+                                           <tr><td id="lineTableBudgetTd">Hesaplanan <xsl:value-of select="cac:TaxCategory/cac:TaxScheme/cbc:Name"/> (%<xsl:value-of select="cbc:Percent"/>)</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cbc:TaxAmount"/></td></tr>
+                                       </xsl:for-each>
+                                       <tr><td id="lineTableBudgetTd">Vergiler Dahil Toplam Tutar</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cac:LegalMonetaryTotal/cbc:TaxInclusiveAmount"/></td></tr>
+                                       <tr><td id="lineTableBudgetTd">Ödenecek Tutar</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cac:LegalMonetaryTotal/cbc:PayableAmount"/> <xsl:value-of select="cbc:DocumentCurrencyCode"/></td></tr>
+                                   </table>
+                                   <br clear="all"/>
+                                   <table id="notesTable" width="100%"><tr><td id="notesTableTd"><b>Not: </b><xsl:for-each select="cbc:Note"><xsl:value-of select="."/><br/></xsl:for-each></td></tr></table>
+                               </body>
+                           </html>
+                       </xsl:template>
+                   </xsl:stylesheet>
+        XSLT.Save(tempPath & "\general.xslt")
+    End Sub
+
 End Module
