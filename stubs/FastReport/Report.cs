@@ -37,7 +37,7 @@ namespace FastReport
             Preview.ShowReport(this, Layout());
         }
 
-        /// <summary>Lets the user pick a printer (or print to a file) and prints the laid-out report.</summary>
+        /// <summary>Lets the user pick a printer (or print to a file) and prints the laid-out report; says why when it can't.</summary>
         public void Print()
         {
             string[] lines = Layout().Split(new[] { Environment.NewLine }, StringSplitOptions.None);
@@ -46,6 +46,7 @@ namespace FastReport
             {
                 doc.DocumentName = (string)design.Attribute("Title") ?? "";
                 if (dialog.ShowDialog() != DialogResult.OK) return;
+                doc.PrintController = new StandardPrintController();
                 int next = 0;
                 doc.PrintPage += (s, e) =>
                 {
@@ -66,7 +67,8 @@ namespace FastReport
                     }
                     e.HasMorePages = next < lines.Length;
                 };
-                doc.Print();
+                try { doc.Print(); }
+                catch (Exception ex) { MessageBox.Show(ex.Message, doc.DocumentName, MessageBoxButtons.OK, MessageBoxIcon.Warning); }
             }
         }
 

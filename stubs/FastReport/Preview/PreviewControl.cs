@@ -14,11 +14,7 @@ namespace FastReport.Preview
         {
             var bar = new ToolStrip { Dock = DockStyle.Top };
             bar.Items.Add(print);
-            print.Click += (s, e) =>
-            {
-                try { report?.Print(); }
-                catch (System.Exception ex) { MessageBox.Show(ex.Message, "Yazdır", MessageBoxButtons.OK, MessageBoxIcon.Warning); }
-            };
+            print.Click += (s, e) => report?.Print();
             Controls.Add(page);
             Controls.Add(bar);
         }
