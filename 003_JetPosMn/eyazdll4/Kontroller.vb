@@ -146,6 +146,7 @@ Public Class eklavye
 
     Public Sub New()
         SuspendLayout()
+        Font = New Font("Tahoma", 14, FontStyle.Bold)
         For Each sira As String In Tuslar()
             For Each t As Char In sira
                 Dim b As New Tus With {.Text = t, .UseVisualStyleBackColor = True}

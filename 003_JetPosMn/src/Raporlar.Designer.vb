@@ -222,7 +222,6 @@ Partial Class Raporlar
         '
         'BitSaat
         '
-        Me.BitSaat.CalendarMonthBackground = System.Drawing.Color.Transparent
         Me.BitSaat.CustomFormat = "HH:mm:ss"
         Me.BitSaat.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.BitSaat.Location = New System.Drawing.Point(114, 32)
@@ -234,7 +233,6 @@ Partial Class Raporlar
         '
         'BasSaat
         '
-        Me.BasSaat.CalendarMonthBackground = System.Drawing.Color.Transparent
         Me.BasSaat.CustomFormat = "HH:mm:ss"
         Me.BasSaat.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.BasSaat.Location = New System.Drawing.Point(114, 5)
