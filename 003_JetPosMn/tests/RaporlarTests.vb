@@ -98,8 +98,6 @@ Public Class RaporlarTests
         For Each t As String In {"stkhmas", "stkhdet", "stkcmas", "stkcdet", "nakitgc", "faturakapat"}
             Yaz("DELETE FROM " & KUL.tper & t & " WHERE a_tarih >= @p0 AND a_tarih < @p1", Gun, Gun.AddDays(1))
         Next
-        Yaz("DELETE FROM " & KUL.tper & "maxid WHERE a_id IN (10, 12)")
-        Yaz("INSERT INTO " & KUL.tper & "maxid (a_id, a_deger) VALUES (10, -1), (12, 1)")
 
         ' 3 breads at 10.80 (8% VAT) and 2 detergents at 59.00 (18% VAT): 150.40.
         Dim satis As Long = Fatura(10, 1, {1, 3, 10.8, 8}, {3, 2, 59, 18})
