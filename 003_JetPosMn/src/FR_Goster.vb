@@ -1,7 +1,7 @@
 Imports eyaz
 
 ''' <summary>
-''' Shows or prints a report file (R_DOSYA, beside the program) filled with the tables it is handed.
+''' Shows or prints a report file (R_DOSYA, found in the working folder like fis.sql) filled with the tables it is handed.
 ''' R_TUR names how many tables come with R_VERI: "DATA1" hands R_VERI1 too, "DATA5" R_VERI1 to
 ''' R_VERI5. The report file reads them as VERI, VERI1 ... VERI5. A non-empty R_SQL fills R_VERI
 ''' itself. With R_YAZDIR the report goes to the printer and the form closes.
