@@ -30,22 +30,22 @@ Public Class EFaturaGoster
             Dim EntegreNEt As String = ""
             Try
                 EntegreNEt = B_SQL
-                Dim connB As New Data.SqlClient.SqlConnection(EntegreNEt)
+                Dim connB = SQL_Fabrika().CreateConnection() : connB.ConnectionString = EntegreNEt
                 connB.Open()
-                Dim cmdB As New Data.SqlClient.SqlCommand("efatura_dokuman_getir", connB)
+                Dim cmdB = connB.CreateCommand() : cmdB.CommandText = "efatura_dokuman_getir"
                 Dim myQuery As String = ""
                 cmdB.CommandType = CommandType.StoredProcedure
-                Dim SQLprm As Data.SqlClient.SqlParameter
-                SQLprm = New Data.SqlClient.SqlParameter("@Id", Data.SqlDbType.Int)
+                Dim SQLprm As Data.Common.DbParameter
+                SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Id" : SQLprm.DbType = DbType.Int32
                 SQLprm.Value = FATID
                 cmdB.Parameters.Add(SQLprm)
-                SQLprm = New Data.SqlClient.SqlParameter("@Tur", Data.SqlDbType.Int)
+                SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Tur" : SQLprm.DbType = DbType.Int32
                 SQLprm.Value = FATTUR
                 cmdB.Parameters.Add(SQLprm)
-                SQLprm = New Data.SqlClient.SqlParameter("@Kul_Tfrm", Data.SqlDbType.NVarChar)
+                SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Kul_Tfrm" : SQLprm.DbType = DbType.String
                 SQLprm.Value = KUL.tfrm
                 cmdB.Parameters.Add(SQLprm)
-                Dim dataAdp As New Data.SqlClient.SqlDataAdapter(cmdB)
+                Dim dataAdp = SQL_Fabrika().CreateDataAdapter() : dataAdp.SelectCommand = cmdB
                 EntegreSet = New DataSet
                 Try
                     dataAdp.Fill(EntegreSet, "table")
@@ -130,7 +130,11 @@ Public Class EFaturaGoster
 
         IO.File.WriteAllText(Application.StartupPath & "\eyaztemp\" & MyUrl & ".xml", xmls, System.Text.Encoding.UTF8)
 
-        WebBrowser1.Navigate(Application.StartupPath & "\eyaztemp\" & MyUrl & ".xml")
+        ' The document is turned into HTML here with its XSLT, so the browser needs no XSLT engine of its own.
+        Dim XSL As New Xml.Xsl.XslCompiledTransform
+        XSL.Load(tempPath & "\general.xslt")
+        XSL.Transform(Application.StartupPath & "\eyaztemp\" & MyUrl & ".xml", Application.StartupPath & "\eyaztemp\" & MyUrl & ".html")
+        WebBrowser1.Navigate(Application.StartupPath & "\eyaztemp\" & MyUrl & ".html")
 
 
     End Sub

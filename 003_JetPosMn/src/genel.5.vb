@@ -366,10 +366,10 @@ Module genel
                        exclude-result-prefixes="inv cac cbc">
                        <xsl:output method="html" encoding="UTF-8" indent="yes"/>
                        <xsl:template match="cac:Party">
-                           <h4><xsl:value-of select="cac:PartyName/cbc:Name"/><xsl:for-each select="cac:Person"><xsl:value-of select="cbc:FirstName"/> <xsl:value-of select="cbc:FamilyName"/></xsl:for-each></h4>
+                           <h4><xsl:value-of select="cac:PartyName/cbc:Name"/><xsl:for-each select="cac:Person[not(../cac:PartyName/cbc:Name != '')]"><xsl:value-of select="cbc:FirstName"/><xsl:text><%= " " %></xsl:text><xsl:value-of select="cbc:FamilyName"/></xsl:for-each></h4>
                            <xsl:for-each select="cac:PostalAddress">
                                <xsl:value-of select="cbc:StreetName"/> No:<xsl:value-of select="cbc:BuildingNumber"/><br/>
-                               <xsl:value-of select="cbc:PostalZone"/> <xsl:value-of select="cbc:CitySubdivisionName"/> / <xsl:value-of select="cbc:CityName"/> <xsl:value-of select="cac:Country/cbc:Name"/><br/>
+                               <xsl:value-of select="cbc:PostalZone"/><xsl:text><%= " " %></xsl:text><xsl:value-of select="cbc:CitySubdivisionName"/> / <xsl:value-of select="cbc:CityName"/><xsl:text><%= " " %></xsl:text><xsl:value-of select="cac:Country/cbc:Name"/><br/>
                            </xsl:for-each>
                            Tel: <xsl:value-of select="cac:Contact/cbc:Telephone"/> Faks: <xsl:value-of select="cac:Contact/cbc:Telefax"/><br/>
                            E-Posta: <xsl:value-of select="cac:Contact/cbc:ElectronicMail"/><br/>
@@ -389,8 +389,8 @@ Module genel
                                                <tr><td>Senaryo:</td><td><xsl:value-of select="cbc:ProfileID"/></td></tr>
                                                <tr><td>Fatura Tipi:</td><td><xsl:value-of select="cbc:InvoiceTypeCode"/></td></tr>
                                                <tr><td>Fatura No:</td><td><xsl:value-of select="cbc:ID"/></td></tr>
-                                               <tr><td>Fatura Tarihi:</td><td><xsl:value-of select="cbc:IssueDate"/> <xsl:value-of select="cbc:IssueTime"/></td></tr>
-                                               <xsl:for-each select="cac:DespatchDocumentReference"><tr><td>İrsaliye No:</td><td><xsl:value-of select="cbc:ID"/> <xsl:value-of select="cbc:IssueDate"/></td></tr></xsl:for-each>
+                                               <tr><td>Fatura Tarihi:</td><td><xsl:value-of select="cbc:IssueDate"/><xsl:text><%= " " %></xsl:text><xsl:value-of select="cbc:IssueTime"/></td></tr>
+                                               <xsl:for-each select="cac:DespatchDocumentReference"><tr><td>İrsaliye No:</td><td><xsl:value-of select="cbc:ID"/><xsl:text><%= " " %></xsl:text><xsl:value-of select="cbc:IssueDate"/></td></tr></xsl:for-each>
                                            </table>
                                        </td>
                                    </tr></table>
@@ -403,7 +403,7 @@ Module genel
                                            <tr id="lineTableTr">
                                                <td id="lineTableTd"><xsl:value-of select="cbc:ID"/></td>
                                                <td id="lineTableTd"><xsl:value-of select="cac:Item/cbc:Name"/></td>
-                                               <td id="lineTableTd" align="right"><xsl:value-of select="cbc:InvoicedQuantity"/> <xsl:value-of select="cbc:InvoicedQuantity/@unitCode"/></td>
+                                               <td id="lineTableTd" align="right"><xsl:value-of select="cbc:InvoicedQuantity"/><xsl:text><%= " " %></xsl:text><xsl:value-of select="cbc:InvoicedQuantity/@unitCode"/></td>
                                                <td id="lineTableTd" align="right"><xsl:value-of select="cac:Price/cbc:PriceAmount"/></td>
                                                <td id="lineTableTd" align="right"><xsl:value-of select="cac:AllowanceCharge/cbc:Amount"/></td>
                                                <td id="lineTableTd" align="right">%<xsl:value-of select="cac:TaxTotal/cac:TaxSubtotal/cbc:Percent"/></td>
@@ -419,7 +419,7 @@ Module genel
                                            <tr><td id="lineTableBudgetTd">Hesaplanan <xsl:value-of select="cac:TaxCategory/cac:TaxScheme/cbc:Name"/> (%<xsl:value-of select="cbc:Percent"/>)</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cbc:TaxAmount"/></td></tr>
                                        </xsl:for-each>
                                        <tr><td id="lineTableBudgetTd">Vergiler Dahil Toplam Tutar</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cac:LegalMonetaryTotal/cbc:TaxInclusiveAmount"/></td></tr>
-                                       <tr><td id="lineTableBudgetTd">Ödenecek Tutar</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cac:LegalMonetaryTotal/cbc:PayableAmount"/> <xsl:value-of select="cbc:DocumentCurrencyCode"/></td></tr>
+                                       <tr><td id="lineTableBudgetTd">Ödenecek Tutar</td><td id="lineTableBudgetTd" align="right"><xsl:value-of select="cac:LegalMonetaryTotal/cbc:PayableAmount"/><xsl:text><%= " " %></xsl:text><xsl:value-of select="cbc:DocumentCurrencyCode"/></td></tr>
                                    </table>
                                    <br clear="all"/>
                                    <table id="notesTable" width="100%"><tr><td id="notesTableTd"><b>Not: </b><xsl:for-each select="cbc:Note"><xsl:value-of select="."/><br/></xsl:for-each></td></tr></table>

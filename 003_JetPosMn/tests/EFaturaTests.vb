@@ -168,4 +168,24 @@ Public Class EFaturaTests
         Assert.Equal("10000000146 e-Fatura kullanıcısı değil", cevap)
         Assert.Equal(0, Kayit_Bul(FT).Rows.Count)
     End Sub
+    <Fact>
+    Public Sub EFaturaGoster_kayitli_belgeyi_HTML_olarak_gosterir()
+        Dim FT = Satis(1)
+        Dim cevap As String = ""
+        Dim ad = FT.Fatura_XLM_Olustur(1, "E-ARŞİV", cevap, "", "")
+        ' Without the file in the XML folder the viewer takes the document recorded with the sale (efatura_dokuman_getir).
+        IO.File.Delete(FT.Fatura_Baslik.Entegrasyon_XmlYol & ad & ".xml")
+        IO.Directory.CreateDirectory(tempPath)
+        ' A warning box (MKUTU) would wait for an answer; it is closed so that the test fails instead of waiting.
+        Using Bekci As New Windows.Forms.Timer With {.Interval = 2000, .Enabled = True},
+              F As New EFaturaGoster With {.MyUrl = ad, .FATID = FT.Fatura_Baslik.Fatura_TSET_ID, .FATTUR = 10, .MyTur = "C", .FATURATUR = "E-ARŞİV"}
+            AddHandler Bekci.Tick, Sub() Application.OpenForms.OfType(Of Form).Where(Function(k) k.Name = "MKUTU").ToList().ForEach(Sub(k) k.Close())
+            F.Show()
+        End Using
+        Dim html = IO.File.ReadAllText(tempPath & "\" & ad & ".html")
+        For Each metin In {"e-Arşiv Fatura", "Örnek Mağazacılık Ltd. Şti.", "Ahmet Yılmaz", FT.Fatura_Baslik.Fatura_BelgeNo, "Ekmek", "Bulaşık Deterjanı", "21.60", "249.60"}
+            Assert.Contains(metin, html)
+        Next
+        Assert.True(IO.File.Exists(tempPath & "/ubl.css"))
+    End Sub
 End Class
