@@ -149,6 +149,10 @@ CREATE TABLE tbl_001_sube_kasa (
 CREATE TABLE tbl_001_sube_banka (
     a_subeid INT NOT NULL, a_bankaid INT NOT NULL, PRIMARY KEY (a_subeid, a_bankaid)
 );
+-- The instalment counts each bank account takes a card payment in (the payment screen's picker).
+CREATE TABLE tbl_001_banka_taksit (
+    a_bankaid INT NOT NULL, a_taksit INT NOT NULL, PRIMARY KEY (a_bankaid, a_taksit)
+);
 CREATE TABLE tbl_001_sube (
     a_id INT NOT NULL, a_adi NVARCHAR(100), PRIMARY KEY (a_id)
 );
