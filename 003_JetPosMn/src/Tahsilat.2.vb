@@ -40,8 +40,8 @@ Partial Public Class Tahsilat
                     Dim V1_FIYAT As Double = Miktar * (T_FIYAT / (1 + (Kdv / 100))) * (1 - (RR / 100)) * (1 + (Kdv / 100))
                     Dim V2_FIYAT As Double = Math.Round(V1_FIYAT, 2)
                     ' Rounds each line up to the next cent instead of down, so 10.123 becomes
-                    ' 10.13.
-                    If V1_FIYAT > V2_FIYAT Then
+                    ' 10.13; noise below a millionth, as in 90.00000000000001, is not a cent.
+                    If Math.Round(V1_FIYAT, 6) > V2_FIYAT Then
                         V2_FIYAT += 0.01
                     End If
                     V1 += V2_FIYAT

@@ -10,7 +10,7 @@ Partial Public Class Tahsilat
         ' remaining 60: entering 70 is rejected and reset to 0.
         If Val(L_Odenen.Text) <> 0 Then
             ' The check only applies while the remaining amount is above zero.
-            If Tsayi4.D_Deger > Val(L_Kalan.Text) And Val(L_Kalan.Text) > 0 Then
+            If Tsayi4.D_Deger > Val(V_SIL(L_Kalan.Text)) And Val(L_Kalan.Text) > 0 Then
                 MKUTU("Kalan Ödeme Tutarından Büyük Kredi Kartı İşlemi Giremezsiniz", "T", "Uyarı")
                 Tsayi4.TextBox1.Text = 0
 
@@ -18,7 +18,7 @@ Partial Public Class Tahsilat
                 Exit Sub
             End If
         Else
-            If Tsayi4.D_Deger > Val(L_Tutar.Text) And Val(L_Kalan.Text) > 0 Then
+            If Tsayi4.D_Deger > Val(V_SIL(L_Tutar.Text)) And Val(L_Kalan.Text) > 0 Then
                 MKUTU("Fatura Tutarından Büyük Kredi Kartı İşlemi Giremezsiniz", "T", "Uyarı")
                 Tsayi4.TextBox1.Text = 0
 
@@ -232,14 +232,14 @@ Partial Public Class Tahsilat
         ' Same limits as the Tsayi4 card field: the remaining amount once something is paid,
         ' otherwise the invoice total.
         If Val(L_Odenen.Text) <> 0 Then
-            If Tsayi9.D_Deger > Val(L_Kalan.Text) And Val(L_Kalan.Text) > 0 Then
+            If Tsayi9.D_Deger > Val(V_SIL(L_Kalan.Text)) And Val(L_Kalan.Text) > 0 Then
                 MKUTU("Kalan Ödeme Tutarından Büyük Kredi Kartı İşlemi Giremezsiniz", "T", "Uyarı")
                 Tsayi9.TextBox1.Text = 0
 
                 Exit Sub
             End If
         Else
-            If Tsayi9.D_Deger > Val(L_Tutar.Text) And Val(L_Kalan.Text) > 0 Then
+            If Tsayi9.D_Deger > Val(V_SIL(L_Tutar.Text)) And Val(L_Kalan.Text) > 0 Then
                 MKUTU("Fatura Tutarından Büyük Kredi Kartı İşlemi Giremezsiniz", "T", "Uyarı")
                 Tsayi9.TextBox1.Text = 0
 

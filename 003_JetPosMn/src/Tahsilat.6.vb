@@ -248,7 +248,7 @@ Partial Public Class Tahsilat
         F.Fatura_Baslik.Komisyon_Tutari = 0
 
 
-        F.Fatura_Baslik.Personel_Id = 0
+        F.Fatura_Baslik.Personel_Id = Val(Label52.Tag)
         F.Fatura_Baslik.Puan_Kapama_Taksit_Sayisi = 0
         F.Fatura_Baslik.Puan_Kapama_Turu = 0
         F.Fatura_Baslik.Puan_Kapama_Yeri = 0
@@ -442,12 +442,12 @@ Partial Public Class Tahsilat
                         .V12_Dovkur = Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(22, 10).Trim()))
                         .V13_Dovtut = Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(12, 10).Trim()))
                     Else
-                        .V07_Tutar = Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(32, 10).Trim())) + Val(Me.L_Kalan.Text)
+                        .V07_Tutar = Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(32, 10).Trim())) + Val(lannolix.eyazdll4.V_SIL(Me.L_Kalan.Text))
                         .V11_Dovid = Val(Me.ListBox1.Items(sat).ToString.Substring(41, 20).Trim())
                         .V12_Dovkur = Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(22, 10).Trim()))
                         ' The foreign amount is adjusted by the remainder converted at that item's
                         ' rate. At a rate of 1, a remainder of -5 reduces it by 5.
-                        .V13_Dovtut = Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(12, 10).Trim())) + (Val(Me.L_Kalan.Text) / Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(22, 10).Trim())))
+                        .V13_Dovtut = Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(12, 10).Trim())) + (Val(lannolix.eyazdll4.V_SIL(Me.L_Kalan.Text)) / Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(22, 10).Trim())))
                     End If
 
                     .V08_IslemYeri = "KASA"
@@ -498,7 +498,7 @@ Partial Public Class Tahsilat
                     If sat <> Me.ListBox1.Items.Count - 1 Then
                         sqlkomut = sqlkomut & " " & Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(32, 10).Trim())) & " "
                     Else
-                        sqlkomut = sqlkomut & " " & (Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(32, 10).Trim())) + Val(Me.L_Kalan.Text)) & " "
+                        sqlkomut = sqlkomut & " " & (Val(lannolix.eyazdll4.V_SIL(Me.ListBox1.Items(sat).ToString.Substring(32, 10).Trim())) + Val(lannolix.eyazdll4.V_SIL(Me.L_Kalan.Text))) & " "
                     End If
                     sqlkomut = sqlkomut & " ) "
                     SQL_KOS(sqlkomut, False)
