@@ -27,8 +27,6 @@ INSERT INTO tbl_001_sube_kasa (a_subeid, a_kasaid) VALUES (1, 1);
 INSERT INTO tbl_001_banka (a_id, a_adi, a_hesgun) VALUES (1, N'Ziraat Bankası POS', 1), (2, N'Halkbank POS', 30);
 INSERT INTO tbl_001_sube_banka (a_subeid, a_bankaid) VALUES (1, 1), (1, 2);
 INSERT INTO tbl_001_banka_taksit (a_bankaid, a_taksit) VALUES (1, 2), (1, 3), (2, 2), (2, 3), (2, 6), (2, 9);
--- Movement directions: a sale (10) goes out of stock, a return (12) comes in.
-INSERT INTO tbl_001_01_maxid (a_id, a_deger) VALUES (10, -1), (12, 1);
 
 INSERT INTO tbl_001_stokebrm (a_brm, a_kod) VALUES (N'ADET', N'C62'), (N'KG', N'KGM');
 INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_birim, a_barkod, a_alkdvor, a_sakdvor, a_afiyat, a_sfiyat, a_afkurid,
