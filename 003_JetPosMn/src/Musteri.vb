@@ -76,7 +76,7 @@ Public Class Musteri
                 If Cari.Vergi_Numarasi <> "" Then
                     rbKurumsal.Checked = True
                 End If
-                KID.Text = NULN(TBL_Sehir, 0, "a_id")
+                KID.Text = CID
                 txtKimlik.Metin.Text = Cari.Cari_Hesap_Kodu
                 txtAdi.Metin.Text = Cari.Cari_Hesap_Adi
                 txtEmail.Metin.Text = Cari.Fatura_Adresi_Eposta
@@ -131,7 +131,7 @@ Public Class Musteri
             txtAdres.Metin.Text = NULA(TBL, 0, "a_fadres1")
             txtEmail.Metin.Text = NULA(TBL, 0, "a_femail")
             txtGsm.Metin.Text = NULA(TBL, 0, "a_fgsm")
-            cmbSehir.SelectedItem = NULA(TBL, 0, "a_fsehir")
+            cmbSehir.SelectedValue = NULA(TBL, 0, "a_fsehir")
             txtVergiDairesi.Metin.Text = NULA(TBL, 0, "a_vd")
         End If
     End Sub
