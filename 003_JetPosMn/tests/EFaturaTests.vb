@@ -7,7 +7,16 @@ Imports <xmlns:cbc="urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComp
 ''' <summary>e-archive and e-invoice documents: X_EFatura's UBL, sending through IzibizEFatura to the izibiz stand-in
 ''' (started by the test run), the record in efaturalar and the viewer's HTML.</summary>
 Public Class EFaturaTests
+    Implements IDisposable
     Private Shared ReadOnly Sira As New Random()
+    ' Under Mono the first web service client puts System.Web's configuration in place of this assembly's .config for
+    ' the whole domain; it is put back after each test so that the tests after these still read their .config.
+    Private Shared ReadOnly Yapilandirma As Object = GetType(Configuration.ConfigurationManager).GetProperty("ConfigurationSystem",
+        Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
+    End Sub
 
     Public Sub New()
         Dim kultur As New CultureInfo("tr-TR")
