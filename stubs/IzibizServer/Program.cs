@@ -28,14 +28,21 @@ namespace IzibizServer
         static readonly Dictionary<string, string> oturumlar = new Dictionary<string, string>();   // SESSION_ID -> account VKN
         static readonly Dictionary<string, Belge> belgeler = new Dictionary<string, Belge>();      // UUID -> kept document
         static long islemNo;
+        static string klasor;   // where the kept documents are written, so they outlive a restart
 
         static void Main(string[] args)
         {
+            // Arguments (all optional): port, data file, folder of the kept documents.
             int port = args.Length > 0 ? int.Parse(args[0]) : 8181;
             string veri = args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mukellefler.xml");
             var kok = XDocument.Load(veri).Root;
             hesaplar = kok.Elements("hesap").ToList();
             mukellefler = kok.Elements("mukellef").ToList();
+            klasor = args.Length > 2 ? args[2] : Path.Combine(Path.GetTempPath(), "izibiz-standin");
+            Directory.CreateDirectory(klasor);
+            foreach (var d in Directory.GetFiles(klasor, "*.xml").Select(XDocument.Load).Select(x => x.Root))
+                belgeler[(string)d.Attribute("uuid")] = new Belge { Uuid = (string)d.Attribute("uuid"), Id = (string)d.Attribute("id"),
+                    Profil = (string)d.Attribute("profil"), Durum = (string)d.Attribute("durum"), Vkn = (string)d.Attribute("vkn"), Icerik = Convert.FromBase64String(d.Value) };
             var dinleyici = new HttpListener();
             dinleyici.Prefixes.Add("http://127.0.0.1:" + port + "/");
             dinleyici.Start();
@@ -71,6 +78,13 @@ namespace IzibizServer
             c.Response.ContentLength64 = bayt.Length;
             c.Response.OutputStream.Write(bayt, 0, bayt.Length);
             c.Response.Close();
+        }
+
+        static void Sakla(Belge b)
+        {
+            belgeler[b.Uuid] = b;
+            new XElement("belge", new XAttribute("uuid", b.Uuid), new XAttribute("id", b.Id), new XAttribute("profil", b.Profil ?? ""),
+                new XAttribute("durum", b.Durum), new XAttribute("vkn", b.Vkn ?? ""), Convert.ToBase64String(b.Icerik)).Save(Path.Combine(klasor, b.Uuid + ".xml"));
         }
 
         static XElement Yonlendir(string islem, XElement istek)
@@ -174,7 +188,7 @@ namespace IzibizServer
                     if (b.Vkn != (string)alici.Attribute("vkn")) throw new Hata("Alıcı belgedeki müşteri değil");
                 }
                 b.Durum = alici != null ? "SUCCEED" : "LOAD";
-                belgeler[b.Uuid] = b;
+                Sakla(b);
             }
             return Yanit(W, yanit, Basarili(istek));
         }
@@ -197,7 +211,7 @@ namespace IzibizServer
                 var b = Coz(istek, ozellik?.Element("INVOICE_CONTENT"));
                 if (b.Profil != "EARSIVFATURA") throw new Hata("Belge e-Arşiv faturası değil: " + b.Profil);
                 b.Durum = "100";
-                belgeler[b.Uuid] = b;
+                Sakla(b);
                 return Yanit(A, "ArchiveInvoiceExtendedResponse", Basarili(istek), new XElement("INVOICE_ID", b.Id));
             }
             catch (Exception e) when (e is Hata || e is FormatException || e is InvalidDataException)
@@ -228,6 +242,7 @@ namespace IzibizServer
                     if (!belgeler.TryGetValue(uuid, out var b) || b.Profil != "EARSIVFATURA") throw new Hata("e-Arşiv faturası bulunamadı: " + uuid);
                     if (b.Durum == "201") throw new Hata("Fatura zaten iptal edilmiş: " + uuid);
                     b.Durum = "201";
+                    Sakla(b);
                 }
                 return Yanit(A, "CancelEArchiveInvoiceResponse", Basarili(istek));
             }
