@@ -17,7 +17,7 @@ Public Class XGrid
 
     Public Event XGrid_DoubleClick As EventHandler
 
-    ' Where the column layout is kept once X_Tasarim_Yukle has run; changes are saved there.
+    ' Where the column widths are kept once X_Tasarim_Yukle has run; changes are saved there.
     Private Tasarim_Dosyasi As String = ""
 
     Public Sub New()
@@ -86,27 +86,24 @@ Public Class XGrid
         GridControl1.Columns.Add(k)
     End Sub
 
-    ''' <summary>Loads the column widths and order saved for this grid of this form; from then on the
-    ''' user's changes to them are saved.</summary>
+    ''' <summary>Loads the column widths saved for this grid of this form; from then on the user's
+    ''' changes to them are saved.</summary>
     Public Sub X_Tasarim_Yukle()
         Tasarim_Dosyasi = ""
         Dim dosya As String = Path.Combine(Application.StartupPath, "Tasarim", FindForm().Name & "." & Name & ".txt")
         If File.Exists(dosya) Then
             For Each satir As String In File.ReadAllLines(dosya)
                 Dim p() As String = satir.Split(";"c)
-                If p.Length = 3 AndAlso GridControl1.Columns.Contains(p(0)) Then
-                    GridControl1.Columns(p(0)).Width = CInt(p(1))
-                    GridControl1.Columns(p(0)).DisplayIndex = CInt(p(2))
-                End If
+                If p.Length = 2 AndAlso GridControl1.Columns.Contains(p(0)) Then GridControl1.Columns(p(0)).Width = CInt(p(1))
             Next
         End If
         Tasarim_Dosyasi = dosya
     End Sub
 
-    Private Sub Tasarim_Kaydet(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles GridControl1.ColumnWidthChanged, GridControl1.ColumnDisplayIndexChanged
+    Private Sub Tasarim_Kaydet(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles GridControl1.ColumnWidthChanged
         If Tasarim_Dosyasi = "" Then Exit Sub
         Directory.CreateDirectory(Path.GetDirectoryName(Tasarim_Dosyasi))
-        File.WriteAllLines(Tasarim_Dosyasi, From k As DataGridViewColumn In GridControl1.Columns Select k.Name & ";" & k.Width & ";" & k.DisplayIndex)
+        File.WriteAllLines(Tasarim_Dosyasi, From k As DataGridViewColumn In GridControl1.Columns Select k.Name & ";" & k.Width)
     End Sub
 
     Private Sub GridControl1_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GridControl1.CurrentCellChanged
