@@ -26,7 +26,9 @@ Public Class Tkutu
         If Kutu.Focused Then Renk_Ver(odakYaziRengi, odakZeminRengi) Else Renk_Ver(yaziRengi, zeminRengi)
     End Sub
 
+    ' Until Yukle gives the colours, the box keeps its own.
     Private Sub Renk_Ver(ByVal yazi As Color, ByVal zemin As Color)
+        If yazi.IsEmpty Then Exit Sub
         Kutu.ForeColor = yazi
         Kutu.BackColor = zemin
     End Sub
