@@ -86,7 +86,7 @@ Public Class Iade
         DGV1.X_Kolon_Ekle("T", 2, "ETTN", "a_uid", 200, 150, "", "", 0, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt8)
         DGV1.X_Kolon_Ekle("T", 3, "Belge No", "a_bno", 200, 90, "", "", 0, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt8)
         DGV1.X_Kolon_Ekle("T", 4, "Müşteri", "a_adi", 200, 100, "", "", 0, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt8)
-        DGV1.X_Kolon_Ekle("T", 5, "Gsm", "a_gsm", 200, 50, "", "", 0, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt8)
+        DGV1.X_Kolon_Ekle("T", 5, "Gsm", "a_fgsm", 200, 50, "", "", 0, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt8)
         DGV1.X_Kolon_Ekle("T", 6, "İsk Tutar", "a_isktop", 80, 80, "", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt8)
         DGV1.X_Kolon_Ekle("T", 7, "Kdv Tutar", "a_kdvtop", 80, 80, "", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt8)
         DGV1.X_Kolon_Ekle("T", 8, "Tutar", "a_tuttop", 80, 80, "", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt8)
@@ -132,6 +132,8 @@ Public Class Iade
             If DT.Rows.Count = 0 Then
                 txtCari.Text = ""
                 txtCari.Tag = "0"
+            Else
+                txtCari.Tag = NULN(DT, 0, "a_id")
             End If
         End If
     End Sub

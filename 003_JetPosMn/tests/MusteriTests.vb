@@ -39,10 +39,16 @@ Public Class MusteriTests
         Return config.Root.<applicationSettings>.<JetPosMn.My.MySettings>.<setting>.Where(Function(a) a.@name = ad).<value>.Value
     End Function
 
+    ' Under Mono the first web service client puts System.Web's configuration in place of this assembly's .config for
+    ' the whole domain; it is put back after each test so that the tests after these still read their .config.
+    Private Shared ReadOnly Yapilandirma As Object = GetType(Configuration.ConfigurationManager).GetProperty("ConfigurationSystem",
+        Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
+        GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
     End Sub
 
     Private Shared Function Kart(ByVal kod As String) As DataTable
