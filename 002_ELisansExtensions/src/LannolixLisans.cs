@@ -18,7 +18,7 @@ namespace ELisansExtensions
 			binding.MaxBufferPoolSize = 9999999;
 
 			ChannelFactory<ELisansExtensions.Lisans.ILisans> channelFactory = new ChannelFactory<ELisansExtensions.Lisans.ILisans>(binding);
-			EndpointAddress endpointAddress = new EndpointAddress("http://license.example/Lisans.svc");
+			EndpointAddress endpointAddress = new EndpointAddress(System.Configuration.ConfigurationManager.AppSettings["LisansAdresi"] ?? "http://license.example/Lisans.svc");
 			license = channelFactory.CreateChannel(endpointAddress);
 		}
 

@@ -1,6 +1,6 @@
 using ELisansController;
 using Microsoft.VisualBasic.FileIO;
-using SharpCompress.Archive;
+using SharpCompress.Archives;
 using SharpCompress.Common;
 using System;
 using System.Collections.Generic;
@@ -105,11 +105,11 @@ namespace ELisansExtensions
 
 				File.Copy(zipFilePath, zipTmpFilePath, true);
 
-				var archive = ArchiveFactory.Open(zipTmpFilePath, Options.LookForHeader);
+				var archive = ArchiveFactory.Open(zipTmpFilePath, new SharpCompress.Readers.ReaderOptions { LookForHeader = true });
 				foreach (var entry in archive.Entries)
 				{
 					if (!entry.IsDirectory)
-						entry.WriteToDirectory(tmpFullPath, ExtractOptions.Overwrite);
+						entry.WriteToDirectory(tmpFullPath, new ExtractionOptions { Overwrite = true });
 				}
 				archive.Dispose();
 				File.Delete(zipTmpFilePath); //indirilen zip dosyası siliniyor
