@@ -109,6 +109,8 @@ Public Class Satis
 
         FRM.Tur = "ESKI"
         FRM.ShowDialog()
+        ' The dialogs return by hiding or disposing themselves, which under Mono leaves this form disabled.
+        Me.Enabled = True
 
         ' A Tag of 0 means no customer was chosen, so the sale keeps its customer.
         If Val(FRM.Label1.Tag) = 0 Then FRM.Dispose() : Exit Sub
@@ -141,6 +143,7 @@ Public Class Satis
         T.Label38.Text = Label6.Text
         T.Label38.Tag = Label6.Tag
         T.ShowDialog()
+        Me.Enabled = True
         If T.Tag = "1" Then Temizle()
         T.Dispose()
     End Sub
@@ -148,12 +151,14 @@ Public Class Satis
     Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
         Dim F As New Iade
         F.ShowDialog()
+        Me.Enabled = True
         F.Dispose()
     End Sub
 
     Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
         Dim F As New Raporlar
         F.ShowDialog()
+        Me.Enabled = True
         F.Dispose()
     End Sub
 End Class
