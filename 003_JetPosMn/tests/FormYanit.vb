@@ -32,6 +32,13 @@ Friend Module Surucu
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Presses a key in a control as the user does: KeyDown, then KeyPress unless KeyDown suppressed it.</summary>
+    Public Sub Bas(ByVal c As Control, ByVal tus As Keys)
+        Dim e As New KeyEventArgs(tus)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
+        If Not e.SuppressKeyPress Then GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyPressEventArgs(ChrW(tus))})
+    End Sub
+
     ''' <summary>Double-clicks row satir of an XGrid as the user does.</summary>
     Public Sub Cift_Tikla(ByVal grid As XGrid, ByVal satir As Integer)
         grid.GridControl1.CurrentCell = grid.GridControl1.Rows(satir).Cells.Cast(Of DataGridViewCell).First(Function(h) h.Visible)
