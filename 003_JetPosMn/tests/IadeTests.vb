@@ -161,13 +161,20 @@ Public Class IadeTests
         Dim fid As Long = Satis_Yap(CARI, bno)
         Dim uid As String = NULA(SQL_TABLO("SELECT a_uid FROM " & KUL.tfrm & "efaturalar WHERE a_tsettur = 10 AND a_tsetid = " & fid), 0, "a_uid")
 
-        Dim f As New Iade
-        f.Show()
-        f.txtBelgeNo.Text = bno
-        Tikla(f.Button1)
-        Using y As New MkutuYanit(XL_Evet)
-            Cift_Tikla(f.DGV1, 0)
-            Assert.Single(y.Mesajlar)
+        ' Returned on the returns screen the sales screen opens, which closes once the return is made.
+        Dim S As New Satis
+        S.Show()
+        Dim f As Iade = Nothing
+        Using y As New FormYanit(Of Iade)(Sub(i)
+                                               f = i
+                                               i.txtBelgeNo.Text = bno
+                                               Tikla(i.Button1)
+                                               Using m As New MkutuYanit(XL_Evet)
+                                                   Cift_Tikla(i.DGV1, 0)
+                                                   Assert.Single(m.Mesajlar)
+                                               End Using
+                                           End Sub)
+            Tikla(S.SimpleButton3)
         End Using
         Assert.True(f.IsDisposed)
 
