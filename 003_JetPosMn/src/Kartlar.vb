@@ -6,7 +6,8 @@ Imports System.Data.Common
 ''' The payment screen's picker. KTUR "BANKA" lists the bank accounts, "PERSONEL" the staff, "DOVIZ" the
 ''' currencies (0 = TL) and "BANKATAKSIT" the ways bank Banka_ID takes a card: -1 single payment, n
 ''' instalments as set for the bank, -3 another bank's card. The picked row comes back in K_ID and K_AD;
-''' when nothing is picked K_ID stays 0, for DOVIZ -1.
+''' when nothing is picked K_ID stays 0, for DOVIZ -1. It closes rather than hides itself: shown with ShowDialog
+''' it is kept until disposed, and under Mono only a closed dialog gives the screen below it back its input.
 ''' </summary>
 Public Class Kartlar
     Public KTUR As String = ""
@@ -16,14 +17,14 @@ Public Class Kartlar
 
     Private Sub Kartlar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim Sorgu As String = ""
-        Dim Tablo As DataTable = New DataTable
-        Dim fnt As Font = New Font("Tahoma", 14.25, FontStyle.Regular)
+        Dim Tablo As DataTable
+        Dim fnt As Font = New Font("Tahoma", 10, FontStyle.Regular)
 
         If KTUR = "DOVIZ" Then K_ID = -1
 
         DGV1.X_Kolon_Ekle("T", 0, "", "a_id", 0, 0, "", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt)
-        DGV1.X_Kolon_Ekle("T", 1, "", "a_adi", 150, 150, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt)
-        DGV1.X_Kolon_Ekle("T", 2, "", "a_ack", 280, 280, "", "", 0, True, True, Color.White, Color.DimGray, DataGridViewColumnSortMode.NotSortable, fnt)
+        DGV1.X_Kolon_Ekle("T", 1, "Adı", "a_adi", 150, 150, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.NotSortable, fnt)
+        DGV1.X_Kolon_Ekle("T", 2, "Açıklama", "a_ack", 280, 280, "", "", 0, True, True, Color.White, Color.DimGray, DataGridViewColumnSortMode.NotSortable, fnt)
 
         Select Case KTUR
             Case "BANKA"
@@ -79,11 +80,11 @@ Public Class Kartlar
         If DGV1.CurrentCell Is Nothing Then Exit Sub
         K_ID = DGV1.Item("a_id", DGV1.CurrentCell.RowIndex).Value
         K_AD = DGV1.Item("a_adi", DGV1.CurrentCell.RowIndex).Value
-        Me.Visible = False
+        Me.Close()
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Me.Visible = False
+        Me.Close()
     End Sub
 
     Private Sub DGV1_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles DGV1.XGrid_DoubleClick
