@@ -6,22 +6,8 @@ Imports System.Threading
 Imports System.Xml.Linq
 
 ''' <summary>The payment screen's jobs, taken through its own handlers from the sales screen's payment button on
-''' a sale of scanned lines. Its dialogs (MKUTU, Kartlar, the e-document viewer) are answered by a timer while
-''' they are open.</summary>
+''' a sale of scanned lines; its dialogs (MKUTU, Kartlar, the e-document viewer) answered while they are open.</summary>
 Public Class TahsilatTests
-    Implements IDisposable
-
-    ''' <summary>The texts of the message boxes shown so far.</summary>
-    Private ReadOnly Mesajlar As New List(Of String)
-    ''' <summary>The button a message box is answered with ("" = its first one).</summary>
-    Private Cevap As String = ""
-    ''' <summary>The a_id each next Kartlar picker is answered with; one it doesn't list closes it.</summary>
-    Private ReadOnly Secimler As New Queue(Of Long)
-    ''' <summary>What is done on the next payment screen that opens.</summary>
-    Private Tahsilat_Betigi As Action(Of Tahsilat)
-    Private WithEvents Zamanlayici As New System.Windows.Forms.Timer With {.Interval = 50}
-    Private ReadOnly Formlar As New List(Of Form)
-
     Public Sub New()
         ' As the program starts: Turkish dates, "." decimals.
         Dim kultur As New CultureInfo("tr-TR")
@@ -41,14 +27,8 @@ Public Class TahsilatTests
         KUL.KOD = 1
         DEPO_LOCAL = ayar.DEPO_LOCAL : SUBE_LOCAL = ayar.SUBE_LOCAL : LKASA1 = ayar.LKASA1
         LBANKA1 = ayar.LBANKA1 : LBANKA2 = ayar.LBANKA2 : KUR_EURO_ID = ayar.KUR_EURO_ID : KUR_DOLAR_ID = ayar.KUR_DOLAR_ID
-        Zamanlayici.Start()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Zamanlayici.Dispose()
-        For Each f As Form In Formlar
-            f.Dispose()
-        Next
+        ' A licensed terminal: the demo limit on sales is the sales screen's, not these tests'.
+        demo_mod = False
     End Sub
 
     ''' <summary>A program setting as this test assembly's .config gives it.</summary>
@@ -57,49 +37,31 @@ Public Class TahsilatTests
         Return config.Root.<applicationSettings>.<JetPosMn.My.MySettings>.<setting>.Where(Function(a) a.@name = ad).<value>.Value
     End Function
 
-    Private Sub Zamanlayici_Tick(sender As Object, e As EventArgs) Handles Zamanlayici.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not f.Visible Then Continue For
-            Select Case f.Name
-                Case "MKUTU"
-                    Mesajlar.Add(f.Controls.OfType(Of Label).First.Text)
-                    Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.Text = Cevap)
-                    If b Is Nothing Then b = f.AcceptButton
-                    b.PerformClick()
-                Case "Kartlar"
-                    Dim K As Kartlar = f
-                    Dim id As Long = Secimler.Dequeue
-                    Dim R As DataGridViewRow = K.DGV1.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(x) CLng(x.Cells("a_id").Value) = id)
-                    If R Is Nothing Then
-                        K.Button3.PerformClick()
-                    Else
-                        K.DGV1.GridControl1.CurrentCell = R.Cells("a_adi")
-                        K.Button2.PerformClick()
-                    End If
-                Case "EFaturaGoster"
-                    f.Visible = False
-                Case "Tahsilat"
-                    Dim betik As Action(Of Tahsilat) = Tahsilat_Betigi
-                    Tahsilat_Betigi = Nothing
-                    ' Run from the form's message queue, so the timer answers the dialogs the steps open.
-                    If betik IsNot Nothing Then f.BeginInvoke(betik, f)
-            End Select
-        Next
+    ''' <summary>Raises a control's event the way a key or focus change does (On&lt;Event&gt;).</summary>
+    Private Shared Sub Olay(ByVal c As Control, ByVal ad As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(ad, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
-    ''' <summary>Raises a control's event the way a click, key or focus change does (On&lt;Event&gt;).</summary>
-    Private Shared Sub Olay(ByVal c As Control, ByVal ad As String, Optional ByVal e As EventArgs = Nothing)
-        GetType(Control).GetMethod(ad, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {If(e, EventArgs.Empty)})
-    End Sub
-
-    Private Shared Sub Tikla(ByVal c As Control)
-        Olay(c, "OnClick")
+    ''' <summary>Clicks etiket, which opens the Kartlar picker, and picks the row of id there; an id it doesn't
+    ''' list closes the picker without a choice.</summary>
+    Private Shared Sub Sec(ByVal etiket As Control, ByVal id As Long)
+        Using New FormYanit(Of Kartlar)(Sub(K)
+                                            Dim R = K.DGV1.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(x) CLng(x.Cells("a_id").Value) = id)
+                                            If R Is Nothing Then
+                                                Tikla(K.Button3)
+                                            Else
+                                                K.DGV1.GridControl1.CurrentCell = R.Cells("a_adi")
+                                                Tikla(K.Button2)
+                                            End If
+                                        End Sub)
+            Tikla(etiket)
+        End Using
     End Sub
 
     ''' <summary>Types an amount into a box and leaves it.</summary>
     Private Shared Sub Gir(ByVal kutu As Tsayi, ByVal deger As String)
         kutu.TextBox1.Text = deger
-        Olay(kutu.TextBox1, "OnLostFocus")
+        Olay(kutu.TextBox1, "OnLostFocus", EventArgs.Empty)
     End Sub
 
     Private Shared Function Tutar(ByVal metin As String) As Double
@@ -138,7 +100,6 @@ Public Class TahsilatTests
     ''' <summary>The sales screen with a line for each stock code scanned, for customer cari.</summary>
     Private Function Satis_Hazirla(ByVal cari As Long, ByVal ParamArray kodlar() As String) As Satis
         Dim S As New Satis
-        Formlar.Add(S)
         S.Show()
         For Each kod As String In kodlar
             S.TextBox1.Text = kod
@@ -149,20 +110,21 @@ Public Class TahsilatTests
         Return S
     End Function
 
-    ''' <summary>Takes the payment of S through its payment button: betik runs on the payment screen once it is
-    ''' open; if it leaves the screen open, the screen is left through its exit.</summary>
-    Private Sub Tahsilatta(ByVal S As Satis, ByVal betik As Action(Of Tahsilat))
+    ''' <summary>Takes the payment of S through its payment button: betik works the payment screen once it is open;
+    ''' if it leaves the screen open, the screen is left through its exit.</summary>
+    Private Shared Sub Tahsilatta(ByVal S As Satis, ByVal betik As Action(Of Tahsilat))
         Dim hata As ExceptionDispatchInfo = Nothing
-        Tahsilat_Betigi = Sub(T As Tahsilat)
-                              Try
-                                  betik(T)
-                              Catch ex As Exception
-                                  hata = ExceptionDispatchInfo.Capture(ex)
-                              End Try
-                              If T.Visible Then Tikla(T.Label15)
-                          End Sub
-        Tikla(S.SimpleButton2)
-        Tahsilat_Betigi = Nothing
+        ' From the screen's message queue, so that the dialogs its steps open are answered.
+        Using New FormYanit(Of Tahsilat)(Sub(T) T.BeginInvoke(Sub()
+                                                                  Try
+                                                                      betik(T)
+                                                                  Catch ex As Exception
+                                                                      hata = ExceptionDispatchInfo.Capture(ex)
+                                                                  End Try
+                                                                  If T.Visible Then Tikla(T.Label15)
+                                                              End Sub))
+            Tikla(S.SimpleButton2)
+        End Using
         If hata IsNot Nothing Then hata.Throw()
     End Sub
 
@@ -187,135 +149,138 @@ Public Class TahsilatTests
     <Fact>
     Public Sub Nakit_TL_yazilan_tutar_banknot_kalani_ode_ve_satir_silme()
         ' Bread 10 and cheese 180: 190.00.
-        Tahsilatta(Satis_Hazirla(1, "STK001", "STK002"),
-            Sub(T)
-                Assert.Equal(190, Tutar(T.L_Kalan.Text))
-                T.Tsayi1.TextBox1.Text = "50"
-                Tikla(T.Label4)
-                Assert.Equal(" TL Tahsilat" & "     50.00" & "         1" & "    50.00" & Space(19) & "0", T.ListBox1.Items(0))
-                Assert.Equal(0, T.Tsayi1.D_Deger)
-                ' The banknote panel adds a note's value.
-                Tikla(T.Label6)
-                Assert.True(T.FlyoutPanel1.Visible)
-                Tikla(T.pcbLira20)
-                Tikla(T.btnPcbVazgec)
-                Assert.False(T.FlyoutPanel1.Visible)
-                Assert.Equal(70, Tutar(T.L_Odenen.Text))
-                Assert.Equal(120, Tutar(T.L_Kalan.Text))
+        Using S As Satis = Satis_Hazirla(1, "STK001", "STK002"), y As New MkutuYanit(XL_Hayir, XL_Evet)
+            Tahsilatta(S,
+                Sub(T)
+                    Assert.Equal(190, Tutar(T.L_Kalan.Text))
+                    T.Tsayi1.TextBox1.Text = "50"
+                    Tikla(T.Label4)
+                    Assert.Equal(" TL Tahsilat" & "     50.00" & "         1" & "    50.00" & Space(19) & "0", T.ListBox1.Items(0))
+                    Assert.Equal(0, T.Tsayi1.D_Deger)
+                    ' The banknote panel adds a note's value.
+                    Tikla(T.Label6)
+                    Assert.True(T.FlyoutPanel1.Visible)
+                    Tikla(T.pcbLira20)
+                    Tikla(T.btnPcbVazgec)
+                    Assert.False(T.FlyoutPanel1.Visible)
+                    Assert.Equal(70, Tutar(T.L_Odenen.Text))
+                    Assert.Equal(120, Tutar(T.L_Kalan.Text))
 
-                ' Pay the rest: the remaining amount becomes a third line.
-                Tikla(T.Label8)
-                Assert.Equal(3, T.ListBox1.Items.Count)
-                Assert.Equal(120, Val(T.ListBox1.Items(2).ToString.Substring(12, 10)))
-                Assert.Equal(0, Tutar(T.L_Kalan.Text))
+                    ' Pay the rest: the remaining amount becomes a third line.
+                    Tikla(T.Label8)
+                    Assert.Equal(3, T.ListBox1.Items.Count)
+                    Assert.Equal(120, Val(T.ListBox1.Items(2).ToString.Substring(12, 10)))
+                    Assert.Equal(0, Tutar(T.L_Kalan.Text))
 
-                ' A line is removed only when the question is answered yes.
-                Cevap = XL_Hayir
-                T.ListBox1.SelectedIndex = 1
-                Tikla(T.ListBox1)
-                Assert.Equal(3, T.ListBox1.Items.Count)
-                Cevap = XL_Evet
-                Tikla(T.ListBox1)
-                Assert.Equal(2, T.ListBox1.Items.Count)
-                Assert.Equal(20, Tutar(T.L_Kalan.Text))
-                Assert.StartsWith("20.00 TL Tahsilat", Mesajlar.Last)
-            End Sub)
+                    ' A line is removed only when the question is answered yes.
+                    T.ListBox1.SelectedIndex = 1
+                    Tikla(T.ListBox1)
+                    Assert.Equal(3, T.ListBox1.Items.Count)
+                    Tikla(T.ListBox1)
+                    Assert.Equal(2, T.ListBox1.Items.Count)
+                    Assert.Equal(20, Tutar(T.L_Kalan.Text))
+                    Assert.StartsWith("20.00 TL Tahsilat", y.Mesajlar.Last)
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
     Public Sub Doviz_secilen_paranin_gunun_kuruyla_kalani_oder()
-        Tahsilatta(Satis_Hazirla(1, "STK001", "STK002"),
-            Sub(T)
-                Secimler.Enqueue(2)
-                Tikla(T.Label16)
-                Assert.Equal(2L, T.Label16.Tag)
-                Assert.Equal("EUR Tahsilatı [F9]", T.Label16.Text)
+        Using S As Satis = Satis_Hazirla(1, "STK001", "STK002")
+            Tahsilatta(S,
+                Sub(T)
+                    Sec(T.Label16, 2)
+                    Assert.Equal(2L, T.Label16.Tag)
+                    Assert.Equal("EUR Tahsilatı [F9]", T.Label16.Text)
 
-                ' 190 TL at 35.30 is 5.38 EUR, which is 189.91 TL: 0.09 is still to pay.
-                Tikla(T.Label8)
-                Dim satir As String = T.ListBox1.Items(0)
-                Assert.Equal("EUR Tahsilat", satir.Substring(0, 12))
-                Assert.Equal(5.38, Val(satir.Substring(12, 10)))
-                Assert.Equal(35.3, Val(satir.Substring(22, 10)))
-                Assert.Equal(189.91, Val(satir.Substring(32, 9)))
-                Assert.Equal(2, Val(satir.Substring(41, 20)))
-                Assert.Equal(0.09, Tutar(T.L_Kalan.Text))
+                    ' 190 TL at 35.30 is 5.38 EUR, which is 189.91 TL: 0.09 is still to pay.
+                    Tikla(T.Label8)
+                    Dim satir As String = T.ListBox1.Items(0)
+                    Assert.Equal("EUR Tahsilat", satir.Substring(0, 12))
+                    Assert.Equal(5.38, Val(satir.Substring(12, 10)))
+                    Assert.Equal(35.3, Val(satir.Substring(22, 10)))
+                    Assert.Equal(189.91, Val(satir.Substring(32, 9)))
+                    Assert.Equal(2, Val(satir.Substring(41, 20)))
+                    Assert.Equal(0.09, Tutar(T.L_Kalan.Text))
 
-                ' Closing the picker without a choice keeps the currency.
-                Secimler.Enqueue(99)
-                Tikla(T.Label16)
-                Assert.Equal(2L, T.Label16.Tag)
-            End Sub)
+                    ' Closing the picker without a choice keeps the currency.
+                    Sec(T.Label16, 99)
+                    Assert.Equal(2L, T.Label16.Tag)
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
     Public Sub Kredi_karti_banka_taksit_kalani_ode_ve_sinir()
         ' The coffee machine's 90 EUR is 3,177.00 TL, with bread 3,187.00.
-        Tahsilatta(Satis_Hazirla(1, "STK004", "STK001"),
-            Sub(T)
-                Assert.Equal(1, T.Label27.Tag)
-                Assert.Equal("Ziraat Bankası POS", T.Label27.Text)
-                Secimler.Enqueue(2)
-                Tikla(T.Label27)
-                Assert.Equal(2L, T.Label27.Tag)
-                Secimler.Enqueue(6)
-                Tikla(T.Label59)
-                Assert.Equal(6L, T.Label59.Tag)
-                Assert.Equal("6 TK", T.Label59.Text)
+        Using S As Satis = Satis_Hazirla(1, "STK004", "STK001"), y As New MkutuYanit("Tamam", "Tamam")
+            Tahsilatta(S,
+                Sub(T)
+                    Assert.Equal(1, T.Label27.Tag)
+                    Assert.Equal("Ziraat Bankası POS", T.Label27.Text)
+                    Sec(T.Label27, 2)
+                    Assert.Equal(2L, T.Label27.Tag)
+                    Sec(T.Label59, 6)
+                    Assert.Equal(6L, T.Label59.Tag)
+                    Assert.Equal("6 TK", T.Label59.Text)
 
-                ' More than the invoice is refused and cleared; the whole amount is taken.
-                Gir(T.Tsayi4, "3200")
-                Assert.Equal(0, T.Tsayi4.D_Deger)
-                Assert.Equal("Fatura Tutarından Büyük Kredi Kartı İşlemi Giremezsiniz", Mesajlar.Single)
-                Gir(T.Tsayi4, "3187")
-                Assert.Equal(3187, T.Tsayi4.D_Deger)
-                Assert.Equal(0, Tutar(T.L_Kalan.Text))
+                    ' More than the invoice is refused and cleared; the whole amount is taken.
+                    Gir(T.Tsayi4, "3200")
+                    Assert.Equal(0, T.Tsayi4.D_Deger)
+                    Assert.Equal("Fatura Tutarından Büyük Kredi Kartı İşlemi Giremezsiniz", y.Mesajlar.Single)
+                    Gir(T.Tsayi4, "3187")
+                    Assert.Equal(3187, T.Tsayi4.D_Deger)
+                    Assert.Equal(0, Tutar(T.L_Kalan.Text))
 
-                ' Once something is paid, the second slot may take no more than what remains.
-                Gir(T.Tsayi4, "600")
-                Secimler.Enqueue(1)
-                Tikla(T.Label46)
-                Gir(T.Tsayi9, "3000")
-                Assert.Equal(0, T.Tsayi9.D_Deger)
-                Assert.Equal("Kalan Ödeme Tutarından Büyük Kredi Kartı İşlemi Giremezsiniz", Mesajlar.Last)
-                Tikla(T.Label12)
-                Assert.Equal(2587, T.Tsayi9.D_Deger)
-                Assert.Equal(0, Tutar(T.L_Kalan.Text))
-            End Sub)
+                    ' Once something is paid, the second slot may take no more than what remains.
+                    Gir(T.Tsayi4, "600")
+                    Sec(T.Label46, 1)
+                    Gir(T.Tsayi9, "3000")
+                    Assert.Equal(0, T.Tsayi9.D_Deger)
+                    Assert.Equal("Kalan Ödeme Tutarından Büyük Kredi Kartı İşlemi Giremezsiniz", y.Mesajlar.Last)
+                    Tikla(T.Label12)
+                    Assert.Equal(2587, T.Tsayi9.D_Deger)
+                    Assert.Equal(0, Tutar(T.L_Kalan.Text))
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
     Public Sub Indirim_yuzde_artis_hedef_toplam_ve_musteri_grubu()
-        Tahsilatta(Satis_Hazirla(1, "STK001", "STK002"),
-            Sub(T)
-                ' 10 and 180 less 10 % a line (rounded up to the cent): 171.00, so 19 off.
-                Gir(T.Tsayi11, "10")
-                Assert.Equal(19, T.Tsayi7.D_Deger)
-                Assert.Equal(0, T.Tsayi11.D_Deger)
-                Assert.Equal(171, Tutar(T.L_Tutar.Text))
+        Using S As Satis = Satis_Hazirla(1, "STK001", "STK002")
+            Tahsilatta(S,
+                Sub(T)
+                    ' 10 and 180 less 10 % a line (rounded up to the cent): 171.00, so 19 off.
+                    Gir(T.Tsayi11, "10")
+                    Assert.Equal(19, T.Tsayi7.D_Deger)
+                    Assert.Equal(0, T.Tsayi11.D_Deger)
+                    Assert.Equal(171, Tutar(T.L_Tutar.Text))
 
-                ' "+%" makes it a surcharge.
-                T.Tsayi11.TextBox1.Text = "5"
-                Tikla(T.Label53)
-                Assert.Equal(-5, T.Tsayi11.D_Deger)
-                Olay(T.Tsayi11.TextBox1, "OnLostFocus")
-                Assert.Equal(199.5, Tutar(T.L_Tutar.Text))
+                    ' "+%" makes it a surcharge.
+                    T.Tsayi11.TextBox1.Text = "5"
+                    Tikla(T.Label53)
+                    Assert.Equal(-5, T.Tsayi11.D_Deger)
+                    Olay(T.Tsayi11.TextBox1, "OnLostFocus", EventArgs.Empty)
+                    Assert.Equal(199.5, Tutar(T.L_Tutar.Text))
 
-                ' A target total replaces the discount.
-                Gir(T.Tsayi8, "150")
-                Assert.Equal(40, T.Tsayi7.D_Deger)
-                Assert.Equal(150, Tutar(T.L_Tutar.Text))
-                Assert.Equal(150, Tutar(T.L_Kalan.Text))
-            End Sub)
+                    ' A target total replaces the discount.
+                    Gir(T.Tsayi8, "150")
+                    Assert.Equal(40, T.Tsayi7.D_Deger)
+                    Assert.Equal(150, Tutar(T.L_Tutar.Text))
+                    Assert.Equal(150, Tutar(T.L_Kalan.Text))
+                End Sub)
+        End Using
 
         ' A customer of a discounted group gets the group's rate when the screen opens.
         Musteri_Hazirla(9301, "PERSONEL")
-        Tahsilatta(Satis_Hazirla(9301, "STK001", "STK002"),
-            Sub(T)
-                Assert.Equal(19, T.Tsayi7.D_Deger)
-                Assert.Equal(171, Tutar(T.L_Kalan.Text))
-                Assert.Equal("12.50 (B)", T.Lbl_CariBakiye.Text)
-            End Sub)
+        Using S As Satis = Satis_Hazirla(9301, "STK001", "STK002")
+            Tahsilatta(S,
+                Sub(T)
+                    Assert.Equal(19, T.Tsayi7.D_Deger)
+                    Assert.Equal(171, Tutar(T.L_Kalan.Text))
+                    Assert.Equal("12.50 (B)", T.Lbl_CariBakiye.Text)
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
@@ -323,51 +288,53 @@ Public Class TahsilatTests
         Yaz("DELETE FROM jet_yetki_user WHERE a_userid IN (9302, 9303)")
         Yaz("INSERT INTO jet_yetki_user (a_userid, a_indir, a_topdeg, a_bankasec) VALUES (9302, 0, 0, 0), (9303, 0, 1, 1)")
         KUL.KOD = 9302
-        Tahsilatta(Satis_Hazirla(1, "STK001"),
-            Sub(T)
-                Assert.False(T.Tsayi7.Enabled Or T.Tsayi8.Enabled Or T.Tsayi11.Enabled Or T.Label53.Enabled)
-                Assert.False(T.Label27.Enabled Or T.Label46.Enabled)
-            End Sub)
+        Using S As Satis = Satis_Hazirla(1, "STK001")
+            Tahsilatta(S,
+                Sub(T)
+                    Assert.False(T.Tsayi7.Enabled Or T.Tsayi8.Enabled Or T.Tsayi11.Enabled Or T.Label53.Enabled)
+                    Assert.False(T.Label27.Enabled Or T.Label46.Enabled)
+                End Sub)
+        End Using
         KUL.KOD = 9303
-        Tahsilatta(Satis_Hazirla(1, "STK001"),
-            Sub(T)
-                Assert.True(T.Tsayi7.Enabled And T.Tsayi8.Enabled And T.Tsayi11.Enabled And T.Label53.Enabled)
-                Assert.True(T.Label27.Enabled And T.Label46.Enabled)
-            End Sub)
+        Using S As Satis = Satis_Hazirla(1, "STK001")
+            Tahsilatta(S,
+                Sub(T)
+                    Assert.True(T.Tsayi7.Enabled And T.Tsayi8.Enabled And T.Tsayi11.Enabled And T.Label53.Enabled)
+                    Assert.True(T.Label27.Enabled And T.Label46.Enabled)
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
     Public Sub Onayla_eksik_odemeyi_reddeder_sonra_faturayi_dekontlari_ve_baglari_kaydeder()
         Musteri_Hazirla(9310)
         ' 3,187.00 brought down to 3,100.00; 600 by card in 3 instalments, the rest in cash; the sales person chosen.
-        Dim S As Satis = Satis_Hazirla(9310, "STK004", "STK001")
-        Tahsilatta(S,
-            Sub(T)
-                Secimler.Enqueue(1)
-                Tikla(T.Label50)
-                Gir(T.Tsayi8, "3100")
-                Secimler.Enqueue(2)
-                Tikla(T.Label27)
-                Secimler.Enqueue(3)
-                Tikla(T.Label59)
-                Gir(T.Tsayi4, "600")
+        Using S As Satis = Satis_Hazirla(9310, "STK004", "STK001"), y As New MkutuYanit("Tamam", XL_Evet),
+              g As New FormYanit(Of EFaturaGoster)(Sub(f) f.Close())
+            Tahsilatta(S,
+                Sub(T)
+                    Sec(T.Label50, 1)
+                    Gir(T.Tsayi8, "3100")
+                    Sec(T.Label27, 2)
+                    Sec(T.Label59, 3)
+                    Gir(T.Tsayi4, "600")
 
-                Tikla(T.Label14)
-                Assert.Equal("2500 TL Daha Tahsilat Yapılmalı.", Mesajlar.Single)
-                Assert.True(T.Visible)
-                Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "stkcmas WHERE a_cari_id = 9310"))
+                    Tikla(T.Label14)
+                    Assert.Equal("2500 TL Daha Tahsilat Yapılmalı.", y.Mesajlar.Single)
+                    Assert.True(T.Visible)
+                    Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "stkcmas WHERE a_cari_id = 9310"))
 
-                ' 4,000.00 in cash: 1,500.00 change, confirmed.
-                T.Tsayi1.TextBox1.Text = "4000"
-                Tikla(T.Label4)
-                Cevap = XL_Evet
-                Tikla(T.Label14)
-                Assert.Equal("1500 TL Para Üstü Verilmeli.", Mesajlar(1))
-                Assert.Equal("1", T.Tag)
-            End Sub)
-        ' The sale is done: the sales screen is empty for the next customer.
-        Assert.Equal(0, S.XGrid1.RowCount)
-        Assert.Equal("0", S.Label6.Tag)
+                    ' 4,000.00 in cash: 1,500.00 change, confirmed.
+                    T.Tsayi1.TextBox1.Text = "4000"
+                    Tikla(T.Label4)
+                    Tikla(T.Label14)
+                    Assert.Equal("1500 TL Para Üstü Verilmeli.", y.Mesajlar(1))
+                    Assert.Equal("1", T.Tag)
+                End Sub)
+            ' The sale is done: the sales screen is empty for the next customer.
+            Assert.Equal(0, S.XGrid1.RowCount)
+            Assert.Equal("0", S.Label6.Tag)
+        End Using
 
         Dim fid As Long = Sayi("SELECT a_id FROM " & KUL.tper & "stkhmas WHERE a_tur = 10 AND a_cari_id = 9310")
         Assert.Equal(3100, Math.Round(Sayi("SELECT a_tuttop FROM " & KUL.tper & "stkcmas WHERE a_tur = 10 AND a_id = @p0", fid)))
@@ -387,17 +354,18 @@ Public Class TahsilatTests
     Public Sub Onayla_e_belge_gitmezse_fatura_dekont_ve_baglari_geri_alir()
         Musteri_Hazirla(9311)
         EntegreFirma = 0
-        Dim S As Satis = Satis_Hazirla(9311, "STK002", "STK001")
-        Tahsilatta(S,
-            Sub(T)
-                Gir(T.Tsayi4, "150")
-                ' F9 pays the rest in cash and confirms.
-                Olay(T, "OnKeyDown", New KeyEventArgs(Keys.F9))
-                Assert.Equal("0", T.Tag)
-                Assert.False(T.Visible)
-            End Sub)
-        ' The sale stays on the sales screen; nothing of it is left in the database.
-        Assert.Equal(2, S.XGrid1.RowCount)
+        Using S As Satis = Satis_Hazirla(9311, "STK002", "STK001")
+            Tahsilatta(S,
+                Sub(T)
+                    Gir(T.Tsayi4, "150")
+                    ' F9 pays the rest in cash and confirms.
+                    Olay(T, "OnKeyDown", New KeyEventArgs(Keys.F9))
+                    Assert.Equal("0", T.Tag)
+                    Assert.False(T.Visible)
+                End Sub)
+            ' The sale stays on the sales screen; nothing of it is left in the database.
+            Assert.Equal(2, S.XGrid1.RowCount)
+        End Using
         Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "stkcmas WHERE a_cari_id = 9311"))
         Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "stkhmas WHERE a_cari_id = 9311"))
         Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "nakitgc WHERE a_ref_id = 9311"))
