@@ -8,6 +8,16 @@ Imports System.Xml.Linq
 ''' <summary>The payment screen's jobs, taken through its own handlers from the sales screen's payment button on
 ''' a sale of scanned lines; its dialogs (MKUTU, Kartlar, the e-document viewer) answered while they are open.</summary>
 Public Class TahsilatTests
+    Implements IDisposable
+    ' Under Mono the first web service client (the e-document step) puts System.Web's configuration in place of this
+    ' assembly's .config for the whole domain; it is put back after each test for the tests that read their .config.
+    Private Shared ReadOnly Yapilandirma As Object = GetType(Configuration.ConfigurationManager).GetProperty("ConfigurationSystem",
+        BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
+    End Sub
+
     Public Sub New()
         ' As the program starts: Turkish dates, "." decimals.
         Dim kultur As New CultureInfo("tr-TR")
