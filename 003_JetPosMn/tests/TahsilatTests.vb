@@ -15,6 +15,9 @@ Public Class TahsilatTests
         BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The user and the integrator as the sample company has them, for the tests after these.
+        KUL.KOD = 1
+        EntegreFirma = Val(VT_BILGI("tbl_efirma", "a_id", "a_entegrefirma", KUL.FIRMA))
         GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
     End Sub
 
