@@ -1,5 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
 Imports System.Xml.Linq
 Imports <xmlns:cac="urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2">
 Imports <xmlns:cbc="urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComponents-2">
@@ -7,38 +5,9 @@ Imports <xmlns:cbc="urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComp
 ''' <summary>e-archive and e-invoice documents: X_EFatura's UBL, sending through IzibizEFatura to the izibiz stand-in
 ''' (started by the test run), the record in efaturalar and the viewer's HTML.</summary>
 Public Class EFaturaTests
-    Implements IDisposable
+    Inherits Baslangic
+
     Private Shared ReadOnly Sira As New Random()
-    ' Under Mono the first web service client puts System.Web's configuration in place of this assembly's .config for
-    ' the whole domain; it is put back after each test so that the tests after these still read their .config.
-    Private Shared ReadOnly Yapilandirma As Object = GetType(Configuration.ConfigurationManager).GetProperty("ConfigurationSystem",
-        Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
-    End Sub
-
-    Public Sub New()
-        Dim kultur As New CultureInfo("tr-TR")
-        kultur.NumberFormat.NumberDecimalSeparator = "."
-        kultur.NumberFormat.NumberGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = kultur
-        Dim ayar = Global.JetPosMn.My.MySettings.Default
-        SQL_SAGLAYICI = Ayar_Oku("SQL_Saglayici")
-        B_SQL = Ayar_Oku("B_SQL")
-        KUL.tfrm = ayar.KUL_tfrm
-        KUL.FIRMA = ayar.KUL_FIRMA
-        ' Under Mono My.Settings reads the runner's .config; the service addresses must be the stand-in's.
-        For Each ad In {"JetPosMn_izibiz_login_AuthenticationWS", "JetPosMn_izibiz_efatura_EFaturaOIB", "JetPosMn_izibiz_earsiv_EFaturaArchive"}
-            ayar(ad) = Ayar_Oku(ad)
-        Next
-    End Sub
-
-    ''' <summary>A program setting as this test assembly's .config gives it.</summary>
-    Private Shared Function Ayar_Oku(ByVal ad As String) As String
-        Dim config = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
-        Return config.Root.<applicationSettings>.<JetPosMn.My.MySettings>.<setting>.Where(Function(a) a.@name = ad).<value>.Value
-    End Function
 
     ''' <summary>A sale filled the way Xml_Hazirla fills it: 10 x 10.00 at 8% VAT and 2 x 65.00 less 10.00 discount
     ''' at 18% VAT (total 249.60, VAT 29.60), for the sample company's customer 1 (T.C. number) or 2 (e-invoice user).</summary>

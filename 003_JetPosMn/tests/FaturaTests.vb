@@ -1,52 +1,17 @@
-Imports System.Data.Common
-Imports System.Globalization
-Imports System.Threading
-
 ''' <summary>The helper library's business classes (invoice, vouchers, customer card) against the database,
 ''' checked through the queries the program's own screens run on what they save.</summary>
 Public Class FaturaTests
+    Inherits Baslangic
+
     Private Const CARI As Integer = 9501, STOK As Integer = 9501, PAKET As Integer = 9502, SUBE As Integer = 9501, KASA As Integer = 9501
 
     Public Sub New()
-        Dim kultur As New CultureInfo("tr-TR")
-        kultur.NumberFormat.NumberDecimalSeparator = "."
-        kultur.NumberFormat.NumberGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = kultur
-        Dim ayar = Global.JetPosMn.My.MySettings.Default
-        SQL_SAGLAYICI = Ayar_Oku("SQL_Saglayici", ayar.SQL_Saglayici)
-        B_SQL = Ayar_Oku("B_SQL", ayar.B_SQL)
-        KUL.tfrm = Ayar_Oku("KUL_tfrm", ayar.KUL_tfrm)
-        KUL.tper = Ayar_Oku("KUL_tper", ayar.KUL_tper)
         Yaz("DELETE FROM " & KUL.tfrm & "cari WHERE a_id = @p0 OR a_kod LIKE 'TST-IS-%'", CARI)
         Yaz("INSERT INTO " & KUL.tfrm & "cari (a_id, a_kod, a_adi, a_efat, a_efatkontrol) VALUES (@p0, 'TST-IS-1', N'Test Müşteri', 0, 2)", CARI)
         Yaz("DELETE FROM " & KUL.tfrm & "stok WHERE a_id IN (@p0, @p1, @p2)", STOK, PAKET, PAKET + 1)
         Yaz("INSERT INTO " & KUL.tfrm & "stok (a_id, a_kod, a_adi, a_birim, a_sakdvor) VALUES (@p0, 'TST-IS-S', N'Test Ürün', 'ADET', 18)", STOK)
         Yaz("INSERT INTO " & KUL.tfrm & "stok (a_id, a_kod, a_adi, a_birim, a_sakdvor) VALUES (@p0, 'TST-IS-P', N'Test Paket', 'ADET', 18)", PAKET)
         Yaz("INSERT INTO " & KUL.tfrm & "stok (a_id, a_kod, a_adi, a_birim, a_sakdvor) VALUES (@p0, 'TST-IS-B', N'Test Bileşen', 'ADET', 8)", PAKET + 1)
-    End Sub
-
-    ''' <summary>A program setting as this test assembly's .config gives it (under Mono, My.Settings reads the runner's own .config).</summary>
-    Private Shared Function Ayar_Oku(ByVal ad As String, ByVal varsayilan As String) As String
-        Dim bolum = TryCast(Configuration.ConfigurationManager.GetSection("applicationSettings/JetPosMn.My.MySettings"), Configuration.ClientSettingsSection)
-        Dim ayar = If(bolum Is Nothing, Nothing, bolum.Settings.Get(ad))
-        Return If(ayar Is Nothing, varsayilan, ayar.Value.ValueXml.InnerText)
-    End Function
-
-    Private Sub Yaz(ByVal sql As String, ByVal ParamArray degerler() As Object)
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            con.ConnectionString = B_SQL
-            con.Open()
-            Using cmd As DbCommand = con.CreateCommand()
-                cmd.CommandText = sql
-                For i As Integer = 0 To degerler.Length - 1
-                    Dim p As DbParameter = cmd.CreateParameter()
-                    p.ParameterName = "@p" & i
-                    p.Value = If(degerler(i), DBNull.Value)
-                    cmd.Parameters.Add(p)
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
     End Sub
 
     ''' <summary>A line as Tahsilat.6 Onayla fills it.</summary>

@@ -1,47 +1,6 @@
-Imports System.Data.Common
-Imports System.Globalization
-Imports System.Threading
-
 ''' <summary>The rules of genel's shared functions, run against the database through the configured provider.</summary>
 Public Class GenelTests
-    Public Sub New()
-        ' As the program starts: Turkish dates, "." decimals for numbers written into SQL.
-        Dim kultur As New CultureInfo("tr-TR")
-        kultur.NumberFormat.NumberDecimalSeparator = "."
-        kultur.NumberFormat.NumberGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = kultur
-        Dim ayar = Global.JetPosMn.My.MySettings.Default
-        SQL_SAGLAYICI = Ayar_Oku("SQL_Saglayici", ayar.SQL_Saglayici)
-        B_SQL = Ayar_Oku("B_SQL", ayar.B_SQL)
-        KUL.tfrm = Ayar_Oku("KUL_tfrm", ayar.KUL_tfrm)
-        KUL.tper = Ayar_Oku("KUL_tper", ayar.KUL_tper)
-        KUL.FIRMA = Val(Ayar_Oku("KUL_FIRMA", ayar.KUL_FIRMA))
-    End Sub
-
-    ''' <summary>A program setting as this test assembly's .config gives it (under Mono, My.Settings reads the runner's own .config).</summary>
-    Private Shared Function Ayar_Oku(ByVal ad As String, ByVal varsayilan As String) As String
-        Dim bolum = TryCast(Configuration.ConfigurationManager.GetSection("applicationSettings/JetPosMn.My.MySettings"), Configuration.ClientSettingsSection)
-        Dim ayar = If(bolum Is Nothing, Nothing, bolum.Settings.Get(ad))
-        Return If(ayar Is Nothing, varsayilan, ayar.Value.ValueXml.InnerText)
-    End Function
-
-    ''' <summary>Runs a statement whose values are parameters @p0, @p1, ...</summary>
-    Private Sub Yaz(ByVal sql As String, ByVal ParamArray degerler() As Object)
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            con.ConnectionString = B_SQL
-            con.Open()
-            Using cmd As DbCommand = con.CreateCommand()
-                cmd.CommandText = sql
-                For i As Integer = 0 To degerler.Length - 1
-                    Dim p As DbParameter = cmd.CreateParameter()
-                    p.ParameterName = "@p" & i
-                    p.Value = If(degerler(i), DBNull.Value)
-                    cmd.Parameters.Add(p)
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
+    Inherits Baslangic
 
     Private Sub Firma_Hazirla(ByVal id As Integer, ByVal fatSeri As Object, ByVal fatNo As Object, ByVal arsivSeri As Object, ByVal arsivNo As Object)
         Yaz("DELETE FROM tbl_efirma WHERE a_id = @p0", id)

@@ -1,88 +1,22 @@
-Imports System.Data.Common
-Imports System.Globalization
-Imports System.Threading
-Imports System.Xml.Linq
-
 ''' <summary>The returns screen Iade: the search of issued invoices, a return of a sale paid in cash and by card
 ''' (its e-archive invoice cancelled at the izibiz stand-in, the payments refunded) and a return refused when the
 ''' cancel fails. The invoices are sold earlier on the sales and payment screens.</summary>
 Public Class IadeTests
-    Implements IDisposable
+    Inherits Baslangic
 
     Private Const CARI As Integer = 9601, KOD As String = "87654321972"
 
     Public Sub New()
-        Dim kultur As New CultureInfo("tr-TR")
-        kultur.NumberFormat.NumberDecimalSeparator = "."
-        kultur.NumberFormat.NumberGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = kultur
-        ' Under Mono My.Settings reads the runner's .config: the settings come from this assembly's.
-        Dim ayar = Global.JetPosMn.My.MySettings.Default
-        For Each ad In {"JetPosMn_izibiz_login_AuthenticationWS", "JetPosMn_izibiz_efatura_EFaturaOIB", "JetPosMn_izibiz_earsiv_EFaturaArchive"}
-            ayar(ad) = Ayar_Oku(ad)
-        Next
-        SQL_SAGLAYICI = Ayar_Oku("SQL_Saglayici")
-        B_SQL = Ayar_Oku("B_SQL")
-        KUL.tfrm = "tbl_001_"
-        KUL.tper = "tbl_001_01_"
-        KUL.FIRMA = 1
-        KUL.KOD = 1
-        SUBE_LOCAL = 1
-        DEPO_LOCAL = 1
-        LKASA1 = 1
-        LBANKA1 = 1
-        EntegreFirma = Val(VT_BILGI("tbl_efirma", "a_id", "a_entegrefirma", KUL.FIRMA))
-        EntegreKul = VT_BILGI("tbl_efirma", "a_id", "a_entegrekul", KUL.FIRMA)
-        EntegreSifre = VT_BILGI("tbl_efirma", "a_id", "a_entegresifre", KUL.FIRMA)
         SQL_KOS("DELETE FROM " & KUL.tfrm & "cari WHERE a_id = " & CARI)
         Yaz("INSERT INTO " & KUL.tfrm & "cari (a_id, a_kod, a_adi, a_fgsm, a_tckimlik, a_vn, a_efat, a_efatkontrol, a_eemail, a_eadres, a_esehir)" &
             " VALUES (@p0, @p1, N'Veli Kaya', '05321112233', @p1, '', 0, 2, 'veli@ornek.test', N'Atatürk Cad.', N'ANKARA')", CARI, KOD)
-    End Sub
-
-    Private Shared Function Ayar_Oku(ByVal ad As String) As String
-        Dim config = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
-        Return config.Root.<applicationSettings>.<JetPosMn.My.MySettings>.<setting>.Where(Function(a) a.@name = ad).<value>.Value
-    End Function
-
-    ' Under Mono the first web service client puts System.Web's configuration in place of this assembly's .config for
-    ' the whole domain; it is put back after each test so that the tests after these still read their .config.
-    Private Shared ReadOnly Yapilandirma As Object = GetType(Configuration.ConfigurationManager).GetProperty("ConfigurationSystem",
-        Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
-        GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
-    End Sub
-
-    Private Shared Sub Yaz(ByVal sql As String, ByVal ParamArray degerler() As Object)
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            con.ConnectionString = B_SQL
-            con.Open()
-            Using cmd As DbCommand = con.CreateCommand()
-                cmd.CommandText = sql
-                For i As Integer = 0 To degerler.Length - 1
-                    Dim p As DbParameter = cmd.CreateParameter()
-                    p.ParameterName = "@p" & i
-                    p.Value = degerler(i)
-                    cmd.Parameters.Add(p)
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
     End Sub
 
     ''' <summary>Sells one Bulaşık Deterjanı (65.00) to the customer on the sales screen, paid 15.00 in cash and 50.00 by
     ''' card (bank 1) on the payment screen, whose Onayla saves the invoice and the payments and sends the e-document to
     ''' the izibiz stand-in (the printout is closed unread). Returns the invoice id and, in bno, the document number.</summary>
     Private Shared Function Satis_Yap(ByVal cari As Long, ByRef bno As String) As Long
-        Dim S As New Satis
-        S.Show()
-        S.TextBox1.Text = "STK003"
-        Bas(S.TextBox1, Keys.Enter)
-        S.Label6.Text = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_adi", cari)
-        S.Label6.Tag = cari
+        Dim S As Satis = Satis_Hazirla(cari, "STK003")
         Using y As New FormYanit(Of Tahsilat)(Sub(t)
                                                    t.Tsayi1.TextBox1.Text = "15"
                                                    Tikla(t.Label4)

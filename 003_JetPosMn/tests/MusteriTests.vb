@@ -1,54 +1,14 @@
-Imports System.Globalization
-Imports System.Threading
-Imports System.Xml.Linq
-
 ''' <summary>The customer screen Musteri: search and pick (from the sales screen), a new card with its T.C. number
 ''' check, an edit, the look-up by ID number and the e-invoice registration check at izibiz or EFYS (stand-ins).</summary>
 Public Class MusteriTests
-    Implements IDisposable
+    Inherits Baslangic
 
     ' Codes of the cards these tests make; gone again before each test.
     Private Shared ReadOnly Kodlar() As String = {"12345678950", "12345678951", "1234567890", "1111111111", "5555555555"}
 
     Public Sub New()
-        Dim kultur As New CultureInfo("tr-TR")
-        kultur.NumberFormat.NumberDecimalSeparator = "."
-        kultur.NumberFormat.NumberGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = kultur
-        ' Under Mono My.Settings reads the runner's .config: the settings come from this assembly's.
-        Dim ayar = Global.JetPosMn.My.MySettings.Default
-        For Each ad In {"JetPosMn_izibiz_login_AuthenticationWS", "JetPosMn_izibiz_efatura_EFaturaOIB", "JetPosMn_izibiz_earsiv_EFaturaArchive"}
-            ayar(ad) = Ayar_Oku(ad)
-        Next
-        SQL_SAGLAYICI = Ayar_Oku("SQL_Saglayici")
-        B_SQL = Ayar_Oku("B_SQL")
-        KUL.tfrm = "tbl_001_"
-        KUL.tper = "tbl_001_01_"
-        KUL.FIRMA = 1
         LSEHIR = "ANKARA"
-        ' The company's e-invoice settings as the start reads them.
-        EntegreFirma = Val(VT_BILGI("tbl_efirma", "a_id", "a_entegrefirma", KUL.FIRMA))
-        EntegreKul = VT_BILGI("tbl_efirma", "a_id", "a_entegrekul", KUL.FIRMA)
-        EntegreSifre = VT_BILGI("tbl_efirma", "a_id", "a_entegresifre", KUL.FIRMA)
-        EFYSKontrol = False
         SQL_KOS("DELETE FROM " & KUL.tfrm & "cari WHERE a_kod IN ('" & String.Join("','", Kodlar) & "')")
-    End Sub
-
-    Private Shared Function Ayar_Oku(ByVal ad As String) As String
-        Dim config = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
-        Return config.Root.<applicationSettings>.<JetPosMn.My.MySettings>.<setting>.Where(Function(a) a.@name = ad).<value>.Value
-    End Function
-
-    ' Under Mono the first web service client puts System.Web's configuration in place of this assembly's .config for
-    ' the whole domain; it is put back after each test so that the tests after these still read their .config.
-    Private Shared ReadOnly Yapilandirma As Object = GetType(Configuration.ConfigurationManager).GetProperty("ConfigurationSystem",
-        Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
-        GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
     End Sub
 
     Private Shared Function Kart(ByVal kod As String) As DataTable

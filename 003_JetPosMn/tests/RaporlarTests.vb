@@ -1,57 +1,12 @@
-Imports System.Data.Common
 Imports System.Globalization
-Imports System.Reflection
-Imports System.Threading
 
 ''' <summary>The report screen for a day made through the program's own invoice and voucher classes: its
 ''' grids and totals, a range with nothing in it, the printed report and the receipt list.</summary>
 Public Class RaporlarTests
-    Implements IDisposable
+    Inherits Baslangic
 
     ' A day of its own, so the rows of other tests and runs stay out of the range.
     Private ReadOnly Gun As New Date(2031, 1, 15)
-
-    Public Sub New()
-        Dim kultur As New CultureInfo("tr-TR")
-        kultur.NumberFormat.NumberDecimalSeparator = "."
-        kultur.NumberFormat.NumberGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = kultur
-        ' Under Mono My.Settings reads the runner's .config, so the settings come from this assembly's.
-        Dim bolum = CType(Configuration.ConfigurationManager.GetSection("applicationSettings/JetPosMn.My.MySettings"), Configuration.ClientSettingsSection)
-        Dim ayar = Function(ad As String) bolum.Settings.Get(ad).Value.ValueXml.InnerText
-        SQL_SAGLAYICI = ayar("SQL_Saglayici")
-        B_SQL = ayar("B_SQL")
-        L_SQL = ayar("L_SQL")
-        KUL.tfrm = "tbl_001_"
-        KUL.tper = "tbl_001_01_"
-        KUL.KOD = 1
-        SUBE_LOCAL = 1
-        LKASA1 = 1
-        LBANKA1 = 1
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
-    End Sub
-
-    Private Sub Yaz(ByVal sql As String, ByVal ParamArray degerler() As Object)
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            con.ConnectionString = B_SQL
-            con.Open()
-            Using cmd As DbCommand = con.CreateCommand()
-                cmd.CommandText = sql
-                For i As Integer = 0 To degerler.Length - 1
-                    Dim p As DbParameter = cmd.CreateParameter()
-                    p.ParameterName = "@p" & i
-                    p.Value = degerler(i)
-                    cmd.Parameters.Add(p)
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     Private Function Fatura(ByVal tur As Integer, ByVal cari As Long, ByVal ParamArray satirlar()() As Double) As Long
         Dim F As New X_Fatura
@@ -124,11 +79,6 @@ Public Class RaporlarTests
         ' One bread back, paid out of the cash desk.
         Dim iade As Long = Fatura(12, 1, {1, 1, 10.8, 8})
         Kasa(12, iade, 30, 10.8, 0, 10.8)
-    End Sub
-
-    ''' <summary>Clicks a control as the user does.</summary>
-    Private Shared Sub Tikla(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Opens the report screen and picks the whole of the given day with its date and time pickers.</summary>

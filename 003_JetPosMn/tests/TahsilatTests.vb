@@ -1,54 +1,10 @@
-Imports System.Data.Common
-Imports System.Globalization
 Imports System.Reflection
 Imports System.Runtime.ExceptionServices
-Imports System.Threading
-Imports System.Xml.Linq
 
 ''' <summary>The payment screen's jobs, taken through its own handlers from the sales screen's payment button on
 ''' a sale of scanned lines; its dialogs (MKUTU, Kartlar, the e-document viewer) answered while they are open.</summary>
 Public Class TahsilatTests
-    Implements IDisposable
-    ' Under Mono the first web service client (the e-document step) puts System.Web's configuration in place of this
-    ' assembly's .config for the whole domain; it is put back after each test for the tests that read their .config.
-    Private Shared ReadOnly Yapilandirma As Object = GetType(Configuration.ConfigurationManager).GetProperty("ConfigurationSystem",
-        BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ' The user and the integrator as the sample company has them, for the tests after these.
-        KUL.KOD = 1
-        EntegreFirma = Val(VT_BILGI("tbl_efirma", "a_id", "a_entegrefirma", KUL.FIRMA))
-        GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
-    End Sub
-
-    Public Sub New()
-        ' As the program starts: Turkish dates, "." decimals.
-        Dim kultur As New CultureInfo("tr-TR")
-        kultur.NumberFormat.NumberDecimalSeparator = "."
-        kultur.NumberFormat.NumberGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = kultur
-        Dim ayar = Global.JetPosMn.My.MySettings.Default
-        SQL_SAGLAYICI = Ayar_Oku("SQL_Saglayici")
-        B_SQL = Ayar_Oku("B_SQL")
-        KUL.tfrm = ayar.KUL_tfrm
-        KUL.tper = ayar.KUL_tper
-        KUL.FIRMA = ayar.KUL_FIRMA
-        ' Under Mono My.Settings reads the runner's .config; the service addresses must be the stand-in's.
-        For Each ad In {"JetPosMn_izibiz_login_AuthenticationWS", "JetPosMn_izibiz_efatura_EFaturaOIB", "JetPosMn_izibiz_earsiv_EFaturaArchive"}
-            ayar(ad) = Ayar_Oku(ad)
-        Next
-        KUL.KOD = 1
-        DEPO_LOCAL = ayar.DEPO_LOCAL : SUBE_LOCAL = ayar.SUBE_LOCAL : LKASA1 = ayar.LKASA1
-        LBANKA1 = ayar.LBANKA1 : LBANKA2 = ayar.LBANKA2 : KUR_EURO_ID = ayar.KUR_EURO_ID : KUR_DOLAR_ID = ayar.KUR_DOLAR_ID
-        ' A licensed terminal: the demo limit on sales is the sales screen's, not these tests'.
-        demo_mod = False
-    End Sub
-
-    ''' <summary>A program setting as this test assembly's .config gives it.</summary>
-    Private Shared Function Ayar_Oku(ByVal ad As String) As String
-        Dim config = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
-        Return config.Root.<applicationSettings>.<JetPosMn.My.MySettings>.<setting>.Where(Function(a) a.@name = ad).<value>.Value
-    End Function
+    Inherits Baslangic
 
     ''' <summary>Raises a control's event the way a key or focus change does (On&lt;Event&gt;).</summary>
     Private Shared Sub Olay(ByVal c As Control, ByVal ad As String, ByVal e As EventArgs)
@@ -81,48 +37,6 @@ Public Class TahsilatTests
         Return Val(V_SIL(metin))
     End Function
 
-    Private Function Komut(ByVal con As DbConnection, ByVal sql As String, ByVal degerler() As Object) As DbCommand
-        Dim cmd As DbCommand = con.CreateCommand()
-        cmd.CommandText = sql
-        For i As Integer = 0 To degerler.Length - 1
-            Dim p As DbParameter = cmd.CreateParameter()
-            p.ParameterName = "@p" & i
-            p.Value = degerler(i)
-            cmd.Parameters.Add(p)
-        Next
-        Return cmd
-    End Function
-
-    Private Sub Yaz(ByVal sql As String, ByVal ParamArray degerler() As Object)
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            con.ConnectionString = B_SQL
-            con.Open()
-            Komut(con, sql, degerler).ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function Sayi(ByVal sql As String, ByVal ParamArray degerler() As Object) As Double
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            con.ConnectionString = B_SQL
-            con.Open()
-            Dim d As Object = Komut(con, sql, degerler).ExecuteScalar()
-            Return If(d Is Nothing OrElse IsDBNull(d), 0, CDbl(d))
-        End Using
-    End Function
-
-    ''' <summary>The sales screen with a line for each stock code scanned, for customer cari.</summary>
-    Private Function Satis_Hazirla(ByVal cari As Long, ByVal ParamArray kodlar() As String) As Satis
-        Dim S As New Satis
-        S.Show()
-        For Each kod As String In kodlar
-            S.TextBox1.Text = kod
-            Olay(S.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-        Next
-        S.Label6.Tag = cari
-        S.Label6.Text = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_adi", cari)
-        Return S
-    End Function
-
     ''' <summary>Takes the payment of S through its payment button: betik works the payment screen once it is open;
     ''' if it leaves the screen open, the screen is left through its exit.</summary>
     Private Shared Sub Tahsilatta(ByVal S As Satis, ByVal betik As Action(Of Tahsilat))
@@ -141,8 +55,7 @@ Public Class TahsilatTests
         If hata IsNot Nothing Then hata.Throw()
     End Sub
 
-    ''' <summary>A customer of the test's own with no sales yet (a person, not an e-invoice user), and the
-    ''' company's e-document settings.</summary>
+    ''' <summary>A customer of the test's own with no sales yet (a person, not an e-invoice user).</summary>
     Private Sub Musteri_Hazirla(ByVal cari As Long, Optional ByVal grup As String = "GENEL")
         Yaz("DELETE FROM " & KUL.tfrm & "efaturalar WHERE a_tsettur = 10 AND a_tsetid IN (SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 10 AND a_cari_id = @p0)", cari)
         Yaz("DELETE FROM " & KUL.tper & "faturakapat WHERE a_fid IN (SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 10 AND a_cari_id = @p0)", cari)
@@ -153,10 +66,6 @@ Public Class TahsilatTests
         Yaz("DELETE FROM " & KUL.tfrm & "cari WHERE a_id = @p0", cari)
         Yaz("INSERT INTO " & KUL.tfrm & "cari (a_id, a_kod, a_adi, a_tckimlik, a_vn, a_hgrp, a_fsehir, a_fulke, a_esehir, a_eulke, a_bakiye, a_bakiyetur, a_efat, a_efatkontrol)" &
             " VALUES (@p0, N'10000000078', N'Mehmet Kaya', N'10000000078', N'', @p1, N'ANKARA', 217, N'ANKARA', 217, 12.5, N'B', 0, 2)", cari, grup)
-        EntegreFirma = Val(VT_BILGI("tbl_efirma", "a_id", "a_entegrefirma", KUL.FIRMA))
-        EntegreKul = VT_BILGI("tbl_efirma", "a_id", "a_entegrekul", KUL.FIRMA)
-        EntegreSifre = VT_BILGI("tbl_efirma", "a_id", "a_entegresifre", KUL.FIRMA)
-        EFYSKontrol = False
     End Sub
 
     <Fact>
