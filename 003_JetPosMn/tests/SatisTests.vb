@@ -1,24 +1,14 @@
 ''' <summary>The program's start (Baslat) and the sales screen, against the sample company in the stand-in database.</summary>
 Public Class SatisTests
-    Implements IDisposable
-
-    Public Sub New()
-        ' Under Mono, My.Settings reads the runner's own .config: the program's settings are handed over from this
-        ' assembly's .config, then the program starts as it does on its own.
-        Dim config = Xml.Linq.XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
-        For Each ayar In config.Root.<applicationSettings>.<JetPosMn.My.MySettings>.<setting>
-            Global.JetPosMn.My.MySettings.Default(ayar.@name) = ayar.<value>.Value
-        Next
-        Baslat()
-    End Sub
-
-    ' The SQL error logger would empty the error record other tests read.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        SQL_TH.Abort()
-    End Sub
+    Inherits Baslangic
 
     <Fact>
     Public Sub Baslat_ayarlari_firmayi_kullaniciyi_ve_lisansi_yukler()
+        Baslat()
+        Assert.True(SQL_TH.IsAlive)
+        ' The SQL error logger would empty the error record other tests read.
+        SQL_TH.Abort()
+
         Assert.Equal("JetPos.SqlStandIn", SQL_SAGLAYICI)
         Assert.Equal(B_SQL, Module1.L_SQL)
         Assert.Equal("tbl_001_", KUL.tfrm)
@@ -36,37 +26,51 @@ Public Class SatisTests
         Assert.Equal("0,1", KUL.YETSUBE)
         ' No licence here: the program runs in demo mode.
         Assert.True(demo_mod)
-        Assert.True(SQL_TH.IsAlive)
         ' Dates as dd.MM.yyyy, numbers with "." for the SQL text.
         Assert.Equal(Date.Today.ToString("dd.MM.yyyy"), TTAR.TARIH())
         Assert.Equal("1.5", CStr(1.5))
     End Sub
 
     <Fact>
-    Public Sub Satis_koddan_ve_barkoddan_satir_ekler_ve_toplami_tutar()
-        Dim F As New Satis
-        F.Show()
-        For Each Kod As String In {"STK001", "8690000000042"}
-            F.TextBox1.Text = Kod
-            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox1, {New KeyEventArgs(Keys.Enter)})
+    Public Sub Satis_koddan_ve_barkoddan_satir_ekler_yanlis_kodu_reddeder_ve_toplami_tutar()
+        Using S As Satis = Satis_Hazirla(1, "STK001", "8690000000042"), y As New MkutuYanit("Tamam")
+            Assert.Equal(2, S.XGrid1.RowCount)
+            Assert.Equal("Kahve Makinesi", NULA(S.XGrid1, 1, "a_adi"))
+            Assert.Equal("ADET", NULA(S.XGrid1, 1, "a_birim"))
+            Assert.Equal(18.0, NULD(S.XGrid1, 1, "a_kdvoran"))
+            ' The card's sale price is 90 EUR, taken in TL at the sample rate of 35.30.
+            Assert.Equal(3177.0, NULD(S.XGrid1, 1, "a_fiyat"))
+            Assert.Equal("3,187.00", S.L_Toplam.Text)
+
+            S.TextBox1.Text = "YOK-1"
+            Bas(S.TextBox1, Keys.Enter)
+            Assert.Equal({"YOK-1 Kodlu veya Barkodlu Stok Bulunamadı"}, y.Mesajlar)
+            Assert.Equal(2, S.XGrid1.RowCount)
+
+            ' While SW is up (Tahsilat writing its cells) a change leaves the amounts alone; after it, the quantity counts.
+            S.SW = True
+            S.XGrid1.GridView1.SetRowCellValue(0, "a_mik", 3)
+            Assert.Equal("3,187.00", S.L_Toplam.Text)
+            S.SW = False
+            S.XGrid1.GridView1.SetRowCellValue(0, "a_mik", 3)
+            Assert.Equal(30.0, NULD(S.XGrid1, 0, "a_tutar"))
+            Assert.Equal("3,207.00", S.L_Toplam.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Demo_kullanimda_satis_yirmi_faturaya_kadar_acik_sonra_kapali()
+        Yaz("DELETE FROM " & KUL.tper & "stkcmas WHERE a_tur = 99")
+        demo_mod = True
+        Dim n As Integer = Sayi("SELECT COUNT(a_id) FROM " & KUL.tper & "stkcmas")
+        Assert.Equal(n > 20, demo("SATIS"))
+        For i As Integer = n To 20
+            Yaz("INSERT INTO " & KUL.tper & "stkcmas (a_tur, a_id) VALUES (99, @p0)", i)
         Next
-
-        Assert.Equal(2, F.XGrid1.RowCount)
-        Assert.Equal("Kahve Makinesi", NULA(F.XGrid1, 1, "a_adi"))
-        Assert.Equal("ADET", NULA(F.XGrid1, 1, "a_birim"))
-        Assert.Equal(18.0, NULD(F.XGrid1, 1, "a_kdvoran"))
-        ' The card's sale price is 90 EUR, taken in TL at the sample rate of 35.30.
-        Assert.Equal(3177.0, NULD(F.XGrid1, 1, "a_fiyat"))
-        Assert.Equal("3,187.00", F.L_Toplam.Text)
-
-        ' While SW is up (Tahsilat writing its cells) a change leaves the amounts alone; after it, the quantity counts.
-        F.SW = True
-        F.XGrid1.GridView1.SetRowCellValue(0, "a_mik", 3)
-        Assert.Equal("3,187.00", F.L_Toplam.Text)
-        F.SW = False
-        F.XGrid1.GridView1.SetRowCellValue(0, "a_mik", 3)
-        Assert.Equal(30.0, NULD(F.XGrid1, 0, "a_tutar"))
-        Assert.Equal("3,207.00", F.L_Toplam.Text)
-        F.Dispose()
+        Assert.True(demo("SATIS"))
+        Yaz("DELETE FROM " & KUL.tper & "stkcmas WHERE a_tur = 99")
+        ' A licensed terminal is never stopped.
+        demo_mod = False
+        Assert.False(demo("SATIS"))
     End Sub
 End Class
