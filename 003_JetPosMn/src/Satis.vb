@@ -67,7 +67,8 @@ Public Class Satis
         R("a_tutar") = R("a_fiyat")
         R("a_iskoran") = 0
         R("perid") = KUL.PERSONEL_ID
-        R("a_paket") = 0
+        ' A package is a stock with a product tree: Tahsilat adds its components to the invoice.
+        R("a_paket") = If(VT_BILGI(KUL.tfrm & "01_uagacmas", "a_cari_id", "a_id", STID) = "", 0, 1)
         Satirlar.Rows.Add(R)
         Toplam_Hesapla()
     End Sub

@@ -33,28 +33,33 @@ Public Class SatisTests
 
     <Fact>
     Public Sub Satis_koddan_ve_barkoddan_satir_ekler_yanlis_kodu_reddeder_ve_toplami_tutar()
-        Using S As Satis = Satis_Hazirla(1, "STK001", "8690000000042"), y As New MkutuYanit("Tamam")
-            Assert.Equal(2, S.XGrid1.RowCount)
+        ' Stock 3 gets a product tree of its own: it is sold as a package.
+        Yaz("DELETE FROM " & KUL.tfrm & "01_uagacmas WHERE a_tur = 99")
+        Yaz("INSERT INTO " & KUL.tfrm & "01_uagacmas (a_tur, a_id, a_cari_id) VALUES (99, 1, 3)")
+        Using S As Satis = Satis_Hazirla(1, "STK001", "8690000000042", "STK003"), y As New MkutuYanit("Tamam")
+            Yaz("DELETE FROM " & KUL.tfrm & "01_uagacmas WHERE a_tur = 99")
+            Assert.Equal(3, S.XGrid1.RowCount)
+            Assert.Equal({0L, 0L, 1L}, {NULN(S.XGrid1, 0, "a_paket"), NULN(S.XGrid1, 1, "a_paket"), NULN(S.XGrid1, 2, "a_paket")})
             Assert.Equal("Kahve Makinesi", NULA(S.XGrid1, 1, "a_adi"))
             Assert.Equal("ADET", NULA(S.XGrid1, 1, "a_birim"))
             Assert.Equal(18.0, NULD(S.XGrid1, 1, "a_kdvoran"))
             ' The card's sale price is 90 EUR, taken in TL at the sample rate of 35.30.
             Assert.Equal(3177.0, NULD(S.XGrid1, 1, "a_fiyat"))
-            Assert.Equal("3,187.00", S.L_Toplam.Text)
+            Assert.Equal("3,252.00", S.L_Toplam.Text)
 
             S.TextBox1.Text = "YOK-1"
             Bas(S.TextBox1, Keys.Enter)
             Assert.Equal({"YOK-1 Kodlu veya Barkodlu Stok Bulunamadı"}, y.Mesajlar)
-            Assert.Equal(2, S.XGrid1.RowCount)
+            Assert.Equal(3, S.XGrid1.RowCount)
 
             ' While SW is up (Tahsilat writing its cells) a change leaves the amounts alone; after it, the quantity counts.
             S.SW = True
             S.XGrid1.GridView1.SetRowCellValue(0, "a_mik", 3)
-            Assert.Equal("3,187.00", S.L_Toplam.Text)
+            Assert.Equal("3,252.00", S.L_Toplam.Text)
             S.SW = False
             S.XGrid1.GridView1.SetRowCellValue(0, "a_mik", 3)
             Assert.Equal(30.0, NULD(S.XGrid1, 0, "a_tutar"))
-            Assert.Equal("3,207.00", S.L_Toplam.Text)
+            Assert.Equal("3,272.00", S.L_Toplam.Text)
         End Using
     End Sub
 
