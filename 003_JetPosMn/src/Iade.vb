@@ -144,6 +144,7 @@ Public Class Iade
 
         FRM.Tur = "ESKI"
         FRM.ShowDialog()
+        Me.Enabled = True ' Mono leaves the caller of a dialog that hides itself disabled.
 
         ' A Tag of 0 means no customer was chosen, so the field keeps its previous value.
         If Val(FRM.Label1.Tag) = 0 Then FRM.Dispose() : Exit Sub

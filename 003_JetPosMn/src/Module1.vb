@@ -25,6 +25,7 @@ Module Module1
         kultur.NumberFormat.NumberGroupSeparator = ","
         kultur.NumberFormat.CurrencyDecimalSeparator = "."
         kultur.NumberFormat.CurrencyGroupSeparator = ","
+        kultur.DateTimeFormat.ShortDatePattern = "dd.MM.yyyy"
         CultureInfo.DefaultThreadCurrentCulture = kultur
         Thread.CurrentThread.CurrentCulture = kultur
 
@@ -54,6 +55,9 @@ Module Module1
         EFYSKontrol = My.Settings.EFYSKontrol
         EFYSMail = My.Settings.EFYSMail
         EFYSSeriNo = My.Settings.EFYSSeriNo
+
+        ' The work folder the e-invoice viewer writes its XSLT, CSS and HTML into.
+        IO.Directory.CreateDirectory(tempPath)
 
         demo_mod = Not Lisan_Aktivasyon()
 

@@ -32,6 +32,7 @@ Partial Class Satis
         Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
         Me.SimpleButton3 = New DevExpress.XtraEditors.SimpleButton()
         Me.SimpleButton4 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton5 = New DevExpress.XtraEditors.SimpleButton()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.L_Toplam = New System.Windows.Forms.Label()
         Me.XGrid1 = New eyaz.XGrid()
@@ -96,6 +97,7 @@ Partial Class Satis
         Me.Panel2.Controls.Add(Me.SimpleButton2)
         Me.Panel2.Controls.Add(Me.SimpleButton3)
         Me.Panel2.Controls.Add(Me.SimpleButton4)
+        Me.Panel2.Controls.Add(Me.SimpleButton5)
         Me.Panel2.Controls.Add(Me.Label2)
         Me.Panel2.Controls.Add(Me.L_Toplam)
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -135,6 +137,14 @@ Partial Class Satis
         Me.SimpleButton4.Size = New System.Drawing.Size(110, 46)
         Me.SimpleButton4.TabIndex = 3
         Me.SimpleButton4.Text = "&Raporlar"
+        '
+        'SimpleButton5
+        '
+        Me.SimpleButton5.Location = New System.Drawing.Point(472, 12)
+        Me.SimpleButton5.Name = "SimpleButton5"
+        Me.SimpleButton5.Size = New System.Drawing.Size(110, 46)
+        Me.SimpleButton5.TabIndex = 4
+        Me.SimpleButton5.Text = "&Yeni Müşteri"
         '
         'Label2
         '
@@ -193,6 +203,7 @@ Partial Class Satis
     Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Label2 As Label
     Friend WithEvents L_Toplam As Label
     Friend WithEvents XGrid1 As eyaz.XGrid

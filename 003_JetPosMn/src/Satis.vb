@@ -149,6 +149,21 @@ Public Class Satis
         T.Dispose()
     End Sub
 
+    ''' <summary>A new customer card, entered in Musteri, becomes the sale's customer.</summary>
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+        Dim FRM As New Musteri
+
+        FRM.Tur = "YENI"
+        FRM.CID = 0
+        FRM.ShowDialog()
+        Me.Enabled = True
+        If Val(FRM.Label1.Tag) <> 0 Then
+            Label6.Text = FRM.Label1.Text
+            Label6.Tag = FRM.Label1.Tag
+        End If
+        FRM.Dispose()
+    End Sub
+
     Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
         Dim F As New Iade
         F.ShowDialog()

@@ -183,6 +183,7 @@ Partial Public Class Tahsilat
         M.CID = Label38.Tag
         M.Tur = "YENI"
         M.ShowDialog()
+        Me.Enabled = True ' Mono leaves the caller of a dialog that hides itself disabled.
 
     End Sub
 
