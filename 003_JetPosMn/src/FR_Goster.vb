@@ -3,8 +3,7 @@ Imports eyaz
 ''' <summary>
 ''' Shows or prints a report file (R_DOSYA, found in the working folder like fis.sql) filled with the tables it is handed.
 ''' R_TUR names how many tables come with R_VERI: "DATA1" hands R_VERI1 too, "DATA5" R_VERI1 to
-''' R_VERI5. The report file reads them as VERI, VERI1 ... VERI5. A non-empty R_SQL fills R_VERI
-''' itself. With R_YAZDIR the report goes to the printer and the form closes.
+''' R_VERI5. The report file reads them as VERI, VERI1 ... VERI5. With R_YAZDIR the report goes to the printer and the form closes.
 ''' </summary>
 Public Class FR_Goster
     Public R_TUR As String = ""
@@ -22,7 +21,6 @@ Public Class FR_Goster
     Private Sub FR_Goster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Veriler() As DataTable = {R_VERI1, R_VERI2, R_VERI3, R_VERI4, R_VERI5}
         Rapor.Load(R_DOSYA)
-        If R_SQL <> "" Then R_VERI = SQL_TABLO(R_SQL, "VERI", True, True, True)
         Rapor.RegisterData(R_VERI, "VERI")
         For i As Integer = 1 To Val(Mid(R_TUR, 5))
             Rapor.RegisterData(Veriler(i - 1), "VERI" & i)

@@ -1,6 +1,5 @@
 Imports eyaz
 Imports eyaz.eyazdll4
-Imports System.Data.Common
 
 ''' <summary>
 ''' The payment screen's picker. KTUR "BANKA" lists the bank accounts, "PERSONEL" the staff, "DOVIZ" the
@@ -40,7 +39,7 @@ Public Class Kartlar
                 Me.Text = "Çekim Türü"
                 Sorgu = "SELECT a_taksit FROM " & KUL.tfrm & "banka_taksit WHERE a_bankaid = @p0 ORDER BY a_taksit"
         End Select
-        Tablo = Tablo_Oku(Sorgu, Banka_ID)
+        Tablo = SQL_Param(B_SQL, Sorgu, Banka_ID)
 
         ' The card ways: a single payment first, the bank's instalment counts, another bank's card last.
         If KTUR = "BANKATAKSIT" Then
@@ -57,24 +56,6 @@ Public Class Kartlar
         End If
         DGV1.DataSource = Tablo
     End Sub
-
-    ''' <summary>The rows of the query, its @p0 taking deger.</summary>
-    Private Function Tablo_Oku(Sorgu As String, deger As Object) As DataTable
-        Dim Tablo As DataTable = New DataTable("T")
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            con.ConnectionString = B_SQL
-            con.Open()
-            Using cmd As DbCommand = con.CreateCommand()
-                cmd.CommandText = Sorgu
-                Dim prm As DbParameter = cmd.CreateParameter()
-                prm.ParameterName = "@p0"
-                prm.Value = deger
-                cmd.Parameters.Add(prm)
-                Tablo.Load(cmd.ExecuteReader())
-            End Using
-        End Using
-        Return Tablo
-    End Function
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If DGV1.CurrentCell Is Nothing Then Exit Sub

@@ -1,4 +1,5 @@
 ' The terminal's own settings (branch, warehouse, cash desk, banks, city, currency ids, the local and central connections), set at start.
+Imports System.Data.Common
 Imports System.Globalization
 Imports System.Threading
 
@@ -67,4 +68,25 @@ Module Module1
         SQL_TH.IsBackground = True
         SQL_TH.Start()
     End Sub
+
+    ''' <summary>Runs sql on the given connection, its values handed as parameters @p0, @p1, ...; the rows it gives come back as table T.</summary>
+    Function SQL_Param(ByVal baglantiStr As String, ByVal sql As String, ByVal ParamArray degerler() As Object) As DataTable
+        Dim Tablo As New DataTable("T")
+        Using con As DbConnection = SQL_Fabrika().CreateConnection()
+            con.ConnectionString = baglantiStr
+            con.Open()
+            Using cmd As DbCommand = con.CreateCommand(), adp As DbDataAdapter = SQL_Fabrika().CreateDataAdapter()
+                cmd.CommandText = sql
+                For Each deger As Object In degerler
+                    Dim prm As DbParameter = cmd.CreateParameter()
+                    prm.ParameterName = "@p" & cmd.Parameters.Count
+                    prm.Value = If(deger, DBNull.Value)
+                    cmd.Parameters.Add(prm)
+                Next
+                adp.SelectCommand = cmd
+                adp.Fill(Tablo)
+            End Using
+        End Using
+        Return Tablo
+    End Function
 End Module

@@ -1,5 +1,4 @@
 Imports eyaz
-Imports System.Data.Common
 
 ''' <summary>
 ''' The slips of one type (FIS_IADE: 10 sales, 12 returns) whose date and time fall in the range
@@ -37,26 +36,9 @@ Public Class Rapor_Liste
         sSQL += " WHERE MAS.a_tur = @p0 AND (MAS.a_tarih + ' ' + MAS.a_ctime BETWEEN @p1 AND @p2)"
         If SUBE_LOCAL <> 0 Then sSQL += " AND MAS.a_sube_id = @p3"
         sSQL += " ORDER BY MAS.a_tarih, MAS.a_ctime, MAS.a_id"
-        Dim sTB As DataTable = New DataTable("T")
         Call FARE(Me, 0)
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            ' Raporlar's queries run on L_SQL, which falls back to the main connection when empty.
-            con.ConnectionString = If(L_SQL = "", B_SQL, L_SQL)
-            con.Open()
-            Using cmd As DbCommand = con.CreateCommand()
-                cmd.CommandText = sSQL
-                For Each deger As Object In New Object() {FIS_IADE, SDATE & " " & STIME, EDATE & " " & ETIME, SUBE_LOCAL}
-                    Dim prm As DbParameter = cmd.CreateParameter()
-                    prm.ParameterName = "@p" & cmd.Parameters.Count
-                    prm.Value = deger
-                    cmd.Parameters.Add(prm)
-                Next
-                Using adp As DbDataAdapter = SQL_Fabrika().CreateDataAdapter()
-                    adp.SelectCommand = cmd
-                    adp.Fill(sTB)
-                End Using
-            End Using
-        End Using
+        ' Raporlar's queries run on L_SQL.
+        Dim sTB As DataTable = SQL_Param(L_SQL, sSQL, FIS_IADE, SDATE & " " & STIME, EDATE & " " & ETIME, SUBE_LOCAL)
         XGrid1.DataSource = sTB
         Call FARE(Me, 0)
     End Sub

@@ -193,24 +193,12 @@ Public Class X_EFatura
     ''' <summary>Records the sent document in efaturalar (outgoing, a_tur 2 e-archive / 1 e-invoice) with its file.</summary>
     Private Sub Belge_Kaydet(ByVal Tur As Integer, ByVal Dosya As Byte())
         Dim B = Fatura_Baslik
-        Using con = SQL_Fabrika().CreateConnection()
-            con.ConnectionString = B_SQL
-            con.Open()
-            Using cmd = con.CreateCommand()
-                cmd.CommandText = "INSERT INTO " & KUL.tfrm & "efaturalar (a_gc, a_tur, a_uid, a_bno, a_unvan, a_tarih, a_ack, a_tuttop," &
-                                  " a_kdvtop, a_isktop, a_durum, a_tsettur, a_tsetid, a_yazdirmasayisi, a_dosya)" &
-                                  " VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14)"
-                For Each Deger As Object In {"C", Tur, B.Fatura_ETTN, B.Fatura_BelgeNo, B.Musteri_Adi, Tarih(B.Fatura_Tarihi), Left(B.Fatura_Notu, 1000),
-                                             B.Fatura_GenelTutar, B.Fatura_KdvToplamTutar, B.Fatura_IskToplamTutar, 0, B.Fatura_TSET_Turu,
-                                             B.Fatura_TSET_ID, B.Fatura_YazdirmaSayisi, Dosya}
-                    Dim p = cmd.CreateParameter()
-                    p.ParameterName = "@p" & cmd.Parameters.Count
-                    p.Value = If(Deger, DBNull.Value)
-                    cmd.Parameters.Add(p)
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        SQL_Param(B_SQL, "INSERT INTO " & KUL.tfrm & "efaturalar (a_gc, a_tur, a_uid, a_bno, a_unvan, a_tarih, a_ack, a_tuttop," &
+                         " a_kdvtop, a_isktop, a_durum, a_tsettur, a_tsetid, a_yazdirmasayisi, a_dosya)" &
+                         " VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14)",
+                  "C", Tur, B.Fatura_ETTN, B.Fatura_BelgeNo, B.Musteri_Adi, Tarih(B.Fatura_Tarihi), Left(B.Fatura_Notu, 1000),
+                  B.Fatura_GenelTutar, B.Fatura_KdvToplamTutar, B.Fatura_IskToplamTutar, 0, B.Fatura_TSET_Turu,
+                  B.Fatura_TSET_ID, B.Fatura_YazdirmaSayisi, Dosya)
     End Sub
 
     Private Shared Function Tarih(ByVal Metin As String) As Date
