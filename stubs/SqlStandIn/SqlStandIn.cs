@@ -45,22 +45,17 @@ namespace SqlStandIn
             foreach (string anahtar in kaynak.Keys)
             {
                 string deger = Convert.ToString(kaynak[anahtar]);
-                switch (anahtar.ToLowerInvariant().Replace(" ", ""))
+                switch (anahtar.ToLowerInvariant())
                 {
-                    case "datasource": case "server": case "address": case "addr": case "networkaddress":
-                        deger = Regex.Replace(deger, @"^tcp:", "", RegexOptions.IgnoreCase);
+                    case "data source":
                         string[] parca = deger.Split(',');
-                        string sunucu = parca[0].Split('\\')[0].Trim();
-                        hedef.Server = sunucu == "." ? "127.0.0.1" : sunucu;
+                        hedef.Server = parca[0].Trim() == "." ? "127.0.0.1" : parca[0].Trim();
                         if (parca.Length > 1) hedef.Port = uint.Parse(parca[1].Trim());
                         break;
-                    case "initialcatalog": case "database": hedef.Database = deger; break;
-                    case "userid": case "uid": case "user": hedef.UserID = deger; break;
-                    case "password": case "pwd": hedef.Password = deger; break;
-                    case "connecttimeout": case "connectiontimeout": case "timeout": hedef.ConnectionTimeout = uint.Parse(deger); break;
-                    case "pooling": hedef.Pooling = bool.Parse(deger); break;
-                    case "applicationname": hedef.ApplicationName = deger; break;
-                    // Integrated Security, MultipleActiveResultSets, Persist Security Info... have no meaning here.
+                    case "initial catalog": hedef.Database = deger; break;
+                    case "user id": hedef.UserID = deger; break;
+                    case "password": hedef.Password = deger; break;
+                    // Integrated Security has no meaning here.
                 }
             }
             string db = Environment.GetEnvironmentVariable("JETPOS_DB");
@@ -136,7 +131,7 @@ namespace SqlStandIn
         private const string Operand = @"(?:\[?\w+\]?\.)?\[?\w+\]?";
         private static readonly Regex Metin = new Regex(@"'(?:[^']|'')*'");
         private static readonly Regex Birlestir = new Regex(@"(" + Operand + @")\s*\+\s*(\u0001\d+\u0002)\s*\+\s*(" + Operand + ")");
-        private static readonly Regex Top = new Regex(@"\bSELECT(\s+DISTINCT)?\s+TOP\s*\(?\s*(\d+)\s*\)?\s", RegexOptions.IgnoreCase);
+        private static readonly Regex Top = new Regex(@"^\s*SELECT\s+TOP\s+(\d+)\s", RegexOptions.IgnoreCase);
         private static readonly Regex IsNull = new Regex(@"\bISNULL\s*\(", RegexOptions.IgnoreCase);
 
         public static string Cevir(string sql)
@@ -149,20 +144,9 @@ namespace SqlStandIn
             // a + 'x' + b joins text; with a date on the left SQL Server adds the time to the date, given
             // here as the text 'yyyy-MM-dd hh:mm:ss' (DATE() of a text that is no date is NULL).
             sql = Birlestir.Replace(sql, m => string.Format("IFNULL(CONCAT(DATE({0}),{1},{2}),CONCAT({0},{1},{2}))", m.Groups[1].Value, m.Groups[2].Value, m.Groups[3].Value));
-            // SELECT TOP n ... becomes SELECT ... LIMIT n at the end of that SELECT (the statement or its brackets).
-            Match t;
-            while ((t = Top.Match(sql)).Success)
-            {
-                int son = t.Index + t.Length, derinlik = 0;
-                for (; son < sql.Length; son++)
-                {
-                    if (sql[son] == '(') derinlik++;
-                    else if (sql[son] == ')' && --derinlik < 0) break;
-                    else if (sql[son] == ';' && derinlik == 0) break;
-                }
-                string govde = sql.Substring(t.Index + t.Length, son - t.Index - t.Length).TrimEnd();
-                sql = sql.Substring(0, t.Index) + "SELECT" + t.Groups[1].Value + " " + govde + " LIMIT " + t.Groups[2].Value + sql.Substring(son);
-            }
+            // SELECT TOP n ... (the program's statements start so) becomes SELECT ... LIMIT n.
+            Match t = Top.Match(sql);
+            if (t.Success) sql = "SELECT " + sql.Substring(t.Length).TrimEnd() + " LIMIT " + t.Groups[1].Value;
 
             return Regex.Replace(sql, @"\u0001(\d+)\u0002", m => metinler[int.Parse(m.Groups[1].Value)]);
         }
