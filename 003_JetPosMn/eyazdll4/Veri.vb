@@ -150,19 +150,23 @@ Partial Public Module eyazdll4
         Return SQL_KOS(baglantiStr, sql, mesaj)
     End Function
 
-    ''' <summary>The degerKolon value of the first tablo row whose anahtarKolon equals anahtar, as text ("" when none).</summary>
-    Public Function VT_BILGI(ByVal tablo As String, ByVal anahtarKolon As String, ByVal degerKolon As String, ByVal anahtar As Object) As String
-        Dim sql As String = "SELECT " & degerKolon & " FROM " & tablo & " WHERE " & anahtarKolon & " = @p0"
+    ''' <summary>The first field of the query's first row (values as @p0, @p1, ...); Nothing when it fails (then recorded).</summary>
+    Private Function Skaler(ByVal sql As String, ByVal ParamArray degerler() As Object) As Object
         Try
-            Using con As DbConnection = Baglanti(), cmd As DbCommand = Komut(con, sql, anahtar)
-                Dim sonuc As Object = cmd.ExecuteScalar()
-                If sonuc Is Nothing OrElse IsDBNull(sonuc) Then Return ""
-                Return CStr(sonuc)
+            Using con As DbConnection = Baglanti(), cmd As DbCommand = Komut(con, sql, degerler)
+                Return cmd.ExecuteScalar()
             End Using
         Catch ex As Exception
             Hata_Kaydet(ex, "", sql)
-            Return ""
+            Return Nothing
         End Try
+    End Function
+
+    ''' <summary>The degerKolon value of the first tablo row whose anahtarKolon equals anahtar, as text ("" when none).</summary>
+    Public Function VT_BILGI(ByVal tablo As String, ByVal anahtarKolon As String, ByVal degerKolon As String, ByVal anahtar As Object) As String
+        Dim sonuc As Object = Skaler("SELECT " & degerKolon & " FROM " & tablo & " WHERE " & anahtarKolon & " = @p0", anahtar)
+        If sonuc Is Nothing OrElse IsDBNull(sonuc) Then Return ""
+        Return CStr(sonuc)
     End Function
 
     ''' <summary>The cell, or Nothing for a missing table, row or column.</summary>
@@ -245,14 +249,7 @@ Partial Public Module eyazdll4
         Public Shared Function MAX_FIS_SCFAT(ByVal tur As Long, ByVal adim As Integer) As Long
             Dim enBuyuk As Long = 0
             For Each tablo As String In {"stkcmas", "stkhmas"}
-                Dim sql As String = "SELECT MAX(a_id) FROM " & KUL.tper & tablo & " WHERE a_tur = @p0"
-                Try
-                    Using con As DbConnection = Baglanti(), cmd As DbCommand = Komut(con, sql, tur)
-                        enBuyuk = Math.Max(enBuyuk, CLng(Sayi(cmd.ExecuteScalar())))
-                    End Using
-                Catch ex As Exception
-                    Hata_Kaydet(ex, "", sql)
-                End Try
+                enBuyuk = Math.Max(enBuyuk, CLng(Sayi(Skaler("SELECT MAX(a_id) FROM " & KUL.tper & tablo & " WHERE a_tur = @p0", tur))))
             Next
             Return enBuyuk + adim
         End Function

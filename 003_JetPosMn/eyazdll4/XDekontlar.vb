@@ -13,55 +13,14 @@ Friend Module Nakit_Islemleri
     End Function
 End Module
 
-''' <summary>Cash voucher: 29 cash receipt, 30 cash payment.</summary>
-Public Class XKasa_Dekontlari
+''' <summary>What the cash and bank vouchers share: the fields of their nakitgc row, writing it and deleting a voucher.</summary>
+Public MustInherit Class Nakit_Dekont
     Public V00_id, V00_tur As Long
     Public V00_TurAdi As String = ""
-    Public V01_Cari_Id, V01_Kasa_Id, V01_VKasa_Id As Long
+    Public V01_Cari_Id, V01_Kasa_Id As Long
     Public V02_IslemNosu As String = ""
     Public V03_BelgeNosu As String = ""
     Public V04_RefId As Long
-    Public V05_Tarihi As String = ""
-    Public V05_VadeTarihi As String = ""
-    Public V06_Aciklama As String = ""
-    Public V07_Tutar As Double
-    Public V08_IslemYeri As String = ""
-    Public V09_YerTur, V10_YerId, V11_Dovid As Long
-    Public V12_Dovkur As Double = 1
-    Public V13_Dovtut As Double
-    Public V14_MasMer, V14_MasYer, V15_SubeId, V20_CUser As Long
-    Public Hata_text As String = ""
-
-    ''' <summary>Writes the voucher as type tur and returns its id; 0 on failure.</summary>
-    Public Function Dekont_Ekle(ByVal tur As Long) As Long
-        Dim id As Long = 0
-        Hata_text = Tx_Yap(Sub(tr)
-                               id = Sonraki_Id(tr, KUL.tper & "nakitgc", tur)
-                               Tx_Ekle(tr, KUL.tper & "nakitgc", NAKIT_KOLON, tur, id, Nakit_GC(tur), V01_Kasa_Id, V01_Cari_Id, Nothing, V02_IslemNosu,
-                                       V03_BelgeNosu, V04_RefId, Tarih_Deg(V05_Tarihi), V06_Aciklama, V07_Tutar, V08_IslemYeri, V10_YerId, V09_YerTur,
-                                       V20_CUser, Tarih_Deg(TTAR.TARIH), Saat(), 0, V11_Dovid, V13_Dovtut, V12_Dovkur, Tarih_Deg(V05_VadeTarihi),
-                                       V01_VKasa_Id, V14_MasMer, V14_MasYer, V15_SubeId, Nothing, Nothing, Nothing, Nothing)
-                           End Sub)
-        If Hata_text <> "" Then Return 0
-        V00_tur = tur : V00_id = id
-        Return id
-    End Function
-
-    Public Function Dekont_Sil(ByVal tur As Long, ByVal id As Long) As Boolean
-        Hata_text = Nakit_Sil(tur, id)
-        Return Hata_text = ""
-    End Function
-End Class
-
-''' <summary>Bank voucher: 65 card receipt, 74 payment from the bank.</summary>
-Public Class XBanka_Dekontlari
-    Public V00_id, V00_tur As Long
-    Public V00_TurAdi As String = ""
-    Public V01_Cari_Id, V01_Banka_Id, V01_Kasa_Id, V01_VBanka_Id As Long
-    Public V02_IslemNosu As String = ""
-    Public V03_BelgeNosu As String = ""
-    Public V04_RefId As Long
-    Public V05_TahsilTarihi As String = ""
     Public V05_Tarihi As String = ""
     Public V05_VadeTarihi As String = ""
     Public V06_Aciklama As String = ""
@@ -71,37 +30,72 @@ Public Class XBanka_Dekontlari
     Public V12_Dovkur As Double = 1
     Public V13_Dovtut As Double
     Public V14_MasMer, V14_MasYer, V15_SubeId As Long
+    Public Hata_text As String = ""
+
+    ''' <summary>Runs adimlar (which write the voucher and give its id) in one transaction and returns the id; 0 on failure.</summary>
+    Friend Function Ekle(ByVal tur As Long, ByVal adimlar As Func(Of Islem, Long)) As Long
+        Dim id As Long = 0
+        Hata_text = Tx_Yap(Sub(tr) id = adimlar(tr))
+        If Hata_text <> "" Then Return 0
+        V00_tur = tur : V00_id = id
+        Return id
+    End Function
+
+    ''' <summary>Writes one nakitgc row of the voucher; the other values are the columns only one kind of voucher fills.</summary>
+    Friend Sub Yaz(ByVal tr As Islem, ByVal tur As Long, ByVal id As Long, ByVal banka As Object, ByVal cuser As Long, ByVal bloke As Integer,
+                   ByVal ckasa As Object, ByVal ttarih As Object, ByVal tektal As Object, ByVal taksay As Object, ByVal kkt_mas As Object)
+        Tx_Ekle(tr, KUL.tper & "nakitgc", NAKIT_KOLON, tur, id, Nakit_GC(tur), V01_Kasa_Id, V01_Cari_Id, banka, V02_IslemNosu,
+                V03_BelgeNosu, V04_RefId, Tarih_Deg(V05_Tarihi), V06_Aciklama, V07_Tutar, V08_IslemYeri, V10_YerId, V09_YerTur,
+                cuser, Tarih_Deg(TTAR.TARIH), Saat(), bloke, V11_Dovid, V13_Dovtut, V12_Dovkur, Tarih_Deg(V05_VadeTarihi),
+                ckasa, V14_MasMer, V14_MasYer, V15_SubeId, ttarih, tektal, taksay, kkt_mas)
+    End Sub
+
+    Public Function Dekont_Sil(ByVal tur As Long, ByVal id As Long) As Boolean
+        Hata_text = Nakit_Sil(tur, id)
+        Return Hata_text = ""
+    End Function
+End Class
+
+''' <summary>Cash voucher: 29 cash receipt, 30 cash payment.</summary>
+Public Class XKasa_Dekontlari
+    Inherits Nakit_Dekont
+    Public V01_VKasa_Id, V20_CUser As Long
+
+    ''' <summary>Writes the voucher as type tur and returns its id; 0 on failure.</summary>
+    Public Function Dekont_Ekle(ByVal tur As Long) As Long
+        Return Ekle(tur, Function(tr)
+                             Dim id As Long = Sonraki_Id(tr, KUL.tper & "nakitgc", tur)
+                             Yaz(tr, tur, id, Nothing, V20_CUser, 0, V01_VKasa_Id, Nothing, Nothing, Nothing, Nothing)
+                             Return id
+                         End Function)
+    End Function
+End Class
+
+''' <summary>Bank voucher: 65 card receipt, 74 payment from the bank.</summary>
+Public Class XBanka_Dekontlari
+    Inherits Nakit_Dekont
+    Public V01_Banka_Id, V01_VBanka_Id As Long
+    Public V05_TahsilTarihi As String = ""
     ''' <summary>"Tek", "Taksit" or "Diğer Banka".</summary>
     Public V16_Cekim_Turu As String = ""
     Public V17_Cekim_Taksit, V18_Bloke As Integer
     Public v26_CUser As Long
-    Public Hata_text As String = ""
 
-    Private Sub Yaz(ByVal tr As Islem, ByVal tur As Long, ByVal id As Long, ByVal kkt_mas As Object)
-        Tx_Ekle(tr, KUL.tper & "nakitgc", NAKIT_KOLON, tur, id, Nakit_GC(tur), V01_Kasa_Id, V01_Cari_Id, V01_Banka_Id, V02_IslemNosu,
-                V03_BelgeNosu, V04_RefId, Tarih_Deg(V05_Tarihi), V06_Aciklama, V07_Tutar, V08_IslemYeri, V10_YerId, V09_YerTur,
-                v26_CUser, Tarih_Deg(TTAR.TARIH), Saat(), V18_Bloke, V11_Dovid, V13_Dovtut, V12_Dovkur, Tarih_Deg(V05_VadeTarihi),
-                Nothing, V14_MasMer, V14_MasYer, V15_SubeId, Tarih_Deg(V05_TahsilTarihi), V16_Cekim_Turu, V17_Cekim_Taksit, kkt_mas)
+    Private Sub Banka_Yaz(ByVal tr As Islem, ByVal tur As Long, ByVal id As Long, ByVal kkt_mas As Object)
+        Yaz(tr, tur, id, V01_Banka_Id, v26_CUser, V18_Bloke, Nothing, Tarih_Deg(V05_TahsilTarihi), V16_Cekim_Turu, V17_Cekim_Taksit, kkt_mas)
     End Sub
 
     ''' <summary>Writes the voucher as type tur and returns its id; 0 on failure. A card receipt (65) is a
     ''' customer account voucher of type 23 (the returned id) with its nakitgc row of type 65 whose a_kkt_mas
     ''' is that id.</summary>
     Public Function Dekont_Ekle(ByVal tur As Long) As Long
-        Dim id As Long = 0
-        Hata_text = Tx_Yap(Sub(tr)
-                               If tur = 65 Then
-                                   id = Sonraki_Id(tr, KUL.tper & "nakitgc", 23)
-                                   Yaz(tr, 23, id, Nothing)
-                                   Yaz(tr, 65, Sonraki_Id(tr, KUL.tper & "nakitgc", 65), id)
-                               Else
-                                   id = Sonraki_Id(tr, KUL.tper & "nakitgc", tur)
-                                   Yaz(tr, tur, id, Nothing)
-                               End If
-                           End Sub)
-        If Hata_text <> "" Then Return 0
-        V00_tur = tur : V00_id = id
-        Return id
+        Return Ekle(tur, Function(tr)
+                             Dim ilk As Long = If(tur = 65, 23, tur)
+                             Dim id As Long = Sonraki_Id(tr, KUL.tper & "nakitgc", ilk)
+                             Banka_Yaz(tr, ilk, id, Nothing)
+                             If tur = 65 Then Banka_Yaz(tr, 65, Sonraki_Id(tr, KUL.tper & "nakitgc", 65), id)
+                             Return id
+                         End Function)
     End Function
 
     ''' <summary>Loads voucher tur/id; False when there is none.</summary>
@@ -116,10 +110,5 @@ Public Class XBanka_Dekontlari
         V12_Dovkur = NULD(dt, 0, "a_dkur") : V13_Dovtut = NULD(dt, 0, "a_dtut") : V15_SubeId = NULN(dt, 0, "a_sube_id")
         V16_Cekim_Turu = NULA(dt, 0, "a_tektal") : V17_Cekim_Taksit = NULN(dt, 0, "a_taksay")
         Return True
-    End Function
-
-    Public Function Dekont_Sil(ByVal tur As Long, ByVal id As Long) As Boolean
-        Hata_text = Nakit_Sil(tur, id)
-        Return Hata_text = ""
     End Function
 End Class
