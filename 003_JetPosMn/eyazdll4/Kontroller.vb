@@ -32,6 +32,15 @@ Public Class Tkutu
         Kutu.ForeColor = yazi
         Kutu.BackColor = zemin
     End Sub
+
+    ''' <summary>Enter moves the focus to the box sonraki, Up to onceki, when there is one.</summary>
+    Protected Shared Sub Gec(ByVal e As KeyEventArgs, ByVal sonraki As Tkutu, ByVal onceki As Tkutu)
+        Dim hedef As Tkutu = If(e.KeyCode = Keys.Enter, sonraki, If(e.KeyCode = Keys.Up, onceki, Nothing))
+        If hedef IsNot Nothing Then
+            e.SuppressKeyPress = True
+            hedef.Kutu.Focus()
+        End If
+    End Sub
 End Class
 
 ''' <summary>Text entry box: Enter goes to the next box, Up to the previous one.</summary>
@@ -48,7 +57,7 @@ Public Class Tmetin
         AddHandler Kutu.LostFocus, Sub(s, e) RaiseEvent xEYAZ_LostFocus(Me, e)
         AddHandler Kutu.GotFocus, Sub(s, e) RaiseEvent xEYAZ_GotFocus(Me, e)
         AddHandler Kutu.MouseUp, Sub(s, e) RaiseEvent xEYAZ_MouseUp(Me, e)
-        AddHandler Kutu.KeyDown, AddressOf Kutu_KeyDown
+        AddHandler Kutu.KeyDown, Sub(s, e) Gec(e, Sonraki, Onceki)
     End Sub
 
     ''' <summary>The inner text box.</summary>
@@ -61,17 +70,9 @@ Public Class Tmetin
     ''' <summary>As Yukle, with the boxes Enter (sonraki) and Up (onceki) move to.</summary>
     Public Sub Yukle2(ByVal ad As String, ByVal sonraki As Tmetin, ByVal onceki As Tmetin, ByVal yaziRengi As Color, ByVal zeminRengi As Color,
                       ByVal odakYaziRengi As Color, ByVal odakZeminRengi As Color, ByVal maxUzunluk As Integer, ByVal varsayilan As String, ByVal frm As Form)
-        Sonraki = sonraki
-        Onceki = onceki
+        Me.Sonraki = sonraki
+        Me.Onceki = onceki
         Yukle(ad, yaziRengi, zeminRengi, odakYaziRengi, odakZeminRengi, maxUzunluk, varsayilan, frm)
-    End Sub
-
-    Private Sub Kutu_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-        Dim hedef As Tmetin = If(e.KeyCode = Keys.Enter, Sonraki, If(e.KeyCode = Keys.Up, Onceki, Nothing))
-        If hedef IsNot Nothing Then
-            e.SuppressKeyPress = True
-            hedef.Metin.Focus()
-        End If
     End Sub
 End Class
 
@@ -119,11 +120,7 @@ Public Class Tsayi
     ' The handlers get the inner box's own KeyEventArgs, so Handled/SuppressKeyPress set there take effect.
     Private Sub Kutu_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         RaiseEvent xEYAZ_KeyDown(Me, e)
-        Dim hedef As Tsayi = If(e.KeyCode = Keys.Enter, ENT_GIT, If(e.KeyCode = Keys.Up, YUK_GIT, Nothing))
-        If hedef IsNot Nothing Then
-            e.SuppressKeyPress = True
-            hedef.Focus()
-        End If
+        Gec(e, ENT_GIT, YUK_GIT)
     End Sub
 End Class
 
