@@ -1,4 +1,3 @@
-Imports System.Data.Common
 Imports System.Reflection
 
 ''' <summary>What the tests of the program's jobs share: the program started once for the run as it starts on its own
@@ -36,33 +35,16 @@ Public MustInherit Class Baslangic
         GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {Yapilandirma})
     End Sub
 
-    Private Shared Function Komut(ByVal con As DbConnection, ByVal sql As String, ByVal degerler() As Object) As DbCommand
-        con.ConnectionString = B_SQL
-        con.Open()
-        Dim cmd As DbCommand = con.CreateCommand()
-        cmd.CommandText = sql
-        For i As Integer = 0 To degerler.Length - 1
-            Dim p As DbParameter = cmd.CreateParameter()
-            p.ParameterName = "@p" & i
-            p.Value = If(degerler(i), DBNull.Value)
-            cmd.Parameters.Add(p)
-        Next
-        Return cmd
-    End Function
-
     ''' <summary>Runs a statement whose values are parameters @p0, @p1, ...</summary>
     Protected Shared Sub Yaz(ByVal sql As String, ByVal ParamArray degerler() As Object)
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            Komut(con, sql, degerler).ExecuteNonQuery()
-        End Using
+        SQL_Param(B_SQL, sql, degerler)
     End Sub
 
     ''' <summary>The number a query with parameters @p0, @p1, ... gives (0 for none).</summary>
     Protected Shared Function Sayi(ByVal sql As String, ByVal ParamArray degerler() As Object) As Double
-        Using con As DbConnection = SQL_Fabrika().CreateConnection()
-            Dim d As Object = Komut(con, sql, degerler).ExecuteScalar()
-            Return If(d Is Nothing OrElse IsDBNull(d), 0, CDbl(d))
-        End Using
+        Dim T As DataTable = SQL_Param(B_SQL, sql, degerler)
+        If T.Rows.Count = 0 OrElse IsDBNull(T.Rows(0)(0)) Then Return 0
+        Return CDbl(T.Rows(0)(0))
     End Function
 
     ''' <summary>The sales screen with a line for each stock code scanned, for customer cari, on a licensed terminal
