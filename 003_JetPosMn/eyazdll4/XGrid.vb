@@ -83,6 +83,8 @@ Public Class XGrid
         k.DefaultCellStyle.BackColor = zeminRengi
         k.DefaultCellStyle.ForeColor = yaziRengi
         k.DefaultCellStyle.Font = yazi
+        ' Rows as tall as the largest column font (Mono draws no text in a cell shorter than its font).
+        If yazi IsNot Nothing Then GridControl1.RowTemplate.Height = Math.Max(GridControl1.RowTemplate.Height, yazi.Height + 5)
         GridControl1.Columns.Add(k)
     End Sub
 

@@ -71,6 +71,8 @@ Public Class MusteriTests
                                                    Assert.False(m.pnlYeni.Visible)
                                                    m.TextBox1.Text = "Ali Vel"
                                                    Assert.Equal(1, m.DGV1.Rows.Count)
+                                                   ' Rows tall enough for the columns' Arial 12 bold, or Mono draws no text.
+                                                   Assert.True(m.DGV1.Rows(0).Height >= m.DGV1.Rows(0).Cells("a_adi").InheritedStyle.Font.Height + 5)
                                                    Tikla(m.Button2)
                                                End Sub)
             Tikla(S.Label6)
