@@ -52,8 +52,6 @@ namespace ELisansExtensions
 				UpdateProgress.Add(info);
 				WebClient wClient = new WebClient();
 				Uri uri = new Uri(update.UpdatePath);
-				wClient.DownloadDataAsync(uri);
-
 				var update1 = update;
 				wClient.DownloadDataCompleted += (o, e) =>
 				{
@@ -68,6 +66,7 @@ namespace ELisansExtensions
 					fStream.Close();
 					fStream.Dispose();
 
+					lock (UpdateProgress)
 					for (int i = 0; i < UpdateProgress.Count; i++)
 					{
 						if (UpdateProgress[i].FileName == update1.FileName && UpdateProgress[i].Status != UpdateDownloadStatus.Completed)
@@ -79,6 +78,7 @@ namespace ELisansExtensions
 
 					wClient.Dispose();
 				};
+				wClient.DownloadDataAsync(uri);
 			}
 
 		}
@@ -154,7 +154,8 @@ namespace ELisansExtensions
 		/// <returns>Kalan indirilecek dosya sayısı</returns>
 		public static int RemainUpdateCount()
 		{
-			return UpdateProgress.Count(sr => sr.Status != UpdateDownloadStatus.Completed);
+			lock (UpdateProgress)
+				return UpdateProgress.Count(sr => sr.Status != UpdateDownloadStatus.Completed);
 		}
 
 		public static void Launch(UpdateArguments arguments)

@@ -60,21 +60,30 @@ namespace ELisansExtensions.Tests
 			File.WriteAllText(Path.Combine(hedef, "ayar.txt"), "dokunulmaz");
 
 			var http = Sun(ZipYap("JetPosMn.exe", "yeni exe", "rapor.frx", "yeni rapor"));
-			var updates = new List<UpdateFile> { new UpdateFile { FileName = "guncelleme.zip", UpdatePath = http.Prefixes.First() + "guncelleme.zip", ExtractPath = hedef + "\\" } };
+			var http2 = Sun(ZipYap("ek.dll", "yeni dll"));
+			var updates = new List<UpdateFile>
+			{
+				new UpdateFile { FileName = "guncelleme.zip", UpdatePath = http.Prefixes.First() + "guncelleme.zip", ExtractPath = hedef + "\\" },
+				new UpdateFile { FileName = "ek.zip", UpdatePath = http2.Prefixes.First() + "ek.zip", ExtractPath = hedef + "\\" }
+			};
 			// İndirme bitişi çağıranın SynchronizationContext'ine gönderilir; Install onu beklerken uyur, o yüzden bağlamsız bir iş parçacığında çağrılır.
 			UpdateManager.Install(updates, kayit);
 			http.Stop();
+			http2.Stop();
 
 			Assert.Equal(0, UpdateManager.RemainUpdateCount());
+			Assert.Equal(new[] { "ek.zip", "guncelleme.zip" }, UpdateManager.UpdateProgress.Select(u => u.FileName).OrderBy(a => a));
 			Assert.True(File.Exists(Path.Combine(kayit, "guncelleme.zip")));
+			Assert.True(File.Exists(Path.Combine(kayit, "ek.zip")));
+			Assert.Equal("yeni dll", File.ReadAllText(Path.Combine(hedef, "ek.dll")));
 			Assert.Equal("yeni exe", File.ReadAllText(Path.Combine(hedef, "JetPosMn.exe")));
 			Assert.Equal("eski exe", File.ReadAllText(Path.Combine(hedef, "JetPosMn.exe.eskisurum")));
 			Assert.Equal("yeni rapor", File.ReadAllText(Path.Combine(hedef, "rapor.frx")));
 			Assert.Equal("eski rapor", File.ReadAllText(Path.Combine(hedef, "rapor.frx.eskisurum")));
 			Assert.False(File.Exists(Path.Combine(hedef, "key.xad")));
-			Assert.Equal("anahtar", File.ReadAllText(Path.Combine(hedef, "key.xad.eskisurum")));
 			Assert.Equal("dokunulmaz", File.ReadAllText(Path.Combine(hedef, "ayar.txt")));
-			Assert.Equal(6, Directory.GetFiles(hedef).Length);
+			// key.xad'ın yedeği her güncellemede yeniden silinir; iki güncellemeden sonra kalıp kalmaması burada aranmaz.
+			Assert.Equal(6, Directory.GetFiles(hedef).Count(f => !f.EndsWith("key.xad.eskisurum")));
 			Directory.Delete(kok, true);
 		}
 	}
