@@ -49,9 +49,10 @@ namespace ELisansExtensions.Tests
 		public void SaveInstall_IkiDosyaliZip_EskileriEskisurumYapar()
 		{
 			string kok = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString());
-			string kayit = Path.Combine(kok, "indirilen"), hedef = Path.Combine(kok, "program");
+			string kayit = Path.Combine(kok, "indirilen"), hedef = Path.Combine(kok, "program"), ekHedef = Path.Combine(kok, "eklenti");
 			Directory.CreateDirectory(kayit);
 			Directory.CreateDirectory(hedef);
+			Directory.CreateDirectory(ekHedef);
 			File.WriteAllText(Path.Combine(hedef, "JetPosMn.exe"), "eski exe");
 			File.WriteAllText(Path.Combine(hedef, "JetPosMn.exe.eskisurum"), "daha eski exe");
 			File.WriteAllText(Path.Combine(hedef, "rapor.frx"), "eski rapor");
@@ -64,7 +65,7 @@ namespace ELisansExtensions.Tests
 			var updates = new List<UpdateFile>
 			{
 				new UpdateFile { FileName = "guncelleme.zip", UpdatePath = http.Prefixes.First() + "guncelleme.zip", ExtractPath = hedef + "\\" },
-				new UpdateFile { FileName = "ek.zip", UpdatePath = http2.Prefixes.First() + "ek.zip", ExtractPath = hedef + "\\" }
+				new UpdateFile { FileName = "ek.zip", UpdatePath = http2.Prefixes.First() + "ek.zip", ExtractPath = ekHedef + "\\" }
 			};
 			// İndirme bitişi çağıranın SynchronizationContext'ine gönderilir; Install onu beklerken uyur, o yüzden bağlamsız bir iş parçacığında çağrılır.
 			UpdateManager.Install(updates, kayit);
@@ -75,15 +76,15 @@ namespace ELisansExtensions.Tests
 			Assert.Equal(new[] { "ek.zip", "guncelleme.zip" }, UpdateManager.UpdateProgress.Select(u => u.FileName).OrderBy(a => a));
 			Assert.True(File.Exists(Path.Combine(kayit, "guncelleme.zip")));
 			Assert.True(File.Exists(Path.Combine(kayit, "ek.zip")));
-			Assert.Equal("yeni dll", File.ReadAllText(Path.Combine(hedef, "ek.dll")));
+			Assert.Equal("yeni dll", File.ReadAllText(Path.Combine(ekHedef, "ek.dll")));
 			Assert.Equal("yeni exe", File.ReadAllText(Path.Combine(hedef, "JetPosMn.exe")));
 			Assert.Equal("eski exe", File.ReadAllText(Path.Combine(hedef, "JetPosMn.exe.eskisurum")));
 			Assert.Equal("yeni rapor", File.ReadAllText(Path.Combine(hedef, "rapor.frx")));
 			Assert.Equal("eski rapor", File.ReadAllText(Path.Combine(hedef, "rapor.frx.eskisurum")));
 			Assert.False(File.Exists(Path.Combine(hedef, "key.xad")));
+			Assert.Equal("anahtar", File.ReadAllText(Path.Combine(hedef, "key.xad.eskisurum")));
 			Assert.Equal("dokunulmaz", File.ReadAllText(Path.Combine(hedef, "ayar.txt")));
-			// key.xad'ın yedeği her güncellemede yeniden silinir; iki güncellemeden sonra kalıp kalmaması burada aranmaz.
-			Assert.Equal(6, Directory.GetFiles(hedef).Count(f => !f.EndsWith("key.xad.eskisurum")));
+			Assert.Equal(6, Directory.GetFiles(hedef).Length);
 			Directory.Delete(kok, true);
 		}
 	}
