@@ -16,8 +16,9 @@ namespace ELisansExtensions
 		{
 			try
 			{
-				StreamWriter strWriter = new StreamWriter(Application.StartupPath + "\\WebServiceConfiguration.txt", false);
-				strWriter.Write(@"
+				using (StreamWriter strWriter = new StreamWriter(Application.StartupPath + "\\WebServiceConfiguration.txt", false))
+				{
+					strWriter.Write(@"
     <system.serviceModel>
         <bindings>
             <basicHttpBinding>
@@ -31,8 +32,9 @@ namespace ELisansExtensions
         </client>
     </system.serviceModel>
 ");
-				strWriter.Flush();
-				strWriter.Close();
+					strWriter.Flush();
+					strWriter.Close();
+				}
 			}
 			catch (IOException)
 			{

@@ -55,16 +55,19 @@ namespace ELisansExtensions
 				var update1 = update;
 				wClient.DownloadDataCompleted += (o, e) =>
 				{
-					file = e.Result;
+					// A failed download has no result: its file is Aborted and no earlier copy is left to install.
+					file = e.Error == null ? e.Result : null;
 					string savePath = path + "\\" + update1.FileName;
 					if (System.IO.File.Exists(savePath))
 						System.IO.File.Delete(savePath);
 
-					FileStream fStream = new FileStream(savePath, FileMode.CreateNew);
-					fStream.Write(file, 0, file.Length);
-					fStream.Flush();
-					fStream.Close();
-					fStream.Dispose();
+					if (file != null)
+						using (FileStream fStream = new FileStream(savePath, FileMode.CreateNew))
+						{
+							fStream.Write(file, 0, file.Length);
+							fStream.Flush();
+							fStream.Close();
+						}
 
 					lock (UpdateProgress)
 					for (int i = 0; i < UpdateProgress.Count; i++)
@@ -72,7 +75,7 @@ namespace ELisansExtensions
 						if (UpdateProgress[i].FileName == update1.FileName && UpdateProgress[i].Status != UpdateDownloadStatus.Completed)
 						{
 							UpdateProgress.Remove(UpdateProgress[i]);
-							UpdateProgress.Add(new UpdateDownloadInfo { FileName = update1.FileName, Status = UpdateDownloadStatus.Completed });
+							UpdateProgress.Add(new UpdateDownloadInfo { FileName = update1.FileName, Status = file != null ? UpdateDownloadStatus.Completed : UpdateDownloadStatus.Aborted });
 						}
 					}
 
@@ -86,7 +89,13 @@ namespace ELisansExtensions
 		public static void Install(List<UpdateFile> updates, string savePath)
 		{
 			if (savePath != null)
-				Save(savePath, updates);
+			{
+				// Without a context the downloads complete on the thread pool, not on a UI thread that this method keeps waiting below.
+				var context = SynchronizationContext.Current;
+				SynchronizationContext.SetSynchronizationContext(null);
+				try { Save(savePath, updates); }
+				finally { SynchronizationContext.SetSynchronizationContext(context); }
+			}
 
 			while (RemainUpdateCount() > 0)
 				Thread.Sleep(TimeSpan.FromSeconds(5));
@@ -149,19 +158,20 @@ namespace ELisansExtensions
 
 		/// <summary>
 		/// Kalan indirilecek dosya sayısı geri döner.
-		/// Kalan 0 ise hepsi indirilmiş demektir.
+		/// Kalan 0 ise indirmelerin hepsi bitmiştir (tamamlanan ya da yarıda kalan).
 		/// </summary>
 		/// <returns>Kalan indirilecek dosya sayısı</returns>
 		public static int RemainUpdateCount()
 		{
 			lock (UpdateProgress)
-				return UpdateProgress.Count(sr => sr.Status != UpdateDownloadStatus.Completed);
+				return UpdateProgress.Count(sr => sr.Status == UpdateDownloadStatus.Processing);
 		}
 
 		public static void Launch(UpdateArguments arguments)
 		{
 			StreamWriter wt = new StreamWriter("updateTetik.txt", false);
-			wt.Write(Application.StartupPath + @"\UpdateTool.exe" + string.Format(@" ""{0}"" ""{1}"" ""{2}"" {3} ""{4}"" ""{5}""", arguments.UpdateTitle, arguments.LicenceCode, arguments.LicencePass, arguments.ProductName, arguments.AppExecutePath,arguments.ReportFolderPath));
+			// The licence password goes to the updater's arguments only; the file on disk keeps it masked.
+			wt.Write(Application.StartupPath + @"\UpdateTool.exe" + string.Format(@" ""{0}"" ""{1}"" ""{2}"" {3} ""{4}"" ""{5}""", arguments.UpdateTitle, arguments.LicenceCode, "***", arguments.ProductName, arguments.AppExecutePath,arguments.ReportFolderPath));
 			wt.Flush();
 			wt.Close();
 			wt.Dispose();

@@ -45,6 +45,44 @@ namespace ELisansExtensions.Tests
 			return http;
 		}
 
+		// Runs islem on a new thread with a WinForms SynchronizationContext, as on a form's thread, for 60 seconds at most;
+		// gives back what it threw.
+		static Exception FormIsParcaciginda(Action islem)
+		{
+			Exception hata = null;
+			var t = new Thread(() =>
+			{
+				SynchronizationContext.SetSynchronizationContext(new System.Windows.Forms.WindowsFormsSynchronizationContext());
+				try { islem(); }
+				catch (Exception e) { hata = e; }
+			}) { IsBackground = true };
+			t.SetApartmentState(ApartmentState.STA);
+			t.Start();
+			Assert.True(t.Join(TimeSpan.FromSeconds(60)), "Install did not return");
+			return hata;
+		}
+
+		[Fact]
+		public void Install_InmeyenDosyadaBiter_EskiIndirileniKurmaz()
+		{
+			string kok = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString());
+			string kayit = Path.Combine(kok, "indirilen"), hedef = Path.Combine(kok, "program");
+			Directory.CreateDirectory(kayit);
+			Directory.CreateDirectory(hedef);
+			// A zip saved by an earlier update is still in the download folder.
+			File.WriteAllBytes(Path.Combine(kayit, "guncelleme.zip"), ZipYap("JetPosMn.exe", "eski guncelleme"));
+			File.WriteAllText(Path.Combine(hedef, "JetPosMn.exe"), "kurulu exe");
+			var updates = new List<UpdateFile>
+			{
+				new UpdateFile { FileName = "guncelleme.zip", UpdatePath = new Uri(Path.Combine(kok, "sunucuda-yok.zip")).AbsoluteUri, ExtractPath = hedef + "\\" }
+			};
+
+			Assert.IsType<FileNotFoundException>(FormIsParcaciginda(() => UpdateManager.Install(updates, kayit)));
+			Assert.Equal(UpdateManager.UpdateDownloadStatus.Aborted, UpdateManager.UpdateProgress.Single().Status);
+			Assert.Equal("kurulu exe", File.ReadAllText(Path.Combine(hedef, "JetPosMn.exe")));
+			Directory.Delete(kok, true);
+		}
+
 		[Fact]
 		public void SaveInstall_IkiDosyaliZip_EskileriEskisurumYapar()
 		{
@@ -67,8 +105,8 @@ namespace ELisansExtensions.Tests
 				new UpdateFile { FileName = "guncelleme.zip", UpdatePath = http.Prefixes.First() + "guncelleme.zip", ExtractPath = hedef + "\\" },
 				new UpdateFile { FileName = "ek.zip", UpdatePath = http2.Prefixes.First() + "ek.zip", ExtractPath = ekHedef + "\\" }
 			};
-			// İndirme bitişi çağıranın SynchronizationContext'ine gönderilir; Install onu beklerken uyur, o yüzden bağlamsız bir iş parçacığında çağrılır.
-			UpdateManager.Install(updates, kayit);
+			// Called, as a form calls it, on a thread with a WinForms context, which Install keeps asleep while it waits.
+			Assert.Null(FormIsParcaciginda(() => UpdateManager.Install(updates, kayit)));
 			http.Stop();
 			http2.Stop();
 
