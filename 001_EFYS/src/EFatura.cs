@@ -34,7 +34,7 @@ namespace EFYS
                 default:
                     for (int i = 0; i < result.Length; i++)
                     {
-                        if (result[i].etiket.IndexOf("pk", 0, result[i].etiket.Length - 1) != -1)
+                        if (result[i].etiket.IndexOf("pk") != -1)
                         {
                             return result[i].etiket;
                         }
