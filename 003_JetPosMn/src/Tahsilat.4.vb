@@ -193,7 +193,7 @@ Partial Public Class Tahsilat
                 SQL = SQL & " a_bakiye  = " & NULD(TBL, I, "a_bakiye") & " , " & vbNewLine
                 SQL = SQL & " a_bakiyetur = '" & NULA(TBL, I, "a_bakiyetur") & "', " & vbNewLine
                 SQL = SQL & " a_bloke   = " & NULN(TBL, I, "a_bloke") & ", " & vbNewLine
-                SQL = SQL & " a_ack2    = '" & NULA(TBL, I, "a_ack2") & "', " & vbNewLine
+                SQL = SQL & " a_ack2    = N'" & NULA(TBL, I, "a_ack2") & "', " & vbNewLine
                 SQL = SQL & " a_grup1   = N'" & NULA(TBL, I, "a_grup1") & "', " & vbNewLine
                 SQL = SQL & " a_grup2   = N'" & NULA(TBL, I, "a_grup2") & "', " & vbNewLine
                 SQL = SQL & " a_grup3   = N'" & NULA(TBL, I, "a_grup3") & "', " & vbNewLine

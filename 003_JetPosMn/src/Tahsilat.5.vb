@@ -6,16 +6,13 @@ Partial Public Class Tahsilat
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EyazPanel10.Click, Label14.Click
 
         Dim EFT As Double = Val(eyazdll4.V_SIL(L_Tutar.Text))
-        ' Above 7000 only the amount left after subtracting Tsayi4 and Tsayi9 is checked, and
-        ' today's earlier sales are not added. For example, 9000 with 2500 in Tsayi4 leaves 6500,
-        ' which passes.
+        ' Only the cash part counts: the card amounts in Tsayi4 and Tsayi9 are subtracted. For
+        ' example, 9000 with 2500 in Tsayi4 leaves 6500, which passes this first check.
+        EFT = EFT - Tsayi4.D_Deger - Tsayi9.D_Deger
         If EFT > 7000 Then
-            EFT = EFT - Tsayi4.D_Deger - Tsayi9.D_Deger
-            If EFT > 7000 Then
-                eyazdll4.MKUTU("Nakit Tahsilat Sınırı 7000 Türk Lirasıdır." & vbCrLf & _
-                               "İşlem İptal Edilicektir", "T", "Uyarı")
-                Exit Sub
-            End If
+            eyazdll4.MKUTU("Nakit Tahsilat Sınırı 7000 Türk Lirasıdır." & vbCrLf & _
+                           "İşlem İptal Edilicektir", "T", "Uyarı")
+            Exit Sub
         Else
             Dim SST_NKT As New System.Data.DataTable
 
@@ -30,7 +27,8 @@ Partial Public Class Tahsilat
 
             SST_NKT = eyazdll4.SQL_TABLO(SST, "T", False, False, False)
 
-            ' For example, 3000 already recorded today plus 4500 gives 7500, which cancels.
+            ' Today's cash is added: 3000 already recorded today plus 4500 in cash now gives 7500,
+            ' which cancels.
             EFT = EFT + eyazdll4.NULD(SST_NKT, 0L, "Toplam")
 
             If EFT > 7000 Then

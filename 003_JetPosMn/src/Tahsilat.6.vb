@@ -377,7 +377,7 @@ Partial Public Class Tahsilat
 
             If fonaylandi = False Then
 
-                F.Fatura_Bul(10, fid)
+                F.Fatura_Bul(ftur, fid)
                 F.Fatura_Baslik.Her_Turlu_Sil = 1
                 F.Fatura_Sil()
                 lannolix.eyazdll4.MKUTU("Hata : " & F.Hata_text, "T", "Uyarı")
@@ -691,10 +691,10 @@ sonraki:
             ' as an e-invoice. An empty result means sending failed, and everything is undone
             ' below.
             If F.Fatura_Baslik.Efatura = 2 Then
-                eft = EArsivGonder(10, fid)
+                eft = EArsivGonder(ftur, fid)
             Else
 
-                eft = EFaturaGonder(10, fid)
+                eft = EFaturaGonder(ftur, fid)
             End If
 
 
@@ -703,7 +703,7 @@ sonraki:
                 ' If the viewer fails, the invoice is still kept. The form closes with Tag "1",
                 ' and nothing is rolled back.
                 Try
-                    Dim eTahsilat As New EFaturaGoster With {.MyUrl = eft, .FATID = fid, .FATTUR = 10, .MyTur = "C", .FATURATUR = "E-ARŞİV", .Yazdir = True}
+                    Dim eTahsilat As New EFaturaGoster With {.MyUrl = eft, .FATID = fid, .FATTUR = ftur, .MyTur = "C", .FATURATUR = "E-ARŞİV", .Yazdir = True}
 
                     eTahsilat.ShowDialog()
                     eTahsilat.Dispose()
@@ -718,7 +718,7 @@ sonraki:
 
                 ' Rollback walks every payment linked to the invoice. Cash vouchers of type 29 or
                 ' 30 are deleted directly.
-                sqlkomut = "SELECT * FROM " & lannolix.eyazdll4.KUL.tper & "faturakapat WHERE a_fid = " & fid & " AND a_ftur = " & 10
+                sqlkomut = "SELECT * FROM " & lannolix.eyazdll4.KUL.tper & "faturakapat WHERE a_fid = " & fid & " AND a_ftur = " & ftur
                 Dim BAGR As DataTable
                 BAGR = lannolix.eyazdll4.SQL_TABLO(sqlkomut, "T", False, False, False)
                 Dim bsat As Integer = 0
@@ -729,7 +729,7 @@ sonraki:
                             Dim BD As New XKasa_Dekontlari
 
                             BD.Dekont_Sil(lannolix.eyazdll4.NULN(BAGR, bsat, "a_etur"), lannolix.eyazdll4.NULN(BAGR, bsat, "a_eid"))
-                        Case 65
+                        Case 65, 74
                             Dim Kkt_Detay As New DataTable
                             sqlkomut = ""
                             sqlkomut = "SELECT  a_tur, a_id, a_gc, a_kasa_id, a_cari_id, a_banka_id, a_personel_id, a_islemno, a_belgeno, a_ref_id, a_tarih, a_ack, a_mebla, a_odenen, a_yer, a_yerid, a_yertur, "
@@ -776,14 +776,14 @@ sonraki:
                 ' loop above reads them.
                 sqlkomut = ""
                 sqlkomut = "DELETE FROM " & lannolix.eyazdll4.KUL.tper & "faturakapat"
-                sqlkomut = sqlkomut & " WHERE (a_ftur = " & 10 & ") AND (a_fid = " & fid & ")"
+                sqlkomut = sqlkomut & " WHERE (a_ftur = " & ftur & ") AND (a_fid = " & fid & ")"
                 SQL_KOS(sqlkomut, False)
 
                 ' Approval must be cancelled before the invoice can be deleted. If cancelling
                 ' fails, the invoice stays in place.
-                F.Fatura_Bul(10, fid)
+                F.Fatura_Bul(ftur, fid)
                 If F.Fatura_OnayIptal = True Then
-                    F.Fatura_Bul(10, fid)
+                    F.Fatura_Bul(ftur, fid)
                     F.Fatura_Baslik.Her_Turlu_Sil = 1
                     F.Fatura_Sil()
                 End If
@@ -802,7 +802,7 @@ sonraki:
             ' Only failures after the invoice was approved land here, including list lines too
             ' short to parse. The same rollback runs: vouchers first, then link rows, then
             ' approval and invoice.
-            sqlkomut = "SELECT * FROM " & lannolix.eyazdll4.KUL.tper & "faturakapat WHERE a_fid = " & fid & " AND a_ftur = " & 10
+            sqlkomut = "SELECT * FROM " & lannolix.eyazdll4.KUL.tper & "faturakapat WHERE a_fid = " & fid & " AND a_ftur = " & ftur
             BAGR = lannolix.eyazdll4.SQL_TABLO(sqlkomut, "T", False, False, False)
             Dim bsat As Integer = 0
             For bsat = 0 To BAGR.Rows.Count - 1
@@ -811,7 +811,7 @@ sonraki:
 
                         Dim BD As New XKasa_Dekontlari
                         BD.Dekont_Sil(lannolix.eyazdll4.NULN(BAGR, bsat, "a_etur"), lannolix.eyazdll4.NULN(BAGR, bsat, "a_eid"))
-                    Case 65
+                    Case 65, 74
                         'kk_tahsilat dekontu silme
                         Dim Kkt_Detay As New DataTable
                         sqlkomut = ""
@@ -850,15 +850,16 @@ sonraki:
             Next
             sqlkomut = ""
             sqlkomut = "DELETE FROM " & lannolix.eyazdll4.KUL.tper & "faturakapat"
-            sqlkomut = sqlkomut & " WHERE (a_ftur = " & 10 & ") AND (a_fid = " & fid & ")"
+            sqlkomut = sqlkomut & " WHERE (a_ftur = " & ftur & ") AND (a_fid = " & fid & ")"
             SQL_KOS(sqlkomut, False)
 
-            F.Fatura_Bul(10, fid)
+            F.Fatura_Bul(ftur, fid)
             If F.Fatura_OnayIptal = True Then
-                F.Fatura_Bul(10, fid)
+                F.Fatura_Bul(ftur, fid)
                 F.Fatura_Baslik.Her_Turlu_Sil = 1
                 F.Fatura_Sil()
             End If
+            lannolix.eyazdll4.MKUTU("Hata : " & ex.Message, "T", "Uyarı")
 
             ' The rollback leaves Tag at "0", the same as a failed send.
             Me.Tag = "0"

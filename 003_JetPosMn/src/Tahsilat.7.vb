@@ -38,8 +38,8 @@ Partial Public Class Tahsilat
                 ' The customer is flagged as an e-invoice user before the e-invoice is sent, so
                 ' the flag is kept even if sending fails.
                 SQL_KOS("UPDATE " + KUL.tfrm + "cari SET a_efat=1 WHERE a_id = " & GELEN.Label6.Tag)
-                ' Type 10 is passed to the e-invoice path whatever Tur was.
-                EArsivGonder = EFaturaGonder(10, Id)
+                ' The same invoice type goes on to the e-invoice path.
+                EArsivGonder = EFaturaGonder(Tur, Id)
                 Exit Function
             End If
         End If
@@ -57,10 +57,15 @@ Partial Public Class Tahsilat
                 If MusteriMi = True Then
                     ' Logout comes before sending because EFaturaGonder does its own XML send.
                     IZ.logout()
-                    EArsivGonder = EFaturaGonder(10, Id)
+                    EArsivGonder = EFaturaGonder(Tur, Id)
                     Exit Function
                 End If
             Catch ex As Exception
+                Try
+                    IZ.logout()
+                Catch ex2 As Exception
+                End Try
+                Call MKUTU("Servis Bağlantılarınızı Kontrol Ediniz", "T", "Uyarı")
                 Return ""
             End Try
             IZ.logout()

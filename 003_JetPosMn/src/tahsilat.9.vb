@@ -184,6 +184,7 @@ Partial Public Class Tahsilat
         M.Tur = "YENI"
         M.ShowDialog()
         Me.Enabled = True ' Mono leaves the caller of a dialog that hides itself disabled.
+        M.Dispose()
 
     End Sub
 

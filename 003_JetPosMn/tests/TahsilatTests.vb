@@ -206,6 +206,29 @@ Public Class TahsilatTests
     End Sub
 
     <Fact>
+    Public Sub Nakit_siniri_karti_saymaz_gunun_nakdini_sayar()
+        Musteri_Hazirla(9313)
+        ' 4,000.00 in cash from the customer earlier today (its closing row tied to no invoice of these tests).
+        Yaz("DELETE FROM " & KUL.tper & "faturakapat WHERE a_ftur = 0 AND a_fid = 9313")
+        Dim DK As New XKasa_Dekontlari With {.V01_Kasa_Id = LKASA1, .V04_RefId = 9313, .V05_Tarihi = TTAR.TARIH, .V05_VadeTarihi = TTAR.TARIH, .V07_Tutar = 4000, .V13_Dovtut = 4000}
+        Yaz("INSERT INTO " & KUL.tper & "faturakapat (a_ftur, a_fid, a_sira, a_etur, a_eid, a_tutar) VALUES (0, 9313, 1, 29, @p0, 4000)", DK.Dekont_Ekle(29))
+
+        ' 3,187.00 with 600.00 by card: 2,587.00 in cash and today's 4,000.00 stay under 7,000.00, so Onayla runs.
+        ' 9,531.00 with 3,000.00 by card: 6,531.00 in cash is under the limit alone, not with today's cash.
+        For Each durum In {Tuple.Create({"STK004", "STK001"}, "600", "2587 TL Daha Tahsilat Yapılmalı."),
+                           Tuple.Create({"STK004", "STK004", "STK004"}, "3000", "Mehmet Kaya bugün 4000 Türk Lirası satış yapılmıştır.")}
+            Using S As Satis = Satis_Hazirla(9313, durum.Item1), y As New MkutuYanit("Tamam")
+                Tahsilatta(S,
+                    Sub(T)
+                        Gir(T.Tsayi4, durum.Item2)
+                        Tikla(T.Label14)
+                        Assert.StartsWith(durum.Item3, y.Mesajlar.Single)
+                    End Sub)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Yetkiler_kullanicinin_indirim_ve_banka_secimini_acar_kapar()
         Yaz("DELETE FROM jet_yetki_user WHERE a_userid IN (9302, 9303)")
         Yaz("INSERT INTO jet_yetki_user (a_userid, a_indir, a_topdeg, a_bankasec) VALUES (9302, 0, 0, 0), (9303, 0, 1, 1)")
@@ -292,5 +315,20 @@ Public Class TahsilatTests
         Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "stkhmas WHERE a_cari_id = 9311"))
         Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "nakitgc WHERE a_ref_id = 9311"))
         Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "faturakapat WHERE a_ftur = 10 AND a_fid NOT IN (SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 10)"))
+
+        ' The screen as a return: a type 12 invoice refunded in cash (30) and to the card (74) is undone the same way.
+        Musteri_Hazirla(9312)
+        Using S As Satis = Satis_Hazirla(9312, "STK002", "STK001")
+            Tahsilatta(S,
+                Sub(T)
+                    T.FormTur = "IADE"
+                    Gir(T.Tsayi4, "150")
+                    Olay(T, "OnKeyDown", New KeyEventArgs(Keys.F9))
+                    Assert.Equal("0", T.Tag)
+                End Sub)
+        End Using
+        Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "stkcmas WHERE a_cari_id = 9312"))
+        Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "nakitgc WHERE a_ref_id = 9312"))
+        Assert.Equal(0, Sayi("SELECT COUNT(*) FROM " & KUL.tper & "faturakapat WHERE a_ftur = 12 AND a_fid NOT IN (SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 12)"))
     End Sub
 End Class
