@@ -30,36 +30,40 @@ Public Class EFaturaGoster
             Dim EntegreNEt As String = ""
             Try
                 EntegreNEt = B_SQL
-                Dim connB = SQL_Fabrika().CreateConnection() : connB.ConnectionString = EntegreNEt
-                connB.Open()
-                Dim cmdB = connB.CreateCommand() : cmdB.CommandText = "efatura_dokuman_getir"
-                Dim myQuery As String = ""
-                cmdB.CommandType = CommandType.StoredProcedure
-                Dim SQLprm As Data.Common.DbParameter
-                SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Id" : SQLprm.DbType = DbType.Int32
-                SQLprm.Value = FATID
-                cmdB.Parameters.Add(SQLprm)
-                SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Tur" : SQLprm.DbType = DbType.Int32
-                SQLprm.Value = FATTUR
-                cmdB.Parameters.Add(SQLprm)
-                SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Kul_Tfrm" : SQLprm.DbType = DbType.String
-                SQLprm.Value = KUL.tfrm
-                cmdB.Parameters.Add(SQLprm)
-                Dim dataAdp = SQL_Fabrika().CreateDataAdapter() : dataAdp.SelectCommand = cmdB
-                EntegreSet = New DataSet
-                Try
-                    dataAdp.Fill(EntegreSet, "table")
-                    RsBs = EntegreSet.Tables("table")
-                Catch ex As Exception
-                    MKUTU("Xml Dosyası Bununamadı " & DIZINAR_YOL_DEFAULT & MyUrl & ".xml", "T", "Uyarı")
-                    Exit Sub
-                End Try
+                Using connB = SQL_Fabrika().CreateConnection()
+                    connB.ConnectionString = EntegreNEt
+                    connB.Open()
+                    Dim cmdB = connB.CreateCommand() : cmdB.CommandText = "efatura_dokuman_getir"
+                    Dim myQuery As String = ""
+                    cmdB.CommandType = CommandType.StoredProcedure
+                    Dim SQLprm As Data.Common.DbParameter
+                    SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Id" : SQLprm.DbType = DbType.Int32
+                    SQLprm.Value = FATID
+                    cmdB.Parameters.Add(SQLprm)
+                    SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Tur" : SQLprm.DbType = DbType.Int32
+                    SQLprm.Value = FATTUR
+                    cmdB.Parameters.Add(SQLprm)
+                    SQLprm = cmdB.CreateParameter() : SQLprm.ParameterName = "@Kul_Tfrm" : SQLprm.DbType = DbType.String
+                    SQLprm.Value = KUL.tfrm
+                    cmdB.Parameters.Add(SQLprm)
+                    Dim dataAdp = SQL_Fabrika().CreateDataAdapter() : dataAdp.SelectCommand = cmdB
+                    EntegreSet = New DataSet
+                    Try
+                        dataAdp.Fill(EntegreSet, "table")
+                        RsBs = EntegreSet.Tables("table")
+                    Catch ex As Exception
+                        MKUTU("Xml Dosyası Bununamadı " & DIZINAR_YOL_DEFAULT & MyUrl & ".xml", "T", "Uyarı")
+                        Exit Sub
+                    End Try
+                End Using
 
                 FileSystem.FileOpen(1, DIZINAR_YOL_DEFAULT & MyUrl & ".xml", OpenMode.Output)
                 FileSystem.FileClose(1)
                 My.Computer.FileSystem.WriteAllBytes(DIZINAR_YOL_DEFAULT & MyUrl & ".xml", RsBs.Rows(0)("a_dosya"), False)
             Catch ex As Exception
                 FileSystem.FileClose(1)
+                ' No document (or a failed write) leaves no empty file behind to be taken for it next time.
+                If IO.File.Exists(DIZINAR_YOL_DEFAULT & MyUrl & ".xml") Then IO.File.Delete(DIZINAR_YOL_DEFAULT & MyUrl & ".xml")
             End Try
             If IO.File.Exists(DIZINAR_YOL_DEFAULT & MyUrl & ".xml") = False Then
                 MKUTU("Xml Dosyası Bununamadı " & DIZINAR_YOL_DEFAULT & MyUrl & ".xml", "T", "Uyarı")
@@ -83,7 +87,8 @@ Public Class EFaturaGoster
                     For Each xAttachmentNode As Xml.XmlNode In xNode.ChildNodes
                         If xAttachmentNode.Name = "cac:Attachment" Then
                             For Each xEmbeddedDocumentBinaryObject As Xml.XmlNode In xAttachmentNode.ChildNodes
-                                If xEmbeddedDocumentBinaryObject.Name = "cbc:EmbeddedDocumentBinaryObject" Then
+                                ' Only the stylesheet attachment; others, such as an embedded PDF, are not it.
+                                If xEmbeddedDocumentBinaryObject.Name = "cbc:EmbeddedDocumentBinaryObject" AndAlso LCase(xEmbeddedDocumentBinaryObject.Attributes("filename")?.Value).EndsWith(".xslt") Then
                                     myOzelgorunum = xAttachmentNode.InnerText
                                 End If
                             Next
@@ -142,6 +147,8 @@ Public Class EFaturaGoster
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         WebBrowser1.Document.Body.Style = "width:700px;zoom:100%;overflow-x:hidden;"
         If WebBrowser1.DocumentText.ToString.IndexOf("XML sayfası görüntülenemiyor") <> -1 Then
+            ' The XML with a stylesheet made anew is tried once; if that fails too, the page stays as it is.
+            If e.Url.LocalPath.EndsWith(".xml") Then Exit Sub
             EFaturaXLST_Olustur(FATURATUR, MyTur)
             WebBrowser1.Navigate(Application.StartupPath & "\eyaztemp\" & MyUrl & ".xml")
         Else

@@ -177,6 +177,7 @@ Public Class Iade
             ' message, which is shown as is.
             If Not IZBE.EarchiveCancel(NULA(DGV1, DGV1.X_Secili_Satir, "a_uid"), NULD(DGV1, DGV1.X_Secili_Satir, "a_tuttop"), CVP) Then
                 MKUTU(CVP, "T", "Uyarı")
+                IZBE.logout()
                 Exit Sub
             End If
         Catch ex As Exception

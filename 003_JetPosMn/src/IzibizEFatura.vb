@@ -119,7 +119,7 @@ Class IzibizEFatura
                     Return response.USER(0).ALIAS.ToString()
                 Case 2
                     For i = 0 To response.USER.Length() - 1
-                        If response.USER(i).ALIAS.ToString().IndexOf("pk", 0, response.USER(i).ALIAS.ToString().Length() - 1) <> -1 Then
+                        If response.USER(i).ALIAS.ToString().IndexOf("pk") <> -1 Then
                             Return response.USER(i).ALIAS.ToString()
                         End If
                     Next
@@ -342,6 +342,8 @@ Class IzibizEFatura
 
         request.HEADER_ONLY = "N"
         request.INVOICE_SEARCH_KEY = invoice_Search_Key_IN
+        ' saveInvoice writes the content as text, so it is asked for unzipped.
+        requestHeader.COMPRESSED = "N"
         request.REQUEST_HEADER = requestHeader
         Dim response As izibiz_efatura.INVOICE() = service.GetInvoice(request)
 
@@ -471,7 +473,7 @@ Class IzibizEFatura
         'earsiv connection
         ArchiveClient = New izibiz_earsiv.EFaturaArchive()
         Dim archiveRequest = New izibiz_earsiv.ArchiveInvoiceExtendedRequest()
-        Dim archiveRes(1) As izibiz_earsiv.ArchiveInvoiceExtendedContentINVOICE_PROPERTIES
+        Dim archiveRes(0) As izibiz_earsiv.ArchiveInvoiceExtendedContentINVOICE_PROPERTIES
         Dim archiveReq = New izibiz_earsiv.ArchiveInvoiceExtendedContentINVOICE_PROPERTIES()
         archiveRequest.REQUEST_HEADER = requestHeaderArsiv
         archiveReq.EARSIV_FLAG = izibiz_earsiv.FLAG_VALUE.Y

@@ -189,8 +189,8 @@ Public Class Musteri
                         Exit Sub
                     End Try
                     Try
-                        ' A found address overwrites whatever e-mail was typed. Any exception
-                        ' during the lookup ends the save without a message.
+                        ' A found address overwrites whatever e-mail was typed. A failed lookup
+                        ' stops the save with a message, as a failed login does.
                         Dim xmlResonse As String = iB.CheckUserByIdentifierToMail(txtKimlik.Metin.Text)
                         If xmlResonse <> "" Then
                             EFaturaKontrol = 1
@@ -208,6 +208,11 @@ Public Class Musteri
                             End If
                         End If
                     Catch ex As Exception
+                        Try
+                            iB.logout()
+                        Catch ex2 As Exception
+                        End Try
+                        MKUTU("E-Fatura Kullanıcı Sorgulaması Yapılamadı" & vbCrLf & ex.Message, "T", "Uyarı")
                         Exit Sub
                     End Try
                     iB.logout()

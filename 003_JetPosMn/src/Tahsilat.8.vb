@@ -293,7 +293,7 @@ Partial Public Class Tahsilat
 
                 VM.Kdv_Adlari = "Ö.İLETİŞİM V"
                 VM.Kdv_Oranlari = NULD(Tbl_KDV, I, "a_oivy")
-                VM.Kdv_Tutarlari = kurus(NULD(Tbl_KDV, I, "a_kdvtut") / FT.Fatura_Baslik.Fat_DovizKuru, 5)
+                VM.Kdv_Tutarlari = kurus(NULD(Tbl_KDV, I, "a_oivt") / FT.Fatura_Baslik.Fat_DovizKuru, 5)
                 VM.Kdv_VergiKodlari = "4080"
                 VM.Kdvsiz_Tutarlari = kurus(NULD(Tbl_KDV, I, "a_kdvsiztutar") / FT.Fatura_Baslik.Fat_DovizKuru, 5)
                 VM.Kdv_OzelMatrahAdi = ""
@@ -334,13 +334,13 @@ Partial Public Class Tahsilat
 
         ' One item per unit, VAT rate, stock, unit price, line type, special base and name. For
         ' line type 10 the price is taken as VAT-inclusive and reduced: 118 at 18% becomes 118 /
-        ' 1.18 = 100.
+        ' 1.18 = 100 (a_kdvsizfiy); a_sbrmfiy stays the stored price the breakdowns below match.
         Sql = ""
         Sql = "SELECT StokEbrm.a_kod as a_brm, SUM(StkhDet.a_sbrmmik) as a_sbrmmik, SUM(StkhDet.a_isktut) as a_isktut,Stok.a_kod,  "
         Sql &= " Stok.a_id, ISNULL(Men.a_kod,'') AS MENKOD , ISNULL(Men.a_adi,'') AS MENSEI , ISNULL(Stok.a_cpa,'') AS CPA  , ISNULL(Stok.a_gtip,'') AS GTIP ,"
         Sql &= " SUM(ISNULL(StkhDet.a_kdvtut,0)) as a_kdvtut, SUM(ISNULL(StkhDet.a_tutar,0)) as a_tutar, StkhDet.a_kdv, SUM(ISNULL(StkhDet.a_otvtut,0)) as a_otvtut,"
         Sql &= " SUM(StkhDet.a_oivt) as a_oivt,StkhDet.a_sbrmfiy,StkhDet.a_omtrhid, StkhDet.a_omtrhoran,"
-        Sql &= " CASE StkhDet.a_tur WHEN 10 THEN StkhDet.a_sbrmfiy / (1 + (StkhDet.a_kdv / 100 ) )  ELSE StkhDet.a_sbrmfiy END AS a_sbrmfiy ,"
+        Sql &= " CASE StkhDet.a_tur WHEN 10 THEN StkhDet.a_sbrmfiy / (1 + (StkhDet.a_kdv / 100 ) )  ELSE StkhDet.a_sbrmfiy END AS a_kdvsizfiy ,"
         ' The name column chosen here must match the GROUP BY choice below, or the query fails.
         ' a_fstoktur 0 uses the stock name; otherwise the line description is used.
         If NULN(Tbl_Firma, 0, "a_fstoktur") = 0 Then
@@ -372,7 +372,7 @@ Partial Public Class Tahsilat
             KL = New X_EFatura.Veri_MalHizmet()
             KL.Fatura_KalemKod = NULA(Tbl_Det, I, "a_kod")
             KL.Fatura_KalemAdi = NULA(Tbl_Det, I, "a_adi")
-            KL.Fatura_KalemBirimFiyat = kurus(NULD(Tbl_Det, I, "a_sbrmfiy") / FT.Fatura_Baslik.Fatura_DovizKuru, 5)
+            KL.Fatura_KalemBirimFiyat = kurus(NULD(Tbl_Det, I, "a_kdvsizfiy") / FT.Fatura_Baslik.Fatura_DovizKuru, 5)
             KL.Fatura_KalemBirimKod = NULA(Tbl_Det, I, "a_brm")
             KL.Fatura_KalemEFatID = NULN(Tbl_Det, I, "a_id")
             KL.Fatura_MenseiKod = NULA(Tbl_Det, I, "MENKOD")
@@ -451,6 +451,7 @@ Partial Public Class Tahsilat
                 If NULD(Tbl_Stk, 0, "a_kdvtevtut") <> 0 And NULD(Tbl_Stk, 0, "a_kdvtevora") <> 0 Then
                     VMM = New X_EFatura.Veri_MalHizmetKdvBilgisi()
                     VMM.Kdv_Adlari = "KDV TEVKİFAT"
+                    VMM.Kdv_StokIDSira = I
                     VMM.Kdv_Oranlari = NULD(Tbl_Stk, 0, "a_kdvtevora")
                     VMM.Kdv_Tutarlari = kurus(NULD(Tbl_KDV, J, "a_kdvtut") * NULD(Tbl_Stk, 0, "a_kdvtevora") / 100 / FT.Fatura_Baslik.Fat_DovizKuru, 5)
                     VMM.Kdv_VergiKodlari = "9015"

@@ -165,5 +165,49 @@ Public Class EFaturaTests
             Assert.Contains(metin, html)
         Next
         Assert.True(IO.File.Exists(tempPath & "/ubl.css"))
+
+        ' A document with its own stylesheet attached, and a PDF attached after it: the stylesheet draws it.
+        Dim xslt As String = "<xsl:stylesheet version=""1.0"" xmlns:xsl=""http://www.w3.org/1999/XSL/Transform""><xsl:template match=""/""><html><body>Özel görünüm</body></html></xsl:template></xsl:stylesheet>"
+        Dim ek = Function(dosya As String, icerik As String) <cac:AdditionalDocumentReference><cac:Attachment>
+                                                                 <cbc:EmbeddedDocumentBinaryObject filename=<%= dosya %>><%= strToBase64(icerik) %></cbc:EmbeddedDocumentBinaryObject>
+                                                             </cac:Attachment></cac:AdditionalDocumentReference>
+        Dim ozel As String = Guid.NewGuid.ToString()
+        Dim belge = XDocument.Load(FT.Fatura_Baslik.Entegrasyon_XmlYol & ad & ".xml")
+        belge.Root.<cbc:UUID>.Single().AddAfterSelf(ek("ozel.xslt", xslt), ek("fatura.pdf", "%PDF-1.4 fatura"))
+        belge.Save(FT.Fatura_Baslik.Entegrasyon_XmlYol & ozel & ".xml")
+        Using y As New MkutuYanit("Tamam"), F As New EFaturaGoster With {.MyUrl = ozel, .FATID = 0, .FATTUR = 10, .MyTur = "C", .FATURATUR = "E-ARŞİV"}
+            F.Show()
+            Assert.Empty(y.Mesajlar)
+        End Using
+        Assert.Contains("Özel görünüm", IO.File.ReadAllText(tempPath & "\" & ozel & ".html"))
+
+        ' A document recorded nowhere is reported, and no empty file is left to be taken for it next time.
+        Dim yok As String = Guid.NewGuid.ToString()
+        Using y As New MkutuYanit("Tamam"), F As New EFaturaGoster With {.MyUrl = yok, .FATID = -1, .FATTUR = 10, .MyTur = "C", .FATURATUR = "E-ARŞİV"}
+            F.Show()
+            Assert.StartsWith("Xml Dosyası Bununamadı", y.Mesajlar.Single)
+        End Using
+        Assert.False(IO.File.Exists(FT.Fatura_Baslik.Entegrasyon_XmlYol & yok & ".xml"))
+    End Sub
+
+    <Fact>
+    Public Sub Xml_Hazirla_iletisim_vergisi_tevkifat_ve_KDVsiz_birim_fiyat()
+        ' Two sold lines at VAT-inclusive prices: 2 x 118.00 (18% VAT, 5% communication tax 10.00) and 1 x 59.00
+        ' (18% VAT); half of the VAT withheld.
+        Dim id As Integer = Sira.Next(100000, 999999)
+        Yaz("DELETE FROM " & KUL.tper & "stkhmas WHERE a_tur = 10 AND a_id = @p0", id)
+        Yaz("DELETE FROM " & KUL.tper & "stkhdet WHERE a_tur = 10 AND a_id = @p0", id)
+        Yaz("INSERT INTO " & KUL.tper & "stkhmas (a_tur, a_id, a_tarih, a_vadetarihi, a_ctime, a_cari_id, a_did, a_dkur, a_tuttop, a_kdvtop, a_isktop, a_otvtop, a_oivt, a_kdvtevtut, a_kdvtevora)" &
+            " VALUES (10, @p0, @p1, @p1, '10:00:00', 1, 0, 1, 295, 45, 0, 0, 10, 22.5, 50)", id, Date.Today)
+        Yaz("INSERT INTO " & KUL.tper & "stkhdet (a_tur, a_id, a_sira, a_stok_id, a_fattur, a_fatid, a_sbrm, a_mik, a_sbrmmik, a_brmfiy, a_sbrmfiy, a_kdv, a_kdvtut, a_tutar, a_oivy, a_oivt, a_isktut, a_otvtut)" &
+            " VALUES (10, @p0, 1, 1, 10, @p0, N'ADET', 2, 2, 118, 118, 18, 36, 236, 5, 10, 0, 0), (10, @p0, 2, 3, 10, @p0, N'ADET', 1, 1, 59, 59, 18, 9, 59, 0, 0, 0, 0)", id)
+        Dim FT As New X_EFatura, KL As New X_EFatura.Veri_MalHizmet, VMM As New X_EFatura.Veri_MalHizmetKdvBilgisi, VM As New X_EFatura.Veri_KdvBilgisi
+        Using T As New Tahsilat
+            T.Xml_Hazirla(10, id, FT, KL, VMM, VM, "E-ARŞİV", 0, 0)
+        End Using
+        Assert.Equal(10.0, FT.Kdv_Satirlari.Single(Function(v) v.Kdv_VergiKodlari = "4080").Kdv_Tutarlari)
+        ' Each item's unit price without VAT, and its withholding row pointing at the item itself.
+        Assert.Equal({"STK001 100", "STK003 50"}, FT.Fatura_Satirlari.Select(Function(k) k.Fatura_KalemKod & " " & k.Fatura_KalemBirimFiyat).OrderBy(Function(a) a).ToArray())
+        Assert.All(FT.Fatura_Satirlari, Sub(k) Assert.Equal(k.Fatura_KalemSiraNo - 1, k.Kdv_Satirlari.Single(Function(v) v.Kdv_VergiKodlari = "9015").Kdv_StokIDSira))
     End Sub
 End Class

@@ -4,7 +4,7 @@ Public Class MusteriTests
     Inherits Baslangic
 
     ' Codes of the cards these tests make; gone again before each test.
-    Private Shared ReadOnly Kodlar() As String = {"12345678950", "12345678951", "1234567890", "1111111111", "5555555555"}
+    Private Shared ReadOnly Kodlar() As String = {"12345678950", "12345678951", "1234567890", "1111111111", "5555555555", "4444444444"}
 
     Public Sub New()
         LSEHIR = "ANKARA"
@@ -147,6 +147,10 @@ Public Class MusteriTests
         Dim k As DataTable = Kart("1234567890")
         Assert.Equal({"1234567890", "", "Kadıköy", "urn:mail:defaultpk@ornek.test", "1"},
                      {NULA(k, 0, "a_vn"), NULA(k, 0, "a_tckimlik"), NULA(k, 0, "a_vd"), NULA(k, 0, "a_femail"), NULA(k, 0, "a_efatkontrol")})
+
+        ' A PK alias with nothing after its marker is found too.
+        Kaydet(0, True, "4444444444", "Son Etiket Ltd. Şti.", "info@sonetiket.test")
+        Assert.Equal({"urn:mail:defaultpk", "1"}, {NULA(Kart("4444444444"), 0, "a_femail"), NULA(Kart("4444444444"), 0, "a_efatkontrol")})
 
         ' Not at izibiz: with EFYSKontrol the connector is asked next.
         EFYSKontrol = True
