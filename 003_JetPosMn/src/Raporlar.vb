@@ -67,12 +67,12 @@ Public Class Raporlar
         Label2.Text = eyaz.TTAR.TARIH
         Label4.Text = eyaz.TTAR.TARIH
         Label16.Text = "00:00:00"
-        Label17.Text = "23:59:00"
+        Label17.Text = "23:59:59"
         ' The pickers are set to the same times the labels show, so the first spin starts from the
         ' visible value. Setting them raises ValueChanged, which writes the same text back into
         ' the labels.
         BasSaat.Value = New DateTime(Date.Now.Year, Date.Now.Month, Date.Now.Day, 0, 0, 0)
-        BitSaat.Value = New DateTime(Date.Now.Year, Date.Now.Month, Date.Now.Day, 23, 59, 0)
+        BitSaat.Value = New DateTime(Date.Now.Year, Date.Now.Month, Date.Now.Day, 23, 59, 59)
 
         eyaz.Lisan_Yukle("JetPos", Me)
 

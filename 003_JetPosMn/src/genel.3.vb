@@ -6,7 +6,8 @@ Partial Module genel
     ''' <summary>
     ''' Returns a start date as text for a form's saved date filter. It reads the current user's row
     ''' for this form, takes base set 1 or 2 from Nosu, picks a base date, then shifts it by Sabit
-    ''' units. Any missing or unknown setting falls back to today (TTAR.TARIH).
+    ''' units; with no offset the base date itself. A missing row or an unknown setting falls back
+    ''' to today (TTAR.TARIH).
     ''' </summary>
     Public Function TARIH_FILTE_OKU(ByVal Nosu As Integer, ByVal Form_Adi As String) As String
         Dim Sorgu As String = ""
@@ -71,8 +72,10 @@ Partial Module genel
                     TARIH_FILTE_OKU = Microsoft.VisualBasic.DateAdd(DateInterval.Year, Sabit, CDate(TARIH_FILTE_OKU))
                 Case "-Yıl"
                     TARIH_FILTE_OKU = Microsoft.VisualBasic.DateAdd(DateInterval.Year, Sabit * -1, CDate(TARIH_FILTE_OKU))
-                ' An empty or unknown offset returns today and discards the chosen base date, so
-                ' "02 Yılın Başı" with no offset yields today rather than 1 January.
+                ' With no offset the base date stands, so "02 Yılın Başı" alone yields 1 January;
+                ' an unknown offset returns today.
+                Case ""
+                    Exit Function
                 Case Else
                     TARIH_FILTE_OKU = TTAR.TARIH : Exit Function
             End Select
@@ -159,9 +162,8 @@ Partial Module genel
         Dim sMin As Integer = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location).FileMinorPart
         Dim sBuil As Integer = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location).FileBuildPart
         Dim sProd As String = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location).ProductVersion
-        ' Str pads non-negative numbers with a leading space, so version 1.2.3 comes out as " 1.
-        ' 2. 3" and callers get that exact text.
-        Return Str(sMaj) & "." & Str(sMin) & "." & Str(sBuil)
+        ' Version 1.2.3 comes out as "1.2.3".
+        Return sMaj & "." & sMin & "." & sBuil
     End Function
     Public Function demo(ByVal modul As String) As Boolean
         Dim Sorgu As String
@@ -491,6 +493,7 @@ Partial Module genel
             sSTR = sSTR & vbNewLine & reg.GetValue("VendorIdentifier") '8
         Catch ex As Exception
         End Try
+        reg?.Close()
         reg = Registry.LocalMachine
         reg = reg.OpenSubKey("HARDWARE\\DESCRIPTION\\System")
         Try
@@ -509,6 +512,7 @@ Partial Module genel
             sSTR = sSTR & vbNewLine & String.Join(", ", {reg.GetValue("VideoBiosVersion")}) '12
         Catch ex As Exception
         End Try
+        reg?.Close()
         Try
             sSTR = sSTR & vbNewLine & Environment.OSVersion.ToString() '13
         Catch ex As Exception

@@ -95,7 +95,7 @@ Partial Module genel
             Exit Sub
         End Try
 
-        Rename(Exe_yolu & "eyazdll4.dll", Exe_yolu & "eyazdll4.tmp") 'dll Dosya Adı Değiştirildi / Bu Dosya winrar ile Zıplanamaz 
+        If File.Exists(Exe_yolu & "eyazdll4.dll") Then Rename(Exe_yolu & "eyazdll4.dll", Exe_yolu & "eyazdll4.tmp") 'dll Dosya Adı Değiştirildi / Bu Dosya winrar ile Zıplanamaz 
 
         Try
             Process.Start("winrar.exe", " x """ & Exe_yolu & "eyazdll4.rar"" """ & Exe_yolu & """")
@@ -254,8 +254,8 @@ SYNCTAMAM:
             If Sat_Birlestir Then
                 If VAR_MI("bfis.sql") Then
                     str = File.ReadAllText("bfis.sql")
-                    str = str.Replace("tbl_001_", KUL.tfrm)
                     str = str.Replace("tbl_001_01_", KUL.tper)
+                    str = str.Replace("tbl_001_", KUL.tfrm)
                     str = str.Replace("<#01fisturu#>", TUR)
                     str = str.Replace("<#02fisnosu#>", ID)
                 Else
@@ -265,8 +265,8 @@ SYNCTAMAM:
             Else
                 If VAR_MI("fis.sql") Then
                     str = File.ReadAllText("fis.sql")
-                    str = str.Replace("tbl_001_", KUL.tfrm)
                     str = str.Replace("tbl_001_01_", KUL.tper)
+                    str = str.Replace("tbl_001_", KUL.tfrm)
                     str = str.Replace("<#01fisturu#>", TUR)
                     str = str.Replace("<#02fisnosu#>", ID)
                 Else
@@ -291,6 +291,7 @@ SYNCTAMAM:
             Try
                 FR_Bas.Show()
             Catch ex As Exception
+                MKUTU("HATA : " & ex.Message, "T", "Uyarı")
             End Try
 
         End If

@@ -126,8 +126,8 @@ Public Class GenelTests
         Dim bugun As Date = Date.Today
         Assert.Equal(New Date(bugun.Year, 1, 11).ToShortDateString, TARIH_FILTE_OKU(1, "TestForm"))
         Assert.Equal(New Date(bugun.Year, bugun.Month, 1).AddMonths(-1).ToShortDateString, TARIH_FILTE_OKU(2, "TestForm"))
-        ' No offset, or no saved row, gives today.
-        Assert.Equal(TTAR.TARIH, TARIH_FILTE_OKU(1, "BosFonks"))
+        ' No offset keeps the base date; no saved row gives today.
+        Assert.Equal("01.01." & bugun.Year, TARIH_FILTE_OKU(1, "BosFonks"))
         Assert.Equal(TTAR.TARIH, TARIH_FILTE_OKU(1, "KayitsizForm"))
     End Sub
 
