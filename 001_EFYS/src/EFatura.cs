@@ -1,5 +1,4 @@
 using System;
-using System.Linq;
 using System.Text;
 
 
@@ -20,8 +19,6 @@ namespace EFYS
 
         public string CariSorgula(string vergino)
         {
-
-
             var client = new WellevioEFat.connectorService();
             WellevioEFat.eFaturaKullanici[] result = client.efaturaKullaniciBilgisi(vergino);
             switch (result.Length)
@@ -45,10 +42,8 @@ namespace EFYS
 
         public int BelgeYanitKontrol()
         {
-
             var client = new WellevioEFat.connectorService();
-            var result = new WellevioEFat.gidenBelgeDurum();
-            result = client.gidenBelgeDurumSorgula(vergi_TcKimlikNo, Oid);
+            var result = client.gidenBelgeDurumSorgula(vergi_TcKimlikNo, Oid);
             return result.yanitDurumu;
         }
         public string Gonder()
@@ -61,14 +56,12 @@ namespace EFYS
             // the document up by it.
             Oid = client.belgeGonder(vergi_TcKimlikNo, belge_Turu, belge_No, veriler, belge_Hash, mime_Type, belge_Versiyon);
 
-
             WellevioEFat.gidenBelgeDurum result;
 
             // Polls every five seconds for as long as durum stays 1; any other value ends the
             // wait.
             while (true)
             {
-                result = new WellevioEFat.gidenBelgeDurum();
                 result = client.gidenBelgeDurumSorgula(vergi_TcKimlikNo, Oid);
                 if (result.durum != 1)
                 {
@@ -98,6 +91,5 @@ namespace EFYS
             }
             return sb.ToString();
         }
-
     }
 }
