@@ -1,5 +1,4 @@
 using System;
-using System.Linq;
 using System.Text;
 using System.Management;
 using ELisansController;
@@ -14,8 +13,8 @@ namespace ELisansExtensions
 		protected static string GetOperatingSystemInfo()
 		{
 			String txtResults = String.Empty;
-			ManagementObjectSearcher mo = new ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem");
-			foreach (ManagementObject os in mo.Get().Cast<ManagementObject>())
+			ManagementObjectSearcher searcher = new ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem");
+			foreach (ManagementObject os in searcher.Get())
 			{
 				os.Get();
 				txtResults += String.Format("--------- İşletim Sistemi Bilgileri ---------{8} Caption : {0} {8} Code Set : {1} {8} CSName : {2} {8} InstallDate : {3} {8} OSArchitecture : {4} {8} RegisteredUser : {5} {8} SystemDrive : {6} {8} Version : {7} {8}",
@@ -34,13 +33,13 @@ namespace ELisansExtensions
 		protected static string GetLogicalDiskInfo()
 		{
 			String txtResults = String.Empty;
-			ManagementObjectSearcher mo = new ManagementObjectSearcher("SELECT * FROM Win32_LogicalDisk");
-			foreach (ManagementObject os in mo.Get().Cast<ManagementObject>())
+			ManagementObjectSearcher searcher = new ManagementObjectSearcher("SELECT * FROM Win32_LogicalDisk");
+			foreach (ManagementObject disk in searcher.Get())
 			{
-				os.Get();
+				disk.Get();
 				txtResults += String.Format("---------- Disk Bilgileri ---------{2} Name : {0} {2} VolumeSerialNumber : {1} {2}",
-					os["Name"],
-					os["VolumeSerialNumber"],
+					disk["Name"],
+					disk["VolumeSerialNumber"],
 					Environment.NewLine);
 			}
 
@@ -49,16 +48,16 @@ namespace ELisansExtensions
 		protected static string GetProcessorInfo()
 		{
 			String txtResults = String.Empty;
-			ManagementObjectSearcher mo = new ManagementObjectSearcher("SELECT * FROM Win32_Processor");
-			foreach (ManagementObject os in mo.Get().Cast<ManagementObject>())
+			ManagementObjectSearcher searcher = new ManagementObjectSearcher("SELECT * FROM Win32_Processor");
+			foreach (ManagementObject processor in searcher.Get())
 			{
-				os.Get();
+				processor.Get();
 				txtResults += String.Format("---------- İşlemci Bilgileri ----------{5} Architecture : {0} {5} Description : {1}{5} Manufacturer : {2} {5} Name : {3} {5} ProcessorID : {4} {5}",
-					os["Architecture"],
-					os["Description"],
-					os["Manufacturer"],
-					os["Name"],
-					os["ProcessorID"],
+					processor["Architecture"],
+					processor["Description"],
+					processor["Manufacturer"],
+					processor["Name"],
+					processor["ProcessorID"],
 					Environment.NewLine);
 			}
 			return txtResults;
@@ -66,15 +65,15 @@ namespace ELisansExtensions
 		protected static string GetBiosInfo()
 		{
 			String txtResults = String.Empty;
-			ManagementObjectSearcher mo = new ManagementObjectSearcher("SELECT * FROM Win32_BIOS");
-			foreach (ManagementObject os in mo.Get().Cast<ManagementObject>())
+			ManagementObjectSearcher searcher = new ManagementObjectSearcher("SELECT * FROM Win32_BIOS");
+			foreach (ManagementObject bios in searcher.Get())
 			{
-				os.Get();
+				bios.Get();
 				txtResults += String.Format("---------- BIOS Bilgileri ----------{4} Manufacturer : {0} {4} Name : {1} {4} SerialNumber : {2} {4} Description : {3}",
-					os["Manufacturer"],
-					os["Name"],
-					os["SerialNumber"],
-					os["Description"],
+					bios["Manufacturer"],
+					bios["Name"],
+					bios["SerialNumber"],
+					bios["Description"],
 					Environment.NewLine);
 			}
 			return txtResults;
@@ -83,8 +82,8 @@ namespace ELisansExtensions
 		{
 			get
 			{
-				ManagementObjectSearcher mo = new ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem");
-				foreach (ManagementObject os in mo.Get().Cast<ManagementObject>())
+				ManagementObjectSearcher searcher = new ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem");
+				foreach (ManagementObject os in searcher.Get())
 				{
 					os.Get();
 					return os["CSName"].ToString();
@@ -132,14 +131,12 @@ namespace ELisansExtensions
 		}
 		public static HwInfo GetAll()
 		{
-			var retVal = new HwInfo()
+			return new HwInfo()
 			{
 				VolumeInfo = GetVolumeInfo(),
 				HardwareInfo = GetSystemInfo(),
 				ComputerName = HardwareInfo.ComputerName
 			};
-
-			return retVal;
 		}
 	}
 }

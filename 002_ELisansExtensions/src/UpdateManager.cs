@@ -52,12 +52,11 @@ namespace ELisansExtensions
 				UpdateProgress.Add(info);
 				WebClient wClient = new WebClient();
 				Uri uri = new Uri(update.UpdatePath);
-				var update1 = update;
 				wClient.DownloadDataCompleted += (o, e) =>
 				{
 					// A failed download has no result: its file is Aborted and no earlier copy is left to install.
 					file = e.Error == null ? e.Result : null;
-					string savePath = path + "\\" + update1.FileName;
+					string savePath = path + "\\" + update.FileName;
 					if (System.IO.File.Exists(savePath))
 						System.IO.File.Delete(savePath);
 
@@ -72,10 +71,10 @@ namespace ELisansExtensions
 					lock (UpdateProgress)
 					for (int i = 0; i < UpdateProgress.Count; i++)
 					{
-						if (UpdateProgress[i].FileName == update1.FileName && UpdateProgress[i].Status != UpdateDownloadStatus.Completed)
+						if (UpdateProgress[i].FileName == update.FileName && UpdateProgress[i].Status != UpdateDownloadStatus.Completed)
 						{
 							UpdateProgress.Remove(UpdateProgress[i]);
-							UpdateProgress.Add(new UpdateDownloadInfo { FileName = update1.FileName, Status = file != null ? UpdateDownloadStatus.Completed : UpdateDownloadStatus.Aborted });
+							UpdateProgress.Add(new UpdateDownloadInfo { FileName = update.FileName, Status = file != null ? UpdateDownloadStatus.Completed : UpdateDownloadStatus.Aborted });
 						}
 					}
 
@@ -138,7 +137,7 @@ namespace ELisansExtensions
 				{
 					string fileName = Path.GetFileName(zipFile);
 					fileName = fileName.Trim('\"');
-					char lastChar = update.ExtractPath.Last<char>(); //Okunan karakter a-Z 0-9 ise işlem yapma
+					char lastChar = update.ExtractPath.Last(); //Okunan karakter a-Z 0-9 ise işlem yapma
 					if (lastChar != '\\' && !char.IsLetterOrDigit(lastChar))
 						update.ExtractPath = update.ExtractPath.Substring(0, update.ExtractPath.Length - 1); //Son karakter '\' değilse ve bir harf ya da sayı değilse son karakteri sil
 					if (File.Exists(update.ExtractPath.TrimEnd('\\') + "\\" + fileName + ".eskisurum"))
