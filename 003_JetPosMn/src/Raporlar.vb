@@ -91,12 +91,12 @@ Public Class Raporlar
         Dim sTB3 As DataTable = New DataTable
         Dim sTB4 As DataTable = New DataTable
 
-        Dim okendo As String = ""
+        Dim sKullaniciIDler As String = ""
 
-        Dim Kont0 As Integer = 0
+        Dim Eslesti As Integer = 0
         Dim Kont1 As Double = 0
-        Dim KontB As Double = 0
-        Dim KontA As Double = 0
+        Dim TLBakiye As Double = 0
+        Dim DovizBakiye As Double = 0
         Dim ab As Integer = 0
 
         ' The label texts are parsed with the current culture. They must stay in the short date
@@ -186,7 +186,7 @@ Public Class Raporlar
         sSQL += "                                 WHERE (a_subeid = " & SUBE_LOCAL & ")"
         sSQL += "                                 )) "
         sSQL += " AND (nakitgc.a_tur = 30)"
-        If okendo <> "" Then sSQL += "  AND (nakitgc.a_cuser IN(" & okendo & ")) "
+        If sKullaniciIDler <> "" Then sSQL += "  AND (nakitgc.a_cuser IN(" & sKullaniciIDler & ")) "
         sSQL += "  AND (nakitgc.a_tarih + ' ' +  nakitgc.a_ctime BETWEEN '" & TR2UK(EKRAN_TR.ToShortDateString) & " " & Label16.Text & "' AND '" & TR2UK(EKRAN_TR2.ToShortDateString) & " " & Label17.Text & "')  "
         sSQL += " GROUP BY referans.a_adi, doviz.a_kod"
         sTB3 = SQL_TABLO(L_SQL, sSQL, "T", False, False, False)
@@ -212,32 +212,32 @@ Public Class Raporlar
         ' leaves type "" empty. Example: receipts 500, payments 650 gives a_bakiye 150 with type
         ' "A".
         For Kont1 = 0 To sTB3.Rows.Count - 1
-            Kont0 = 0
-            KontB = 0
+            Eslesti = 0
+            TLBakiye = 0
             For ab = 0 To sTB4.Rows.Count - 1
                 If NULA(sTB3, Kont1, "a_adi") = NULA(sTB4, ab, "a_adi") Then
                     If NULA(sTB3, Kont1, "a_kod") = NULA(sTB4, ab, "a_kod") Then
-                        Kont0 = 1
+                        Eslesti = 1
                         sTB4.Rows(ab).Item("a_dtuta") = NULA(sTB3, Kont1, "a_dtut")
                         sTB4.Rows(ab).Item("a_tuta") = NULA(sTB3, Kont1, "a_tut")
-                        KontB = NULD(sTB4, ab, "a_tutb") - NULD(sTB4, ab, "a_tuta")
+                        TLBakiye = NULD(sTB4, ab, "a_tutb") - NULD(sTB4, ab, "a_tuta")
                         ' The foreign balance takes the sign decided by the TL difference, not its
                         ' own. With TL +100 and currency -20, a_dbakiye is stored as -20 under
                         ' type "B".
-                        KontA = NULD(sTB4, ab, "a_dtutb") - NULD(sTB4, ab, "a_dtuta")
-                        If KontB = 0 Then
+                        DovizBakiye = NULD(sTB4, ab, "a_dtutb") - NULD(sTB4, ab, "a_dtuta")
+                        If TLBakiye = 0 Then
                             sTB4.Rows(ab).Item("a_bakiye") = 0
                             sTB4.Rows(ab).Item("a_dbakiye") = 0
                             sTB4.Rows(ab).Item("a_bakiyetur") = ""
                         End If
-                        If KontB > 0 Then
-                            sTB4.Rows(ab).Item("a_bakiye") = KontB
-                            sTB4.Rows(ab).Item("a_dbakiye") = KontA
+                        If TLBakiye > 0 Then
+                            sTB4.Rows(ab).Item("a_bakiye") = TLBakiye
+                            sTB4.Rows(ab).Item("a_dbakiye") = DovizBakiye
                             sTB4.Rows(ab).Item("a_bakiyetur") = "B"
                         End If
-                        If KontB < 0 Then
-                            sTB4.Rows(ab).Item("a_bakiye") = KontB * -1
-                            sTB4.Rows(ab).Item("a_dbakiye") = KontA * -1
+                        If TLBakiye < 0 Then
+                            sTB4.Rows(ab).Item("a_bakiye") = TLBakiye * -1
+                            sTB4.Rows(ab).Item("a_dbakiye") = DovizBakiye * -1
                             sTB4.Rows(ab).Item("a_bakiyetur") = "A"
                         End If
                     End If
@@ -246,7 +246,7 @@ Public Class Raporlar
 
             ' A payment with no matching receipt row gets its own row: receipts 0, balance equal
             ' to the payment, type "A".
-            If Kont0 = 0 Then
+            If Eslesti = 0 Then
                 sTB4.Rows.Add()
                 sTB4.Rows(sTB4.Rows.Count - 1).Item("a_adi") = NULA(sTB3, Kont1, "a_adi")
                 sTB4.Rows(sTB4.Rows.Count - 1).Item("a_kod") = NULA(sTB3, Kont1, "a_kod")
@@ -315,29 +315,29 @@ Public Class Raporlar
         ' Bank rows are matched on bank name alone, since there is no currency column. The sign
         ' rules are the same as for the cash desks.
         For Kont1 = 0 To sTBb.Rows.Count - 1
-            Kont0 = 0
-            KontB = 0
+            Eslesti = 0
+            TLBakiye = 0
             For ab = 0 To sTBt.Rows.Count - 1
                 If NULA(sTBb, Kont1, "a_adi") = NULA(sTBt, ab, "a_adi") Then
-                    Kont0 = 1
+                    Eslesti = 1
                     sTBt.Rows(ab).Item("a_tuta") = NULA(sTBb, Kont1, "a_tut")
-                    KontB = NULD(sTBt, ab, "a_tutb") - NULD(sTBt, ab, "a_tuta")
-                    If KontB = 0 Then
+                    TLBakiye = NULD(sTBt, ab, "a_tutb") - NULD(sTBt, ab, "a_tuta")
+                    If TLBakiye = 0 Then
                         sTBt.Rows(ab).Item("a_bakiye") = 0
                         sTBt.Rows(ab).Item("a_bakiyetur") = ""
                     End If
-                    If KontB > 0 Then
-                        sTBt.Rows(ab).Item("a_bakiye") = KontB
+                    If TLBakiye > 0 Then
+                        sTBt.Rows(ab).Item("a_bakiye") = TLBakiye
                         sTBt.Rows(ab).Item("a_bakiyetur") = "B"
                     End If
-                    If KontB < 0 Then
-                        sTBt.Rows(ab).Item("a_bakiye") = KontB * -1
+                    If TLBakiye < 0 Then
+                        sTBt.Rows(ab).Item("a_bakiye") = TLBakiye * -1
                         sTBt.Rows(ab).Item("a_bakiyetur") = "A"
                     End If
                 End If
             Next
 
-            If Kont0 = 0 Then
+            If Eslesti = 0 Then
                 sTBt.Rows.Add()
                 If sTBt.Rows.Count - 1 = -1 Then sTBt.Rows.Add()
                 sTBt.Rows(sTBt.Rows.Count - 1).Item("a_adi") = NULA(sTBb, Kont1, "a_adi")
@@ -378,7 +378,7 @@ Public Class Raporlar
         Tahil.Columns.Add("a_adi", GetType(String))
         Tahil.Columns.Add("a_perkod", GetType(String))
         Tahil.Columns.Add("a_peradi", GetType(String))
-        Dim okendo As String = ""
+        Dim sKullaniciIDler As String = ""
 
 
         sTB1 = DGV1.DataSource
@@ -478,8 +478,8 @@ Public Class Raporlar
         Dim sTB As DataTable = New DataTable
         Dim ab As Integer = 0
         Dim ToplamTutar As Double = 0
-        Dim ingrid As Double = 0
-        Dim Toplamodeme As Double = 0
+        Dim AcikHesap As Double = 0
+        Dim NetToplam As Double = 0
         Dim Toplam10 As Double = 0
         Dim Toplam12 As Double = 0
 
@@ -531,22 +531,22 @@ Public Class Raporlar
         sTB = SQL_TABLO(L_SQL, sSQL, "T", False, False, False)
 
         For ab = 0 To sTB.Rows.Count - 1
-            ingrid += NULD(sTB, ab, "a_tutar") - NULD(sTB, ab, "a_tahtut")
+            AcikHesap += NULD(sTB, ab, "a_tutar") - NULD(sTB, ab, "a_tahtut")
         Next ab
 
 
         ' Each total label shows the absolute value, and the matching small label holds the side:
         ' "B" when positive, "A" when negative.
-        If ingrid = 0 Then
+        If AcikHesap = 0 Then
             Label14.Text = "0.00"
             Label15.Text = "0.00"
         End If
-        If ingrid < 0 Then
-            Label14.Text = Format(ingrid * -1, "##,###.#0")
+        If AcikHesap < 0 Then
+            Label14.Text = Format(AcikHesap * -1, "##,###.#0")
             Label15.Text = "A"
         End If
-        If ingrid > 0 Then
-            Label14.Text = Format(ingrid, "##,###.#0")
+        If AcikHesap > 0 Then
+            Label14.Text = Format(AcikHesap, "##,###.#0")
             Label15.Text = "B"
         End If
 
@@ -554,8 +554,8 @@ Public Class Raporlar
         ' zero balance and add nothing. Only the TL balance column is used, including for
         ' foreign-currency rows.
         For ab = 0 To XGrid1.Rows.Count - 1
-            If NULA(XGrid1, ab, "a_bakiyetur") = "A" Then Toplamodeme = Toplamodeme - NULD(XGrid1, ab, "a_bakiye") : ToplamTutar = ToplamTutar - NULD(XGrid1, ab, "a_bakiye")
-            If NULA(XGrid1, ab, "a_bakiyetur") = "B" Then Toplamodeme = Toplamodeme + NULD(XGrid1, ab, "a_bakiye") : ToplamTutar = ToplamTutar + NULD(XGrid1, ab, "a_bakiye")
+            If NULA(XGrid1, ab, "a_bakiyetur") = "A" Then NetToplam = NetToplam - NULD(XGrid1, ab, "a_bakiye") : ToplamTutar = ToplamTutar - NULD(XGrid1, ab, "a_bakiye")
+            If NULA(XGrid1, ab, "a_bakiyetur") = "B" Then NetToplam = NetToplam + NULD(XGrid1, ab, "a_bakiye") : ToplamTutar = ToplamTutar + NULD(XGrid1, ab, "a_bakiye")
         Next
 
         If ToplamTutar = 0 Then
@@ -570,13 +570,13 @@ Public Class Raporlar
             Label8.Text = Format(ToplamTutar, "##,###.#0")
             Label22.Text = "B"
         End If
-        ' Only the per-grid total is reset. Toplamodeme keeps the cash result so the bank rows add
+        ' Only the per-grid total is reset. NetToplam keeps the cash result so the bank rows add
         ' to it. Example: cash 300 "B" and bank 120 "A" give a net of 180 "B".
         ToplamTutar = 0
 
         For ab = 0 To XGrid2.Rows.Count - 1
-            If NULA(XGrid2, ab, "a_bakiyetur") = "A" Then Toplamodeme = Toplamodeme - NULD(XGrid2, ab, "a_bakiye") : ToplamTutar = ToplamTutar - NULD(XGrid2, ab, "a_bakiye")
-            If NULA(XGrid2, ab, "a_bakiyetur") = "B" Then Toplamodeme = Toplamodeme + NULD(XGrid2, ab, "a_bakiye") : ToplamTutar = ToplamTutar + NULD(XGrid2, ab, "a_bakiye")
+            If NULA(XGrid2, ab, "a_bakiyetur") = "A" Then NetToplam = NetToplam - NULD(XGrid2, ab, "a_bakiye") : ToplamTutar = ToplamTutar - NULD(XGrid2, ab, "a_bakiye")
+            If NULA(XGrid2, ab, "a_bakiyetur") = "B" Then NetToplam = NetToplam + NULD(XGrid2, ab, "a_bakiye") : ToplamTutar = ToplamTutar + NULD(XGrid2, ab, "a_bakiye")
         Next
 
         If ToplamTutar = 0 Then
@@ -592,16 +592,16 @@ Public Class Raporlar
             Label24.Text = "B"
         End If
 
-        If Toplamodeme = 0 Then
+        If NetToplam = 0 Then
             Label9.Text = "0.00"
             Label23.Text = "0.00"
         End If
-        If Toplamodeme < 0 Then
-            Label9.Text = Format(Toplamodeme * -1, "##,###.#0")
+        If NetToplam < 0 Then
+            Label9.Text = Format(NetToplam * -1, "##,###.#0")
             Label23.Text = "A"
         End If
-        If Toplamodeme > 0 Then
-            Label9.Text = Format(Toplamodeme, "##,###.#0")
+        If NetToplam > 0 Then
+            Label9.Text = Format(NetToplam, "##,###.#0")
             Label23.Text = "B"
         End If
     End Sub

@@ -16,7 +16,7 @@ Partial Module genel
     Public EFYSMail As String = ""
     Public EFYSSeriNo As String = ""
 
-    Public tempPath As String = Application.StartupPath.ToString & "\eyaztemp"
+    Public tempPath As String = Application.StartupPath & "\eyaztemp"
     Public ResimGoster As Boolean = False
     Public EntegreKul As String = ""
     Public EntegreSifre As String = ""
@@ -69,7 +69,6 @@ Partial Module genel
         Dim KS As String = ""
         Dim bas As Long = 0
         Dim son As Long = 0
-        Dim SQDB As String = ""
 
         Dim DBSer As String = ""
         Dim DBAd As String = ""
@@ -92,15 +91,14 @@ Partial Module genel
             DBAd = Mid(KS, bas + 16, son - bas - 16)
         Catch ex As Exception
         End Try
-        SQDB = "SQL_DB:" & DBSer & "@" & DBAd
-        Return SQDB
+        Return "SQL_DB:" & DBSer & "@" & DBAd
     End Function
     ''' <summary>
     ''' Returns the a_spsatis rate only. If there is none on or before the date, it returns 1, so
     ''' callers multiplying by it keep amounts unchanged.
     ''' </summary>
     Function doviz_kuru(ByVal ID As Long, ByVal TARIH As String) As Double
-        Dim T As New DataTable
+        Dim T As DataTable
         Dim sorgu As String
         Dim kr As Double
         kr = 0
@@ -134,13 +132,11 @@ Partial Module genel
         Dim TG As Long = 0
         Dim ATRH As DateTime
         Dim TTRH As DateTime
-        ATRH = New DateTime
-        TTRH = New DateTime
         ' A non-numeric a_hesgun gives 0 days, so the due date stays the transaction date.
         TG = Val(VT_BILGI(KUL.tfrm & "banka", "a_id", "a_hesgun", Bnk))
         Try
             ATRH = CDate(ISLTar)
-        Catch vb As Exception
+        Catch ex As Exception
             ATRH = Date.Today
         End Try
         ATRH = DateAdd(DateInterval.Day, TG, ATRH)

@@ -9,7 +9,7 @@ Partial Module genel
     ''' </summary>
     Function FIYAT_BUL(ByVal TUR As String, ByVal SKOD As String, ByVal CARI As String, ByVal TARIH As String, ByVal doviz_cevrimi As Boolean) As Double
         Dim sorgu As String
-        Dim tablo As New DataTable
+        Dim tablo As DataTable
         ' Codes are compared as text after trimming, so " 3" selects the same case as "3".
         TUR = Trim(TUR)
         ' Doubles every single quote so the stock code can sit inside the N'...' literal in the
@@ -23,7 +23,6 @@ Partial Module genel
         Dim CARID As Long = Val(eyaz.eyazdll4.VT_BILGI(KUL.tfrm & "cari", "a_kod", "a_id", CARI))
         ' Starting value that every case falls back to when it finds nothing.
         Dim FIYAT As Double = 0
-        Dim PTOTAL As Double
         Dim ADET As Double
         Select Case TUR
             ' Preset sale price from the stock card. It is converted only when the caller asks and
@@ -180,8 +179,7 @@ Partial Module genel
                     sorgu &= " HAVING (a_gc = N'C') AND (a_stok_id = " & STID & ")"
                     tablo = eyaz.eyazdll4.SQL_TABLO(sorgu)
                     If tablo.Rows.Count > 0 Then
-                        PTOTAL = NULD(tablo, 0, "toplam")
-                        FIYAT = PTOTAL / ADET
+                        FIYAT = NULD(tablo, 0, "toplam") / ADET
                     End If
                 End If
             ' Same unweighted average as case "6", over types 17, 18, 19, 21, 22, 54, 71, 43, 44
@@ -224,8 +222,7 @@ Partial Module genel
                     sorgu &= " HAVING (a_gc = N'G') AND (a_stok_id = " & STID & ")"
                     tablo = eyaz.eyazdll4.SQL_TABLO(sorgu)
                     If tablo.Rows.Count > 0 Then
-                        PTOTAL = NULD(tablo, 0, "toplam")
-                        FIYAT = PTOTAL / ADET
+                        FIYAT = NULD(tablo, 0, "toplam") / ADET
                     End If
                 End If
             ' Sale price raised by the stock's a_fcarp percent. Unlike case "0", the currency

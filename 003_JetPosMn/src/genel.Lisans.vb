@@ -129,16 +129,14 @@ Partial Module genel
     ''' percentage). Price type codes not listed below return the price unchanged.
     ''' </summary>
     Public Function Fiyat_Vergi(ByVal Tur As Long, ByVal Fiyat As Double, ByVal St As eyaz.eyazdll4.STOK_BILGI) As Double
-        Dim tt As Double = 0
         Dim Br As Double = 0
-        tt = Fiyat
         Select Case Tur
             Case 11, 13, 14, 15, 16, 17, 18, 19, 20, 21, 33, 34, 41, 42, 43, 44, 69, 70, 71, 75, 87
                 Select Case St.SKART.S23_kdvdh
                     Case "D"
                         ' Removes tax from a price whose card is flagged "D". Example: 118 at rate
                         ' 18 gives 118 / 1.18 = 100. A rate of 0 leaves the price unchanged.
-                        tt = Fiyat / (1 + (St.SKART.S08_sakdvor / 100)) : Return tt
+                        Return Fiyat / (1 + (St.SKART.S08_sakdvor / 100))
                     Case "H"
                         Return Fiyat
                     Case Else : Return Fiyat
@@ -150,7 +148,7 @@ Partial Module genel
                     Case "H"
                         ' Adds tax for cards flagged "H". Example: 100 at rate 18 gives 118. Any
                         ' other flag value returns the price as is.
-                        tt = Fiyat * (1 + (St.SKART.S08_sakdvor / 100)) : Return tt
+                        Return Fiyat * (1 + (St.SKART.S08_sakdvor / 100))
                     Case Else : Return Fiyat
                 End Select
             Case 22, 88 : Return Fiyat

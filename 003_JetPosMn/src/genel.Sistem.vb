@@ -54,16 +54,16 @@ Partial Module genel
 
     End Function
     Function X_EXE_Yolu() As String
-        Dim stkl As String = ""
-        Dim i_1 As Integer = 0
+        Dim yol As String = ""
+        Dim i As Integer = 0
         X_EXE_Yolu = ""
 
-        stkl = Application.ExecutablePath
-        For i_1 = Len(stkl) To 1 Step -1
-            If Mid(stkl, i_1, 1) = "\" Then Exit For
+        yol = Application.ExecutablePath
+        For i = Len(yol) To 1 Step -1
+            If Mid(yol, i, 1) = "\" Then Exit For
         Next
-        stkl = Mid(stkl, 1, i_1)
-        X_EXE_Yolu = stkl
+        yol = Mid(yol, 1, i)
+        X_EXE_Yolu = yol
 
     End Function
     Sub DLL_Download()
@@ -163,10 +163,10 @@ SYNCTAMAM:
 
     Sub Fatura_Bas(ByVal CIKTI_TURU As String, ByVal TUR As Long, ByVal ID As Long, ByVal Sat_Birlestir As Boolean, ByVal Direk_Yazdir As Boolean, ByVal FIS_RAPOR As String)
         Dim FA As New sinifmatbu
-        Dim str As String = ""
-        Dim tbl As New DataTable
-        Dim tblV1 As New DataTable
-        Dim tblV2 As New DataTable
+        Dim sorgu As String = ""
+        Dim tbl As DataTable
+        Dim tblV1 As DataTable
+        Dim tblV2 As DataTable
         Dim prmcari_id As Long = 0
         Dim tblcari As New DataTable
         Dim prm_say As Long = 0
@@ -231,18 +231,18 @@ SYNCTAMAM:
                 prm_basliklar = "Alınan Ürünlerin Listesi"
         End Select
 
-        str = ""
-        str = "SELECT a_tur, a_id, a_yazsay, a_cari_id"
-        str = str & " FROM " & KUL.tper & "stkhmas"
-        str = str & " WHERE (a_tur = " & TUR & ") AND (a_id = " & ID & ")"
-        tbl = SQL_TABLO(str)
+        sorgu = ""
+        sorgu = "SELECT a_tur, a_id, a_yazsay, a_cari_id"
+        sorgu = sorgu & " FROM " & KUL.tper & "stkhmas"
+        sorgu = sorgu & " WHERE (a_tur = " & TUR & ") AND (a_id = " & ID & ")"
+        tbl = SQL_TABLO(sorgu)
         prmcari_id = NULN(tbl, 0, "a_cari_id")
 
 
-        str = "Update " & KUL.tper & "stkhmas"
-        str = str & " SET a_yazsay = " & NULN(tbl, 0, "a_yazsay") + 1
-        str = str & " WHERE (a_tur = " & TUR & ") AND (a_id = " & ID & ")"
-        SQL_KOS(str)
+        sorgu = "Update " & KUL.tper & "stkhmas"
+        sorgu = sorgu & " SET a_yazsay = " & NULN(tbl, 0, "a_yazsay") + 1
+        sorgu = sorgu & " WHERE (a_tur = " & TUR & ") AND (a_id = " & ID & ")"
+        SQL_KOS(sorgu)
         If Sat_Birlestir Then FA.satir_birlestir = True
         If CIKTI_TURU = "Dot" Then
             FA.YAZDIR(TUR, ID, "sfatyaz.bat")
@@ -253,29 +253,29 @@ SYNCTAMAM:
 
             If Sat_Birlestir Then
                 If VAR_MI("bfis.sql") Then
-                    str = File.ReadAllText("bfis.sql")
-                    str = str.Replace("tbl_001_01_", KUL.tper)
-                    str = str.Replace("tbl_001_", KUL.tfrm)
-                    str = str.Replace("<#01fisturu#>", TUR)
-                    str = str.Replace("<#02fisnosu#>", ID)
+                    sorgu = File.ReadAllText("bfis.sql")
+                    sorgu = sorgu.Replace("tbl_001_01_", KUL.tper)
+                    sorgu = sorgu.Replace("tbl_001_", KUL.tfrm)
+                    sorgu = sorgu.Replace("<#01fisturu#>", TUR)
+                    sorgu = sorgu.Replace("<#02fisnosu#>", ID)
                 Else
                     MKUTU("Tasarım SQL Cümlesi Bulunamadı", "T", "Uyarı")
                     Exit Sub
                 End If
             Else
                 If VAR_MI("fis.sql") Then
-                    str = File.ReadAllText("fis.sql")
-                    str = str.Replace("tbl_001_01_", KUL.tper)
-                    str = str.Replace("tbl_001_", KUL.tfrm)
-                    str = str.Replace("<#01fisturu#>", TUR)
-                    str = str.Replace("<#02fisnosu#>", ID)
+                    sorgu = File.ReadAllText("fis.sql")
+                    sorgu = sorgu.Replace("tbl_001_01_", KUL.tper)
+                    sorgu = sorgu.Replace("tbl_001_", KUL.tfrm)
+                    sorgu = sorgu.Replace("<#01fisturu#>", TUR)
+                    sorgu = sorgu.Replace("<#02fisnosu#>", ID)
                 Else
                     MKUTU("Tasarım SQL Cümlesi Bulunamadı", "T", "Uyarı")
                     Exit Sub
                 End If
             End If
-            tblV1 = SQL_TABLO(str, "VERI", True, True, True)
-            tblV2 = SQL_TABLO(str, "VERI", True, True, True)
+            tblV1 = SQL_TABLO(sorgu, "VERI", True, True, True)
+            tblV2 = SQL_TABLO(sorgu, "VERI", True, True, True)
 
             Dim FR_Bas As New FR_Goster
             FR_Bas.R_TUR = "DATA1"
@@ -297,15 +297,15 @@ SYNCTAMAM:
         End If
     End Sub
     Sub Kul_Yetki_Yukle(ByVal CONSTR As String, ByVal KulFirma As String)
-        Dim STR As String
+        Dim sorgu As String
         Dim tblSube As New DataTable
-        Dim tblKul As New DataTable
-        Dim tblSubeKul As New DataTable
+        Dim tblKul As DataTable
+        Dim tblSubeKul As DataTable
 
-        STR = "Select a_id, a_kod, a_adi, a_sifre, a_perid  "
-        STR = STR & " From tbl_user "
-        STR = STR & " Where a_id = 1"
-        tblKul = SQL_TABLO(CONSTR, STR)
+        sorgu = "Select a_id, a_kod, a_adi, a_sifre, a_perid  "
+        sorgu = sorgu & " From tbl_user "
+        sorgu = sorgu & " Where a_id = 1"
+        tblKul = SQL_TABLO(CONSTR, sorgu)
 
         KUL.KOD = NULN(tblKul, 0, "a_id")
         KUL.ADI = NULA(tblKul, 0, "a_adi")
@@ -313,13 +313,13 @@ SYNCTAMAM:
         KUL.PERSONEL_ADI = VT_BILGI(KulFirma & "personel", "a_id", "a_adi", NULN(tblKul, 0, "a_perid"))
 
 
-        STR = ""
-        STR = "SELECT   Sube.a_id, Sube.a_adi"
-        STR = STR & " FROM " & KulFirma & "sube_kul AS SubeKul INNER JOIN"
-        STR = STR & " " & KulFirma & "sube AS Sube ON SubeKul.a_subeid = Sube.a_id"
-        STR = STR & " WHERE SubeKul.a_userid=" & KUL.KOD
-        STR = STR & " ORDER BY a_id"
-        tblSubeKul = SQL_TABLO(CONSTR, STR)
+        sorgu = ""
+        sorgu = "SELECT   Sube.a_id, Sube.a_adi"
+        sorgu = sorgu & " FROM " & KulFirma & "sube_kul AS SubeKul INNER JOIN"
+        sorgu = sorgu & " " & KulFirma & "sube AS Sube ON SubeKul.a_subeid = Sube.a_id"
+        sorgu = sorgu & " WHERE SubeKul.a_userid=" & KUL.KOD
+        sorgu = sorgu & " ORDER BY a_id"
+        tblSubeKul = SQL_TABLO(CONSTR, sorgu)
         KUL.YETSUBE = "0"
         For i As Integer = 0 To tblSubeKul.Rows.Count - 1
             KUL.YETSUBE += "," & NULA(tblSubeKul, i, "a_id")
@@ -345,18 +345,14 @@ SYNCTAMAM:
                 Dim Tamamla As Integer = 4 - Mod4
                 ret = ret & New String("="c, Tamamla)
             End If
-            Dim vt() As Byte
-            vt = System.Convert.FromBase64String(ret)
-            ret = System.Text.Encoding.UTF8.GetString(vt)
+            ret = System.Text.Encoding.UTF8.GetString(System.Convert.FromBase64String(ret))
         Catch ex As Exception
             ret = ""
         End Try
         Return ret
     End Function
     Public Function strToBase64(ByVal metin As String) As String
-        Dim vt() As Byte
-        vt = System.Text.Encoding.UTF8.GetBytes(metin)
-        Return System.Convert.ToBase64String(vt)
+        Return System.Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(metin))
     End Function
     Public Function TCKNORVKN(ByVal dt As DataTable) As String
         If NULA(dt, 0, "a_tckimlik").Trim.Length > 0 And NULA(dt, 0, "a_vn").Trim.Length < 1 Then

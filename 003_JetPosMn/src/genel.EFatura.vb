@@ -42,16 +42,15 @@ Module genel
     ''' by one and writes it, including when geriAl steps it back.
     ''' </summary>
     Function FaturaIDOlustur(Tarih As String, Optional geriAl As Boolean = False) As String
-        Dim dtFirma As New DataTable
+        Dim dtFirma As DataTable
         Dim sorgu As String
         Dim FatSeri As String = ""
-        Dim FatId As String
-        Dim dizi(2) As String 'Tarih için 
+        Dim TarihParcalari() As String 'Tarih için 
         Dim YeniFatNo As String = ""
 
         ' Tarih must be in DD.MM.YYYY form. Only the third part, the year, goes into the number.
-        ' With fewer than three parts, dizi(2) throws.
-        dizi = Tarih.Split(".") ' tarihi nokta olan yerden ayırıyoruz. 
+        ' With fewer than three parts, TarihParcalari(2) throws.
+        TarihParcalari = Tarih.Split(".") ' tarihi nokta olan yerden ayırıyoruz. 
         'tarih parametresi GG.AA.YYYY formatındadır.
 
         sorgu = ""
@@ -98,9 +97,7 @@ Module genel
         SQL_KOS(sorgu, False)
 
         'İstediğimiz faturanın ID'sini üret
-        FatId = FatSeri & dizi(2) & New String("0", 9 - YeniFatNo.Length) & YeniFatNo
-
-        Return FatId
+        Return FatSeri & TarihParcalari(2) & New String("0", 9 - YeniFatNo.Length) & YeniFatNo
     End Function
 
 #End Region
@@ -111,16 +108,15 @@ Module genel
     ''' a_arsivno, so the two counters run independently on the same company row.
     ''' </summary>
     Function ArsivIDOlustur(Tarih As String, Optional geriAl As Boolean = False) As String
-        Dim dt, dtFirma As New DataTable
+        Dim dt, dtFirma As DataTable
         Dim sorgu As String
         Dim FatSeri As String = ""
-        Dim FatId As String
-        Dim dizi(2) As String 'Tarih için 
+        Dim TarihParcalari() As String 'Tarih için 
         Dim YeniFatNo As String = ""
 
         ' The year is the third dot-separated part of Tarih. Input without two dots throws when
-        ' dizi(2) is read.
-        dizi = Tarih.Split(".") ' tarihi nokta olan yerden ayırıyoruz. 
+        ' TarihParcalari(2) is read.
+        TarihParcalari = Tarih.Split(".") ' tarihi nokta olan yerden ayırıyoruz. 
         'tarih parametresi GG.AA.YYYY formatındadır.
 
         sorgu = ""
@@ -166,8 +162,7 @@ Module genel
         SQL_KOS(sorgu, False)
 
         'İstediğimiz faturanın ID'sini üret
-        FatId = FatSeri & dizi(2) & New String("0", 9 - YeniFatNo.Length) & YeniFatNo
-        Return FatId
+        Return FatSeri & TarihParcalari(2) & New String("0", 9 - YeniFatNo.Length) & YeniFatNo
     End Function
 #End Region
 
