@@ -126,16 +126,16 @@ Partial Public Class Tahsilat
         End If
         F.Dispose()
     End Sub
-    Private Sub Stok_Ekle(IDD As String)
+    Private Sub Stok_Ekle(StokKodu As String)
         Dim SORGUSTR As String = ""
-        Dim Table As New DataTable
+        Dim Table As DataTable
         Dim R As Integer = 0
-        Dim sut_ As String = ""
-        Dim SUT_DEGERI_ As String = ""
-        Dim scs_idi_ As String = ""
+        Dim Sutunlar As String = ""
+        Dim Degerler As String = ""
+        Dim Atamalar As String = ""
         Dim i As Integer = 0
         Dim Sut As Integer = 0
-        Dim ass As Integer = 0
+        Dim KolonNo As Integer = 0
         Dim sfd As Integer = 1
 
         SORGUSTR = "SELECT a_id, a_kod, a_adi, a_aadi, a_birim, a_tur, a_ekod, a_eadi, a_okod, a_barkod, a_1birim, a_1brmcar, a_2birim, a_2brmcar, a_alkdvor, a_sakdvor, a_aisk, "
@@ -150,43 +150,43 @@ Partial Public Class Tahsilat
         ' use KUL.tfrm and L_SQL.
         SORGUSTR += " FROM " & KUL.tfrm_M & "stok"
         ' Single quotes in the code are doubled so the value stays inside the SQL string literal.
-        SORGUSTR += " WHERE  a_kod = '" & Replace(IDD, "'", "''") & "' "
+        SORGUSTR += " WHERE  a_kod = '" & Replace(StokKodu, "'", "''") & "' "
 
         Table = SQL_TABLO(T_SQL, SORGUSTR, "T", False, False, False)
         Dim Deg(Table.Columns.Count - 1) As Bilgi_Deger
-        sut_ = ""
-        SUT_DEGERI_ = ""
+        Sutunlar = ""
+        Degerler = ""
         Temizle(Deg)
         ' The column list is built once from the result table, so its order matches the value
         ' order built per row below.
-        For ass = 0 To Table.Columns.Count - 1
-            If sut_ = "" Then
-                sut_ = Table.Columns(ass).ColumnName
+        For KolonNo = 0 To Table.Columns.Count - 1
+            If Sutunlar = "" Then
+                Sutunlar = Table.Columns(KolonNo).ColumnName
             Else
-                sut_ = sut_ & ", " & Table.Columns(ass).ColumnName
+                Sutunlar = Sutunlar & ", " & Table.Columns(KolonNo).ColumnName
             End If
         Next
         ' Every row matching a_kod is copied. With no match, nothing is written.
         For R = 0 To Table.Rows.Count - 1
-            SUT_DEGERI_ = ""
-            scs_idi_ = ""
-            For ass = 0 To Table.Columns.Count - 1
-                If SUT_DEGERI_ = "" Then
+            Degerler = ""
+            Atamalar = ""
+            For KolonNo = 0 To Table.Columns.Count - 1
+                If Degerler = "" Then
                     ' Each value goes through Tip_Don with the column's .NET type name, so the
                     ' INSERT and UPDATE text follow the source column types.
-                    SUT_DEGERI_ = Tip_Don(NULA(Table, R, Table.Columns(ass).ColumnName), Table.Columns(ass).DataType.Name)
-                    scs_idi_ = Table.Columns(ass).ColumnName & " = " & Tip_Don(NULA(Table, R, Table.Columns(ass).ColumnName), Table.Columns(ass).DataType.Name)
+                    Degerler = Tip_Don(NULA(Table, R, Table.Columns(KolonNo).ColumnName), Table.Columns(KolonNo).DataType.Name)
+                    Atamalar = Table.Columns(KolonNo).ColumnName & " = " & Tip_Don(NULA(Table, R, Table.Columns(KolonNo).ColumnName), Table.Columns(KolonNo).DataType.Name)
                 Else
-                    SUT_DEGERI_ &= ", " & Tip_Don(NULA(Table, R, Table.Columns(ass).ColumnName), Table.Columns(ass).DataType.Name)
-                    scs_idi_ &= ", " & Table.Columns(ass).ColumnName & " = " & Tip_Don(NULA(Table, R, Table.Columns(ass).ColumnName), Table.Columns(ass).DataType.Name)
+                    Degerler &= ", " & Tip_Don(NULA(Table, R, Table.Columns(KolonNo).ColumnName), Table.Columns(KolonNo).DataType.Name)
+                    Atamalar &= ", " & Table.Columns(KolonNo).ColumnName & " = " & Tip_Don(NULA(Table, R, Table.Columns(KolonNo).ColumnName), Table.Columns(KolonNo).DataType.Name)
                 End If
             Next
             SORGUSTR = ""
             SORGUSTR = "INSERT INTO " & KUL.tfrm & "stok ( "
-            SORGUSTR = SORGUSTR & " " & sut_
+            SORGUSTR = SORGUSTR & " " & Sutunlar
             SORGUSTR = SORGUSTR & " )"
             SORGUSTR = SORGUSTR & " Values ( "
-            SORGUSTR = SORGUSTR & " " & SUT_DEGERI_
+            SORGUSTR = SORGUSTR & " " & Degerler
             SORGUSTR = SORGUSTR & " )"
             ' When the INSERT into the local table returns False, the same row is written as an
             ' UPDATE of every column, matched on its a_id. Either way the local row ends up as a
@@ -194,7 +194,7 @@ Partial Public Class Tahsilat
             If SQL_KOS(L_SQL, SORGUSTR, False) = False Then
                 SORGUSTR = ""
                 SORGUSTR = "UPDATE " & KUL.tfrm & "stok SET "
-                SORGUSTR = SORGUSTR & " " & scs_idi_
+                SORGUSTR = SORGUSTR & " " & Atamalar
                 SORGUSTR = SORGUSTR & " WHERE a_id = " & NULN(Table, R, "a_id") & ""
                 SQL_KOS(L_SQL, SORGUSTR, False)
             End If
@@ -262,18 +262,18 @@ Partial Public Class Tahsilat
     End Sub
 
     Private Sub Label53_Click(sender As Object, e As EventArgs) Handles Label53.Click
-        Dim Txt As Double = 0
-        Txt = Tsayi11.D_Deger
-        Txt = Math.Abs(Txt)
+        Dim Oran As Double = 0
+        Oran = Tsayi11.D_Deger
+        Oran = Math.Abs(Oran)
         ' This forces the amount negative whatever its sign. Example: 25 or -25 becomes -25.
-        Tsayi11.TextBox1.Text = Txt * -1
+        Tsayi11.TextBox1.Text = Oran * -1
     End Sub
 
     Private Sub Label57_Click(sender As Object, e As EventArgs) Handles Label57.Click
-        Dim Txt As Double = 0
-        Txt = Tsayi11.D_Deger
-        Txt = Math.Abs(Txt)
+        Dim Oran As Double = 0
+        Oran = Tsayi11.D_Deger
+        Oran = Math.Abs(Oran)
         ' This forces the amount positive. Example: -25 becomes 25.
-        Tsayi11.TextBox1.Text = Txt * 1
+        Tsayi11.TextBox1.Text = Oran * 1
     End Sub
 End Class

@@ -6,7 +6,7 @@ Partial Public Class Tahsilat
 
     Private Sub CariKart_Ekle(ByVal IDD As Double)
         Dim SQL As String = ""
-        Dim TBL As New DataTable
+        Dim TBL As DataTable
         Dim I As Integer = 0
         Dim V1 As String = ""
         Dim V2 As String = ""

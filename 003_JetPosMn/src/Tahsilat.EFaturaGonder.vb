@@ -15,15 +15,12 @@ Imports DevExpress.XtraEditors
 Partial Public Class Tahsilat
     Inherits System.Windows.Forms.Form
 
-    ' Satış ekranından Gelen Satış Nesnesi
-
     Private Function EArsivGonder(Tur As Integer, Id As Integer) As String
         EArsivGonder = ""
         Dim EFsonuc As String = ""
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Dim VN = ""
-        Dim yeniyaz6 = "SELECT a_tckimlik, a_vn FROM " + KUL.tfrm + "cari WHERE a_id = " & GELEN.Label6.Tag
-        dt = SQL_TABLO(yeniyaz6, "T", False, False, False)
+        dt = SQL_TABLO("SELECT a_tckimlik, a_vn FROM " + KUL.tfrm + "cari WHERE a_id = " & GELEN.Label6.Tag, "T", False, False, False)
         ' The identity number is used when present; otherwise the tax number is used for the
         ' lookups.
         If NULA(dt, 0, "a_tckimlik") <> "" Then
@@ -33,8 +30,7 @@ Partial Public Class Tahsilat
         End If
         If EFYSKontrol = True Then
             Dim FA As New EFYS.EFatura
-            Dim EfMusteri = FA.CariSorgula(VN)
-            If EfMusteri <> "" Then
+            If FA.CariSorgula(VN) <> "" Then
                 ' The customer is flagged as an e-invoice user before the e-invoice is sent, so
                 ' the flag is kept even if sending fails.
                 SQL_KOS("UPDATE " + KUL.tfrm + "cari SET a_efat=1 WHERE a_id = " & GELEN.Label6.Tag)
@@ -53,8 +49,7 @@ Partial Public Class Tahsilat
                 Return ""
             End Try
             Try
-                Dim MusteriMi As Boolean = IZ.CheckUserByIdentifier(VN)
-                If MusteriMi = True Then
+                If IZ.CheckUserByIdentifier(VN) = True Then
                     ' Logout comes before sending because EFaturaGonder does its own XML send.
                     IZ.logout()
                     EArsivGonder = EFaturaGonder(Tur, Id)

@@ -10,25 +10,25 @@ Partial Public Class Tahsilat
     ''' then reset to zero.
     ''' </summary>
     Public Sub Hesapla()
-        Dim AA As Double = 0
-        Dim oA As Double = 0
-        Dim tA As Double = 0
+        Dim HesapTutari As Double = 0
+        Dim Kart1Tutari As Double = 0
+        Dim Kart2Tutari As Double = 0
         Dim pA As Double = 0
-        Dim m As Double = 0
+        Dim Odenen As Double = 0
         Dim aID As Double = 0
         Dim CARIID As Double = 0
-        Dim RR As Double = 0
+        Dim IskontoOrani As Double = 0
         Dim V1 As Double = 0
-        Dim V2 As Double = 0
+        Dim HedefToplam As Double = 0
         Dim FISID As Double = 0
         Dim KUR As Double = 0
 
         ' Restores the undiscounted total before discounts are applied again.
         L_Tutar.Text = L_Tutar.Tag
 
-        AA = Val(eyazdll4.V_SIL(L_Tutar.Tag))
-        RR = Tsayi11.D_Deger
-        If RR <> 0 Then
+        HesapTutari = Val(eyazdll4.V_SIL(L_Tutar.Tag))
+        IskontoOrani = Tsayi11.D_Deger
+        If IskontoOrani <> 0 Then
             V1 = 0
             For i As Integer = 0 To GELEN.XGrid1.RowCount - 1
                 With GELEN.XGrid1
@@ -37,7 +37,7 @@ Partial Public Class Tahsilat
                     Dim Miktar As Double = eyazdll4.NULD(GELEN.XGrid1, i, "a_mik")
                     ' Strips VAT from the unit price, applies the percent, then adds VAT back. For
                     ' example, 2 x 11.80 at 18% VAT and 10% off gives 2 x 10.62 = 21.24.
-                    Dim V1_FIYAT As Double = Miktar * (T_FIYAT / (1 + (Kdv / 100))) * (1 - (RR / 100)) * (1 + (Kdv / 100))
+                    Dim V1_FIYAT As Double = Miktar * (T_FIYAT / (1 + (Kdv / 100))) * (1 - (IskontoOrani / 100)) * (1 + (Kdv / 100))
                     Dim V2_FIYAT As Double = Math.Round(V1_FIYAT, 2)
                     ' Rounds each line up to the next cent instead of down, so 10.123 becomes
                     ' 10.13; noise below a millionth, as in 90.00000000000001, is not a cent.
@@ -49,36 +49,36 @@ Partial Public Class Tahsilat
             Next
             ' The percent becomes an amount discount. For example, a total of 100 with discounted
             ' lines of 90.00 puts 10 into Tsayi7.
-            Tsayi7.TextBox1.Text = Math.Round(AA - V1, 2)
+            Tsayi7.TextBox1.Text = Math.Round(HesapTutari - V1, 2)
             ' Cleared so the percent is not applied again over the amount now held in Tsayi7.
             Tsayi11.TextBox1.Text = "0"
         End If
         V1 = Tsayi7.D_Deger
-        V2 = Tsayi8.D_Deger
+        HedefToplam = Tsayi8.D_Deger
         ' Tsayi8 is a wanted final total. With a total of 100 and Tsayi8 at 90, the discount
-        ' becomes 10 and AA becomes 90. Tsayi8 is then reset.
-        If V2 <> 0 Then
-            V1 = Math.Round(AA - V2, 2)
-            AA = Math.Round(AA - V1, 2)
-            V2 = 0
+        ' becomes 10 and HesapTutari becomes 90. Tsayi8 is then reset.
+        If HedefToplam <> 0 Then
+            V1 = Math.Round(HesapTutari - HedefToplam, 2)
+            HesapTutari = Math.Round(HesapTutari - V1, 2)
+            HedefToplam = 0
             Tsayi7.TextBox1.Text = V1
             Tsayi8.TextBox1.Text = 0
         Else
-            AA = Math.Round(AA - V1, 2)
+            HesapTutari = Math.Round(HesapTutari - V1, 2)
         End If
-        oA = Tsayi4.D_Deger
-        tA = Tsayi9.D_Deger
+        Kart1Tutari = Tsayi4.D_Deger
+        Kart2Tutari = Tsayi9.D_Deger
         For i As Integer = 0 To ListBox1.Items.Count - 1
             ' Reads the converted-amount column written by Label4_Click. Offset 32 is 12 + 10 +
             ' 10, so the widths there must stay in step. A line shorter than 42 characters makes
             ' Substring throw.
-            m += Val(eyazdll4.V_SIL(ListBox1.Items(i).ToString.Substring(32, 10).Trim))
+            Odenen += Val(eyazdll4.V_SIL(ListBox1.Items(i).ToString.Substring(32, 10).Trim))
         Next
-        m = m + oA + tA
+        Odenen = Odenen + Kart1Tutari + Kart2Tutari
         ' With this pattern, amounts under 1 show without a leading zero, e.g. 0.5 as ".50".
-        L_Tutar.Text = Format(AA, "##,###.#0")
-        L_Odenen.Text = Format(m, "##,###.#0")
-        L_Kalan.Text = Format(AA - m, "##,###.#0")
+        L_Tutar.Text = Format(HesapTutari, "##,###.#0")
+        L_Odenen.Text = Format(Odenen, "##,###.#0")
+        L_Kalan.Text = Format(HesapTutari - Odenen, "##,###.#0")
     End Sub
     Private Sub Tahsilat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F8 Then
@@ -121,8 +121,8 @@ Partial Public Class Tahsilat
 
     Private Sub Tahsilat_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim sql As String = ""
-        Dim Tablo1 As DataTable = New DataTable
-        Dim TabloX1 As DataTable = New DataTable
+        Dim Tablo1 As DataTable
+        Dim TabloX1 As DataTable
         Dim Tablo2 As DataTable = New DataTable
         Dim TabloX2 As DataTable = New DataTable
         Label17.Visible = False
@@ -311,17 +311,17 @@ Partial Public Class Tahsilat
         If Tsayi1.D_Deger = 0 Then
             Exit Sub
         End If
-        Dim S As String
+        Dim Satir As String
         Dim V As Double = 0
         Dim A As String = ""
         ' Drops the last four characters, the key hint "[F9]", from the label text.
-        S = Yasla(Me.Label16.Text.Substring(0, Label16.Text.Length - 4), 12, "SOL")
-        S += Yasla(Format(Tsayi1.D_Deger, "##,###.#0"), 10, "SAG")
-        S += Yasla(doviz_kuru(Val(Label16.Tag), TTAR.TARIH), 10, "SAG")
+        Satir = Yasla(Me.Label16.Text.Substring(0, Label16.Text.Length - 4), 12, "SOL")
+        Satir += Yasla(Format(Tsayi1.D_Deger, "##,###.#0"), 10, "SAG")
+        Satir += Yasla(doviz_kuru(Val(Label16.Tag), TTAR.TARIH), 10, "SAG")
         ' Converted amount is amount times rate, e.g. 100 at 30.5 gives 3,050.00.
-        S += Yasla(Format(Tsayi1.D_Deger * doviz_kuru(Val(Label16.Tag), TTAR.TARIH), "##,###.#0"), 9, "SAG")
-        S += Yasla(Label16.Tag, 20, "SAG")
-        ListBox1.Items.Add(S)
+        Satir += Yasla(Format(Tsayi1.D_Deger * doviz_kuru(Val(Label16.Tag), TTAR.TARIH), "##,###.#0"), 9, "SAG")
+        Satir += Yasla(Label16.Tag, 20, "SAG")
+        ListBox1.Items.Add(Satir)
         ' Hesapla counts only listed lines, not Tsayi1, so clearing it only readies the next
         ' entry.
         Tsayi1.TextBox1.Text = 0

@@ -62,12 +62,12 @@ Partial Public Class Tahsilat
     End Sub
 
     Private Sub ListBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.Click
-        Dim SK As String = ""
+        Dim Cevap As String = ""
         If ListBox1.Items.Count <> 0 And ListBox1.SelectedIndex > -1 Then
             ' Reads the fixed-width row built by NakitEkle: characters 0-11 hold the currency
             ' label and 12-21 the amount, so both methods must keep the same column widths.
-            SK = MKUTU(ListBox1.Items.Item(ListBox1.SelectedIndex).ToString.Substring(12, 10).Trim & " " & ListBox1.Items.Item(ListBox1.SelectedIndex).ToString.Substring(0, 12).Trim & vbCrLf & "Kaydını Silmek İstiyormusunuz?", "HE", "Uyarı")
-            If SK = XL_Evet Then
+            Cevap = MKUTU(ListBox1.Items.Item(ListBox1.SelectedIndex).ToString.Substring(12, 10).Trim & " " & ListBox1.Items.Item(ListBox1.SelectedIndex).ToString.Substring(0, 12).Trim & vbCrLf & "Kaydını Silmek İstiyormusunuz?", "HE", "Uyarı")
+            If Cevap = XL_Evet Then
                 ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
                 ' Recalculates the remaining balance after a row is removed.
                 Hesapla()
@@ -137,15 +137,15 @@ Partial Public Class Tahsilat
     ''' </summary>
     Private Sub NakitEkle(ByVal tutar As Double)
         Dim KUR As Double = 0
-        Dim itm As String = "", ST As String
+        Dim itm As String = "", Satir As String
         ' Drops the last four characters of the label, so Label16.Text must be at least four
         ' characters long.
-        ST = Yasla(Label16.Text.Substring(0, Label16.Text.Length - 4), 12, "SOL")
-        ST = ST + Yasla(Format(tutar, "##,###.#0"), 10, "SAG")
-        ST = ST + Yasla(doviz_kuru(Val(Label16.Tag), TTAR.tarih), 10, "SAG")
-        ST = ST + Yasla(Format(tutar * doviz_kuru(Val(Label16.Tag), TTAR.tarih), "##,###.#0"), 9, "SAG")
-        ST = ST + Yasla(Label16.Tag, 20, "SAG")
-        ListBox1.Items.Add(ST)
+        Satir = Yasla(Label16.Text.Substring(0, Label16.Text.Length - 4), 12, "SOL")
+        Satir = Satir + Yasla(Format(tutar, "##,###.#0"), 10, "SAG")
+        Satir = Satir + Yasla(doviz_kuru(Val(Label16.Tag), TTAR.tarih), 10, "SAG")
+        Satir = Satir + Yasla(Format(tutar * doviz_kuru(Val(Label16.Tag), TTAR.tarih), "##,###.#0"), 9, "SAG")
+        Satir = Satir + Yasla(Label16.Tag, 20, "SAG")
+        ListBox1.Items.Add(Satir)
         Hesapla()
     End Sub
 

@@ -5,16 +5,16 @@ Partial Public Class Tahsilat
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EyazPanel10.Click, Label14.Click
 
-        Dim EFT As Double = Val(eyazdll4.V_SIL(L_Tutar.Text))
+        Dim NakitTutar As Double = Val(eyazdll4.V_SIL(L_Tutar.Text))
         ' Only the cash part counts: the card amounts in Tsayi4 and Tsayi9 are subtracted. For
         ' example, 9000 with 2500 in Tsayi4 leaves 6500, which passes this first check.
-        EFT = EFT - Tsayi4.D_Deger - Tsayi9.D_Deger
-        If EFT > 7000 Then
+        NakitTutar = NakitTutar - Tsayi4.D_Deger - Tsayi9.D_Deger
+        If NakitTutar > 7000 Then
             eyazdll4.MKUTU("Nakit Tahsilat Sınırı 7000 Türk Lirasıdır." & vbCrLf & _
                            "İşlem İptal Edilicektir", "T", "Uyarı")
             Exit Sub
         Else
-            Dim SST_NKT As New System.Data.DataTable
+            Dim SST_NKT As System.Data.DataTable
 
             ' Sums today's type 29 and 30 records for the customer in GELEN.Label6.Tag, with type
             ' 30 amounts negated.
@@ -29,9 +29,9 @@ Partial Public Class Tahsilat
 
             ' Today's cash is added: 3000 already recorded today plus 4500 in cash now gives 7500,
             ' which cancels.
-            EFT = EFT + eyazdll4.NULD(SST_NKT, 0L, "Toplam")
+            NakitTutar = NakitTutar + eyazdll4.NULD(SST_NKT, 0L, "Toplam")
 
-            If EFT > 7000 Then
+            If NakitTutar > 7000 Then
                 eyazdll4.MKUTU(GELEN.Label6.Text & " bugün " & eyazdll4.NULD(SST_NKT, 0L, "Toplam") & _
                                " Türk Lirası satış yapılmıştır." & _
                                vbCrLf & _

@@ -19,7 +19,7 @@ Partial Public Class Tahsilat
     Inherits System.Windows.Forms.Form
 
     Public Sub Onayla()
-        Dim guncellemeSira As Integer
+        Dim TaksitSecimi As Integer
         ' Re-entry guard. Every exit below must set Tekrar back to False, or the form refuses
         ' every later confirmation with this message.
         If Tekrar = True Then
@@ -49,7 +49,7 @@ Partial Public Class Tahsilat
 
         Dim kdvO As String = "0"
         Dim ytutar As Double = 0
-        Dim Tutar As Double = 0
+        Dim IskontoOrani As Double = 0
         Dim Kdvtutar As Double = 0
         Dim Nettutar As Double = 0
         Dim GenelIskontoTutari As Double = 0
@@ -75,7 +75,7 @@ Partial Public Class Tahsilat
         Dim T_Id As Long = 0
         Dim T_BilgiKutusu As String = ""
 
-        Dim GenelTutar_Tutar As Double = 0
+        Dim SatirIskontoTutari As Double = 0
         Dim SabitFont As New System.Drawing.Font("Arial", 24, Drawing.FontStyle.Bold)
 
         ' The general discount is read once and applied to every line below.
@@ -129,12 +129,12 @@ Partial Public Class Tahsilat
             If Len(kdvO) < 2 Then kdvO = "0" & kdvO
             ytutar = NULD(GELEN.XGrid1, sat, "a_tutar")
 
-            Tutar = NULD(GELEN.XGrid1, sat, "a_iskoran")
+            IskontoOrani = NULD(GELEN.XGrid1, sat, "a_iskoran")
 
             ' This is the line discount as a percentage of the VAT-inclusive line amount. For
             ' example, a_tutar 200 and a_iskoran 10 give a discount of 20, which leaves 180.
-            GenelTutar_Tutar = ytutar / 100 * Tutar
-            ytutar = ytutar - GenelTutar_Tutar
+            SatirIskontoTutari = ytutar / 100 * IskontoOrani
+            ytutar = ytutar - SatirIskontoTutari
 
 
             ' VAT is taken out of an amount that already includes it. At 20%, 180 - 180 / 1.2 =
@@ -146,7 +146,7 @@ Partial Public Class Tahsilat
             Me.GELEN.SW = True
 
             Me.GELEN.XGrid1.GridView1.SetRowCellValue(sat, "a_kdvtut", Kdvtutar)
-            Me.GELEN.XGrid1.GridView1.SetRowCellValue(sat, "a_isktut", GenelTutar_Tutar)
+            Me.GELEN.XGrid1.GridView1.SetRowCellValue(sat, "a_isktut", SatirIskontoTutari)
             Me.GELEN.XGrid1.GridView1.SetRowCellValue(sat, "a_tutarkdvsiz", ytutar - Kdvtutar)
 
             Me.GELEN.XGrid1.GridView1.SetRowCellValue(sat, "a_net", ytutar)
@@ -154,20 +154,17 @@ Partial Public Class Tahsilat
             If GenelIskonto <> 0 Then
                 ' The general discount becomes a percentage of the total held in L_Tutar.Tag. For
                 ' example, 50 off a total of 1000 gives 5, and every line gets that same rate.
-                Dim enson As Double = GenelIskonto * 100 / (Val(V_SIL(L_Tutar.Tag)))
-
-
-                Me.GELEN.XGrid1.GridView1.SetRowCellValue(sat, "a_giskoran", enson)
+                Me.GELEN.XGrid1.GridView1.SetRowCellValue(sat, "a_giskoran", GenelIskonto * 100 / (Val(V_SIL(L_Tutar.Tag))))
                 ' The general discount works on the VAT-exclusive amount written just above. It
                 ' replaces the VAT and net values computed for the line discount alone.
                 ytutar = NULD(GELEN.XGrid1, sat, "a_tutarkdvsiz")
-                Tutar = NULD(GELEN.XGrid1, sat, "a_giskoran")
+                IskontoOrani = NULD(GELEN.XGrid1, sat, "a_giskoran")
 
                 kdvO = NULD(GELEN.XGrid1, sat, "a_kdvoran")
                 If Len(kdvO) < 2 Then kdvO = "0" & kdvO
 
                 ' Worked example: a_tutarkdvsiz 150 at 5% gives a general discount of 7.50.
-                GenelIskontoTutari = ytutar / 100 * Tutar
+                GenelIskontoTutari = ytutar / 100 * IskontoOrani
                 Me.GELEN.XGrid1.GridView1.SetRowCellValue(sat, "a_gisktut", kurus(GenelIskontoTutari, 2))
 
                 GenelIskontoTutari = ytutar - GenelIskontoTutari
@@ -259,7 +256,7 @@ Partial Public Class Tahsilat
         F.Fatura_Baslik.Bloke = 9
         F.Fatura_Baslik.RiskLimit_Kontrol = 1
 
-        F.Fatura_Baslik.CUser = CType(lannolix.eyazdll4.KUL.KOD, Long)
+        F.Fatura_Baslik.CUser = lannolix.eyazdll4.KUL.KOD
 
         Dim Bagid As Integer = 0
         ' Bagid goes up by one for each main line and by the component count after a package. If
@@ -373,9 +370,7 @@ Partial Public Class Tahsilat
         Else
             ' The invoice must be approved before any payment is linked to it. If approval fails,
             ' the invoice is deleted unconditionally so that no unapproved record remains.
-            Dim fonaylandi As Boolean = F.Fatura_Onayla
-
-            If fonaylandi = False Then
+            If F.Fatura_Onayla = False Then
 
                 F.Fatura_Bul(ftur, fid)
                 F.Fatura_Baslik.Her_Turlu_Sil = 1
@@ -396,22 +391,22 @@ Partial Public Class Tahsilat
             ' Catch.
             For sat = 0 To Me.ListBox1.Items.Count - 1
 
-                Dim yy As String = ""
-                Dim yy2 As String = ""
-                Dim yy3 As String = ""
+                Dim Aciklama As String = ""
+                Dim TurAdi As String = ""
+                Dim KapatmaAciklamasi As String = ""
 
                 ' Sales produce cash receipt vouchers of type 29. Returns produce cash payment
                 ' vouchers of type 30.
                 If Me.FormTur = "TAHSIL" Then
                     Kasa_Dekont_tur = 29
-                    yy = Me.Label38.Text & " - " & Val(lannolix.eyazdll4.KUL.KOD) & "-" & fid & " İşlem Nolu " & TARIH() & " tarihli satış faturası için"
-                    yy2 = "Kasa Tahsilat Fişi"
-                    yy3 = "Kasa Tahsilat Fatura İçin"
+                    Aciklama = Me.Label38.Text & " - " & Val(lannolix.eyazdll4.KUL.KOD) & "-" & fid & " İşlem Nolu " & TARIH() & " tarihli satış faturası için"
+                    TurAdi = "Kasa Tahsilat Fişi"
+                    KapatmaAciklamasi = "Kasa Tahsilat Fatura İçin"
                 Else
                     Kasa_Dekont_tur = 30
-                    yy = Me.Label38.Text & " - " & Val(lannolix.eyazdll4.KUL.KOD) & "-" & fid & " İşlem Nolu " & TARIH() & " tarihli iade faturası için"
-                    yy2 = "Kasa Tediye Fişi"
-                    yy3 = "Kasa Tediye Fatura İçin"
+                    Aciklama = Me.Label38.Text & " - " & Val(lannolix.eyazdll4.KUL.KOD) & "-" & fid & " İşlem Nolu " & TARIH() & " tarihli iade faturası için"
+                    TurAdi = "Kasa Tediye Fişi"
+                    KapatmaAciklamasi = "Kasa Tediye Fatura İçin"
                 End If
 
 
@@ -421,7 +416,7 @@ Partial Public Class Tahsilat
 
                 DK.V00_id = Kasa_Dekont_id
                 DK.V00_tur = Kasa_Dekont_tur
-                DK.V00_TurAdi = yy2
+                DK.V00_TurAdi = TurAdi
                 DK.V01_Cari_Id = Val(Me.GELEN.Label6.Tag)
                 DK.V01_Kasa_Id = LKASA1
                 DK.V01_VKasa_Id = 0
@@ -430,7 +425,7 @@ Partial Public Class Tahsilat
                 DK.V04_RefId = Val(Me.GELEN.Label6.Tag)
                 DK.V05_Tarihi = TARIH()
                 DK.V05_VadeTarihi = TARIH()
-                DK.V06_Aciklama = yy
+                DK.V06_Aciklama = Aciklama
 
                 With DK
                     ' Only the last cash item absorbs the remainder, so the cash entries add up to
@@ -457,7 +452,7 @@ Partial Public Class Tahsilat
                     .V14_MasYer = 0
                     .V15_SubeId = SUBE_LOCAL
 
-                    .V20_CUser = CType(lannolix.eyazdll4.KUL.KOD, Long)
+                    .V20_CUser = lannolix.eyazdll4.KUL.KOD
                 End With
 
                 ' A link row is written only when the voucher gets a non-zero id. A voucher that
@@ -492,7 +487,7 @@ Partial Public Class Tahsilat
                     sqlkomut = sqlkomut & " " & 0 & ", "
                     sqlkomut = sqlkomut & " " & 0 & ", "
                     sqlkomut = sqlkomut & " '" & TR2UK(TTAR.TARIH) & "' , "
-                    sqlkomut = sqlkomut & " N'" & yy3 & "', "
+                    sqlkomut = sqlkomut & " N'" & KapatmaAciklamasi & "', "
                     ' This amount must stay equal to the voucher's V07_Tutar, including the
                     ' remainder on the last item.
                     If sat <> Me.ListBox1.Items.Count - 1 Then
@@ -518,7 +513,7 @@ Partial Public Class Tahsilat
                         If Tsayi4.D_Deger > 0 Then
                             BankaTutari = Tsayi4.D_Deger
                             BankaId = Val(Label27.Tag)
-                            guncellemeSira = Val(Label59.Tag)
+                            TaksitSecimi = Val(Label59.Tag)
                         Else
                             GoTo sonraki
                         End If
@@ -527,25 +522,25 @@ Partial Public Class Tahsilat
                         If Tsayi9.D_Deger > 0 Then
                             BankaTutari = Tsayi9.D_Deger
                             BankaId = Val(Label46.Tag)
-                            guncellemeSira = Val(Label58.Tag)
+                            TaksitSecimi = Val(Label58.Tag)
                         Else
                             GoTo sonraki
                         End If
                 End Select
 
-                Dim yy As String = ""
-                Dim yy2 As String = ""
+                Dim TurAdi As String = ""
+                Dim Aciklama As String = ""
 
                 ' Sales post a card receipt of type 65. Returns post a payment from the bank of
                 ' type 74.
                 If Me.FormTur = "TAHSIL" Then
                     Dekont_tur = 65
-                    yy = "Kredi Kartı Satış Bankaya Yatan"
-                    yy2 = Me.Label38.Text & " - " & Val(lannolix.eyazdll4.KUL.KOD) & " - " & fid & " İşlem Nolu " & TARIH() & " tarihli satış faturası için"
+                    TurAdi = "Kredi Kartı Satış Bankaya Yatan"
+                    Aciklama = Me.Label38.Text & " - " & Val(lannolix.eyazdll4.KUL.KOD) & " - " & fid & " İşlem Nolu " & TARIH() & " tarihli satış faturası için"
                 Else
                     Dekont_tur = 74
-                    yy = "Kredi Kartı Alış (Bankadan Ödeme)"
-                    yy2 = Me.Label38.Text & " - " & Val(lannolix.eyazdll4.KUL.KOD) & "-" & fid & " İşlem Nolu " & TARIH() & " tarihli idae faturası için"
+                    TurAdi = "Kredi Kartı Alış (Bankadan Ödeme)"
+                    Aciklama = Me.Label38.Text & " - " & Val(lannolix.eyazdll4.KUL.KOD) & "-" & fid & " İşlem Nolu " & TARIH() & " tarihli idae faturası için"
 
                 End If
 
@@ -557,7 +552,7 @@ Partial Public Class Tahsilat
 
                 DK.V00_id = Dekont_id
                 DK.V00_tur = Dekont_tur
-                DK.V00_TurAdi = yy
+                DK.V00_TurAdi = TurAdi
                 DK.V01_Cari_Id = Val(GELEN.Label6.Tag)
                 DK.V01_Banka_Id = BankaId
                 DK.V01_Kasa_Id = 0
@@ -569,7 +564,7 @@ Partial Public Class Tahsilat
                 DK.V05_TahsilTarihi = TARIH()
                 DK.V05_VadeTarihi = VadeTarihi
                 DK.V05_Tarihi = TARIH()
-                DK.V06_Aciklama = yy2
+                DK.V06_Aciklama = Aciklama
                 DK.V07_Tutar = BankaTutari
                 DK.V08_IslemYeri = "BANKA"
                 DK.V09_YerTur = 0
@@ -582,9 +577,9 @@ Partial Public Class Tahsilat
                 DK.V15_SubeId = SUBE_LOCAL
 
                 With DK
-                    ' A guncellemeSira of -3 marks another bank and -1 a single payment. Every
+                    ' A TaksitSecimi of -3 marks another bank and -1 a single payment. Every
                     ' other value, including 0, is recorded as instalments.
-                    Select Case guncellemeSira
+                    Select Case TaksitSecimi
                         Case -3
                             .V16_Cekim_Turu = "Diğer Banka"
                         Case -1
@@ -595,14 +590,14 @@ Partial Public Class Tahsilat
 
                     ' Only a positive value is taken as the instalment count. Anything else counts
                     ' as one instalment.
-                    If guncellemeSira > 0 Then
-                        .V17_Cekim_Taksit = guncellemeSira
+                    If TaksitSecimi > 0 Then
+                        .V17_Cekim_Taksit = TaksitSecimi
                     Else
                         .V17_Cekim_Taksit = 1
                     End If
 
                     .V18_Bloke = 1
-                    .v26_CUser = CType(lannolix.eyazdll4.KUL.KOD, Long)
+                    .v26_CUser = lannolix.eyazdll4.KUL.KOD
                 End With
 
 
@@ -613,7 +608,7 @@ Partial Public Class Tahsilat
                     ' one link row for the whole card amount.
                     If Dekont_tur = 65 Then
 
-                        Dim DTbnk As New DataTable
+                        Dim DTbnk As DataTable
                         Dim bnk As Integer = 0
                         sqlkomut = ""
                         sqlkomut = "Select a_tur, a_id, a_mebla"
@@ -703,10 +698,10 @@ sonraki:
                 ' If the viewer fails, the invoice is still kept. The form closes with Tag "1",
                 ' and nothing is rolled back.
                 Try
-                    Dim eTahsilat As New EFaturaGoster With {.MyUrl = eft, .FATID = fid, .FATTUR = ftur, .MyTur = "C", .FATURATUR = "E-ARŞİV", .Yazdir = True}
+                    Dim EFaturaGosterici As New EFaturaGoster With {.MyUrl = eft, .FATID = fid, .FATTUR = ftur, .MyTur = "C", .FATURATUR = "E-ARŞİV", .Yazdir = True}
 
-                    eTahsilat.ShowDialog()
-                    eTahsilat.Dispose()
+                    EFaturaGosterici.ShowDialog()
+                    EFaturaGosterici.Dispose()
                 Catch ex As Exception
                     Me.Tag = "1"
                     Me.Visible = False
@@ -730,7 +725,7 @@ sonraki:
 
                             BD.Dekont_Sil(lannolix.eyazdll4.NULN(BAGR, bsat, "a_etur"), lannolix.eyazdll4.NULN(BAGR, bsat, "a_eid"))
                         Case 65, 74
-                            Dim Kkt_Detay As New DataTable
+                            Dim Kkt_Detay As DataTable
                             sqlkomut = ""
                             sqlkomut = "SELECT  a_tur, a_id, a_gc, a_kasa_id, a_cari_id, a_banka_id, a_personel_id, a_islemno, a_belgeno, a_ref_id, a_tarih, a_ack, a_mebla, a_odenen, a_yer, a_yerid, a_yertur, "
                             sqlkomut = sqlkomut & " a_odyer, a_odid, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime, a_bloke, a_did, a_dtut, a_dkur, mf_tur, mf_id, a_vtarih, a_tip, a_cka, a_ckasa_id,"
@@ -742,7 +737,7 @@ sonraki:
                             ' rows. The account voucher of type 23 with that id is removed, and
                             ' then every type-65 row sharing it.
                             If lannolix.eyazdll4.NULN(Kkt_Detay, 0, "a_kkt_mas") <> 0 Then
-                                Dim DTKR As New DataTable
+                                Dim DTKR As DataTable
                                 Dim kr As Integer = 0
                                 sqlkomut = ""
                                 sqlkomut = "SELECT a_tur, a_id, a_mebla"
@@ -813,7 +808,7 @@ sonraki:
                         BD.Dekont_Sil(lannolix.eyazdll4.NULN(BAGR, bsat, "a_etur"), lannolix.eyazdll4.NULN(BAGR, bsat, "a_eid"))
                     Case 65, 74
                         'kk_tahsilat dekontu silme
-                        Dim Kkt_Detay As New DataTable
+                        Dim Kkt_Detay As DataTable
                         sqlkomut = ""
                         sqlkomut = "SELECT  a_tur, a_id, a_gc, a_kasa_id, a_cari_id, a_banka_id, a_personel_id, a_islemno, a_belgeno, a_ref_id, a_tarih, a_ack, a_mebla, a_odenen, a_yer, a_yerid, a_yertur, "
                         sqlkomut = sqlkomut & " a_odyer, a_odid, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime, a_bloke, a_did, a_dtut, a_dkur, mf_tur, mf_id, a_vtarih, a_tip, a_cka, a_ckasa_id,"
@@ -822,7 +817,7 @@ sonraki:
                         sqlkomut = sqlkomut & " WHERE (a_tur = " & lannolix.eyazdll4.NULN(BAGR, bsat, "a_etur") & ") AND (a_id = " & lannolix.eyazdll4.NULN(BAGR, bsat, "a_eid") & ")"
                         Kkt_Detay = lannolix.eyazdll4.SQL_TABLO_2005(lannolix.eyazdll4.B_SQL, sqlkomut, "T", False, False, False, False)
                         If lannolix.eyazdll4.NULN(Kkt_Detay, 0, "a_kkt_mas") <> 0 Then
-                            Dim DTKR As New DataTable
+                            Dim DTKR As DataTable
                             Dim kr As Integer = 0
                             sqlkomut = ""
                             sqlkomut = "SELECT a_tur, a_id, a_mebla"

@@ -19,12 +19,12 @@ Partial Public Class Tahsilat
 
         Dim Sql$ = ""
 
-        Dim Tbl_Det As New DataTable
-        Dim Tbl_Firma As New DataTable
-        Dim Tbl_Stk As New DataTable
-        Dim Tbl_Cari As New DataTable
+        Dim Tbl_Det As DataTable
+        Dim Tbl_Firma As DataTable
+        Dim Tbl_Stk As DataTable
+        Dim Tbl_Cari As DataTable
         Dim Tbl_Irs As DataTable
-        Dim Tbl_KDV As New DataTable
+        Dim Tbl_KDV As DataTable
         Dim Tbl_Ihracat As New DataTable
 
         Sql = ""
@@ -78,7 +78,7 @@ Partial Public Class Tahsilat
         ' A non-zero Yazsay reuses the number and ETTN already stored in efaturalar for this Tur
         ' and Idd, so a reprint keeps its identity. Zero gets an empty number and a fresh GUID.
         If Yazsay <> 0 Then
-            Dim Tbl_Id As New DataTable
+            Dim Tbl_Id As DataTable
             Sql = ""
             Sql = "SELECT a_uid , a_bno"
             Sql = Sql & " FROM " & KUL.tfrm & "efaturalar"
@@ -365,8 +365,8 @@ Partial Public Class Tahsilat
         End If
         Sql &= ", Men.a_kod , Men.a_adi , Stok.a_cpa , Stok.a_gtip "
         Tbl_Det = SQL_TABLO(Sql, "T")
-        Dim ozelmatrah As Double
-        Dim drz() As DataRow
+        Dim IskontoYuzdesi As Double
+        Dim PaketSatirlari() As DataRow
 
         For I As Integer = 0 To Tbl_Det.Rows.Count - 1
             KL = New X_EFatura.Veri_MalHizmet()
@@ -382,7 +382,7 @@ Partial Public Class Tahsilat
             ' One item with a special base is enough to set the header flag. Name and code are
             ' read per item.
             If NULN(Tbl_Det, I, "a_omtrhid") <> 0 Then
-                Dim Tbl_ozelmatrah As New DataTable
+                Dim Tbl_ozelmatrah As DataTable
                 FT.Fatura_Baslik.OzelMatrah = 1
                 Tbl_ozelmatrah = SQL_TABLO("SELECT a_ekod, a_adi FROM tbl_ozelmatrah WHERE a_id=" & NULN(Tbl_Det, I, "a_omtrhid"), "R")
                 KL.Fatura_OzelMatrahId = NULN(Tbl_Det, I, "a_omtrhid")
@@ -416,8 +416,8 @@ Partial Public Class Tahsilat
             KL.Fatura_KalemTopKDV = kurus((NULD(Tbl_Det, I, "a_kdvtut") + NULD(Tbl_Det, I, "a_otvtut")) / FT.Fatura_Baslik.Fatura_DovizKuru, 5)
             ' Same example: (110 - 100) * 100 / 110 = 9.09091. IskOran then holds the fraction
             ' 0.09091, not the percentage.
-            ozelmatrah = kurus(((KL.Fatura_KalemAraTutar - KL.Fatura_KalemKdvsizTutar) * 100) / KL.Fatura_KalemAraTutar, 5)
-            KL.Fatura_KalemIskOran = kurus(ozelmatrah / 100, 5)
+            IskontoYuzdesi = kurus(((KL.Fatura_KalemAraTutar - KL.Fatura_KalemKdvsizTutar) * 100) / KL.Fatura_KalemAraTutar, 5)
+            KL.Fatura_KalemIskOran = kurus(IskontoYuzdesi / 100, 5)
 
             FT.Fatura_Satirlari.Add(KL)
 
@@ -515,16 +515,16 @@ Partial Public Class Tahsilat
             ' Tbl_Ihracat is filled only under this same condition. Each item's stock id needs at
             ' least one package row there, and only the first match is used.
             If NULN(Tbl_Stk, 0, "a_yurtdisi") = 1 Then
-                drz = Tbl_Ihracat.Select("a_stok_id=" & NULD(Tbl_Det, I, "a_id"))
-                KL.Fat_IhracatTeslim = drz(0)("a_paketteslim")
-                KL.Fat_IhracatOdeme = drz(0)("a_paketodemeid")
-                KL.Fat_IhracatKabCinsi = drz(0)("a_kod")
-                KL.Fat_IhracatKabNo = drz(0)("a_paketno")
-                KL.Fat_IhracatKabMarka = drz(0)("a_paketmarka")
-                KL.Fat_IhracatGonderim = drz(0)("a_paketgonderim")
-                KL.Fat_IhracatGonderimDet = drz(0)("a_paketgonderimdet")
-                KL.Fat_IhracatGTIP = drz(0)("a_gtipno")
-                KL.Fat_IhracatPaketAdet = Val(drz(0)("a_paketadet"))
+                PaketSatirlari = Tbl_Ihracat.Select("a_stok_id=" & NULD(Tbl_Det, I, "a_id"))
+                KL.Fat_IhracatTeslim = PaketSatirlari(0)("a_paketteslim")
+                KL.Fat_IhracatOdeme = PaketSatirlari(0)("a_paketodemeid")
+                KL.Fat_IhracatKabCinsi = PaketSatirlari(0)("a_kod")
+                KL.Fat_IhracatKabNo = PaketSatirlari(0)("a_paketno")
+                KL.Fat_IhracatKabMarka = PaketSatirlari(0)("a_paketmarka")
+                KL.Fat_IhracatGonderim = PaketSatirlari(0)("a_paketgonderim")
+                KL.Fat_IhracatGonderimDet = PaketSatirlari(0)("a_paketgonderimdet")
+                KL.Fat_IhracatGTIP = PaketSatirlari(0)("a_gtipno")
+                KL.Fat_IhracatPaketAdet = Val(PaketSatirlari(0)("a_paketadet"))
             End If
         Next
     End Sub

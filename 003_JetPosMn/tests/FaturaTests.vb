@@ -14,7 +14,7 @@ Public Class FaturaTests
         Yaz("INSERT INTO " & KUL.tfrm & "stok (a_id, a_kod, a_adi, a_birim, a_sakdvor) VALUES (@p0, 'TST-IS-B', N'Test Bileşen', 'ADET', 8)", PAKET + 1)
     End Sub
 
-    ''' <summary>A line as Tahsilat.6 Onayla fills it.</summary>
+    ''' <summary>A line as Tahsilat's Onayla fills it.</summary>
     Private Function Satir(ByVal stok As Long, ByVal mik As Double, ByVal fiyat As Double, ByVal kdv As Double, ByVal isk As Double, ByVal gisk As Double) As X_Fatura.Veri_Detay
         Return New X_Fatura.Veri_Detay With {.Stok_Id = stok, .Satir_Islem_Birim_Miktari = mik, .Satir_Islem_Birim_Fiyati = fiyat, .Fatura_Fiyat = fiyat,
             .Satir_Kdv_Orani = kdv, .Satir_Iskonto_1_Oran = isk, .Satir_Genel_İskonto_Orani = gisk, .Satir_Islem_Birimi = "ADET",
@@ -187,7 +187,7 @@ Public Class FaturaTests
             .V12_Dovkur = 1, .V13_Dovtut = 100, .V15_SubeId = SUBE, .V20_CUser = 1}
         Dim kid As Long = DK.Dekont_Ekle(29)
         Assert.True(kid > 0, DK.Hata_text)
-        ' Linked to an invoice as Tahsilat.6 does, the refund query of Iade reads it back as a cash payment.
+        ' Linked to an invoice as Tahsilat's Onayla does, the refund query of Iade reads it back as a cash payment.
         Yaz("INSERT INTO " & KUL.tper & "faturakapat (a_ftur, a_fid, a_sira, a_etur, a_eid, a_tutar) VALUES (10, 9501, 1, 29, @p0, 100)", kid)
         Dim od As DataTable = Odemeler(10, 9501)
         Assert.Equal(1, od.Rows.Count)
