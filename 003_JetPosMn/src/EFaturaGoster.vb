@@ -8,11 +8,11 @@ Public Class EFaturaGoster
     Public Yazdir As Boolean = False
 
     Private Sub EFaturaGoster_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim xmls As String = ""
-        Dim xxmls As String = ""
+        Dim stilliXml As String = ""
+        Dim kaynakXml As String = ""
         Dim KLS As String = ""
         Dim s_sql As String
-        Dim RsBs As New DataTable
+        Dim RsBs As DataTable
         s_sql = "" : Dim DIZINAR_YOL_DEFAULT As String
         s_sql = "SELECT a_entegrefirma , a_entegrekul, a_entegresifre, a_afatyol , a_sfatyol, a_dfatyol"
         s_sql &= " FROM  tbl_efirma "
@@ -27,11 +27,9 @@ Public Class EFaturaGoster
 
         If IO.File.Exists(DIZINAR_YOL_DEFAULT & MyUrl & ".xml") = False Then
             Dim EntegreSet As New DataSet
-            Dim EntegreNEt As String = ""
             Try
-                EntegreNEt = B_SQL
                 Using connB = SQL_Fabrika().CreateConnection()
-                    connB.ConnectionString = EntegreNEt
+                    connB.ConnectionString = B_SQL
                     connB.Open()
                     Dim cmdB = connB.CreateCommand() : cmdB.CommandText = "efatura_dokuman_getir"
                     Dim myQuery As String = ""
@@ -100,7 +98,7 @@ Public Class EFaturaGoster
 
 
         If myOzelgorunum = "" Then
-            EFaturaXLST_Olustur(FATURATUR, MyTur)
+            EFaturaXSLT_Olustur(FATURATUR, MyTur)
         Else
             IO.File.WriteAllText(tempPath & "\general.xslt", myOzelgorunum, System.Text.Encoding.UTF8)
         End If
@@ -109,16 +107,16 @@ Public Class EFaturaGoster
             EFaturaCSS_Olustur()
         End If
 
-        xxmls = IO.File.ReadAllText(DIZINAR_YOL_DEFAULT & MyUrl & ".xml", System.Text.Encoding.UTF8)
+        kaynakXml = IO.File.ReadAllText(DIZINAR_YOL_DEFAULT & MyUrl & ".xml", System.Text.Encoding.UTF8)
         If MyTur = "G" Then
-            xmls = "<?xml version=""1.0"" encoding=""UTF-8""?>" & vbCrLf
-            xmls &= "<?xml-stylesheet type=""text/xsl"" href=""general.xslt""?>" & vbCrLf
-            xmls &= xxmls
+            stilliXml = "<?xml version=""1.0"" encoding=""UTF-8""?>" & vbCrLf
+            stilliXml &= "<?xml-stylesheet type=""text/xsl"" href=""general.xslt""?>" & vbCrLf
+            stilliXml &= kaynakXml
         Else
-            For i = 0 To xxmls.Split(vbCr).Length - 1
-                xmls &= xxmls.Split(vbCr)(i)
+            For i = 0 To kaynakXml.Split(vbCr).Length - 1
+                stilliXml &= kaynakXml.Split(vbCr)(i)
                 If i = 0 Then
-                    xmls &= "<?xml-stylesheet type=""text/xsl"" href=""general.xslt""?>" & vbCrLf
+                    stilliXml &= "<?xml-stylesheet type=""text/xsl"" href=""general.xslt""?>" & vbCrLf
                 End If
             Next
         End If
@@ -133,7 +131,7 @@ Public Class EFaturaGoster
             lblFaturaTasarim.Text = "GİB"
         End If
 
-        IO.File.WriteAllText(Application.StartupPath & "\eyaztemp\" & MyUrl & ".xml", xmls, System.Text.Encoding.UTF8)
+        IO.File.WriteAllText(Application.StartupPath & "\eyaztemp\" & MyUrl & ".xml", stilliXml, System.Text.Encoding.UTF8)
 
         ' The document is turned into HTML here with its XSLT, so the browser needs no XSLT engine of its own.
         Dim XSL As New Xml.Xsl.XslCompiledTransform
@@ -146,10 +144,10 @@ Public Class EFaturaGoster
 
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         WebBrowser1.Document.Body.Style = "width:700px;zoom:100%;overflow-x:hidden;"
-        If WebBrowser1.DocumentText.ToString.IndexOf("XML sayfası görüntülenemiyor") <> -1 Then
+        If WebBrowser1.DocumentText.IndexOf("XML sayfası görüntülenemiyor") <> -1 Then
             ' The XML with a stylesheet made anew is tried once; if that fails too, the page stays as it is.
             If e.Url.LocalPath.EndsWith(".xml") Then Exit Sub
-            EFaturaXLST_Olustur(FATURATUR, MyTur)
+            EFaturaXSLT_Olustur(FATURATUR, MyTur)
             WebBrowser1.Navigate(Application.StartupPath & "\eyaztemp\" & MyUrl & ".xml")
         Else
             Try

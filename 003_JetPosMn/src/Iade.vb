@@ -122,13 +122,12 @@ Public Class Iade
     Private Sub txtCari_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCari.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then
             e.Handled = True
-            Dim DT As New DataTable
-            Dim tmp As String
-            tmp = ""
-            tmp = "SELECT a_id, a_kod, a_adi "
-            tmp = tmp & " FROM " & KUL.tfrm & "cari "
-            tmp = tmp & " WHERE a_kod = N'" & txtCari.Text.Replace("'", "''") & "'"
-            DT = SQL_TABLO(tmp, "cari", False, False, False)
+            Dim DT As DataTable
+            Dim Sorgu As String
+            Sorgu = "SELECT a_id, a_kod, a_adi "
+            Sorgu = Sorgu & " FROM " & KUL.tfrm & "cari "
+            Sorgu = Sorgu & " WHERE a_kod = N'" & txtCari.Text.Replace("'", "''") & "'"
+            DT = SQL_TABLO(Sorgu, "cari", False, False, False)
             If DT.Rows.Count = 0 Then
                 txtCari.Text = ""
                 txtCari.Tag = "0"
@@ -288,14 +287,14 @@ Public Class Iade
             If SQL_KOS(myQuery_, False) Then
             End If
 
-            Dim X_Fatura As New eyaz.X_Fatura
+            Dim IadeFatura As New eyaz.X_Fatura
 
             ' Approval runs only after the header and lines exist under type 12.
-            If X_Fatura.Fatura_Bul(12, YENI_ID) Then
+            If IadeFatura.Fatura_Bul(YENI_TUR, YENI_ID) Then
 
-                X_Fatura.Fatura_Onayla()
+                IadeFatura.Fatura_Onayla()
 
-                Dim KAPAT_DT As New System.Data.DataTable
+                Dim KAPAT_DT As System.Data.DataTable
 
                 ' Loads the payments closed against the source invoice. ISNULL gives cash rows a
                 ' bank id of 0.
@@ -309,7 +308,7 @@ Public Class Iade
 
                 KAPAT_DT = SQL_TABLO(myQuery_, "T", False, False, False)
 
-                X_Fatura.Paket_Stk_Kontrol(12, YENI_ID, 1)
+                IadeFatura.Paket_Stk_Kontrol(YENI_TUR, YENI_ID, 1)
 
                 For K As Integer = 0 To KAPAT_DT.Rows.Count - 1
 
@@ -324,33 +323,33 @@ Public Class Iade
 
                         ODEME_TUR = 30
 
-                        Dim CARI_DKN As New eyaz.XKasa_Dekontlari
+                        Dim KASA_DKN As New eyaz.XKasa_Dekontlari
 
-                        CARI_DKN.V00_id = 0
-                        CARI_DKN.V00_tur = ODEME_TUR ' efaturaların masterid kolonu türüne göre 30 olmalı
-                        CARI_DKN.V00_TurAdi = "Kasa Tediye Fişi"
-                        CARI_DKN.V01_Cari_Id = NULN(KAPAT_DT, K, "a_ref_id")
-                        CARI_DKN.V01_Kasa_Id = NULN(KAPAT_DT, K, "a_kasa_id")
-                        CARI_DKN.V01_VKasa_Id = 0
-                        CARI_DKN.V02_IslemNosu = ""
-                        CARI_DKN.V03_BelgeNosu = ""
-                        CARI_DKN.V04_RefId = NULN(KAPAT_DT, K, "a_ref_id")
-                        CARI_DKN.V05_Tarihi = TTAR.TARIH
-                        CARI_DKN.V05_VadeTarihi = TTAR.TARIH
-                        CARI_DKN.V06_Aciklama = "Kasa Tediye Fatura İçin"
-                        CARI_DKN.V07_Tutar = NULD(KAPAT_DT, K, "a_tutar")
+                        KASA_DKN.V00_id = 0
+                        KASA_DKN.V00_tur = ODEME_TUR ' efaturaların masterid kolonu türüne göre 30 olmalı
+                        KASA_DKN.V00_TurAdi = "Kasa Tediye Fişi"
+                        KASA_DKN.V01_Cari_Id = NULN(KAPAT_DT, K, "a_ref_id")
+                        KASA_DKN.V01_Kasa_Id = NULN(KAPAT_DT, K, "a_kasa_id")
+                        KASA_DKN.V01_VKasa_Id = 0
+                        KASA_DKN.V02_IslemNosu = ""
+                        KASA_DKN.V03_BelgeNosu = ""
+                        KASA_DKN.V04_RefId = NULN(KAPAT_DT, K, "a_ref_id")
+                        KASA_DKN.V05_Tarihi = TTAR.TARIH
+                        KASA_DKN.V05_VadeTarihi = TTAR.TARIH
+                        KASA_DKN.V06_Aciklama = "Kasa Tediye Fatura İçin"
+                        KASA_DKN.V07_Tutar = NULD(KAPAT_DT, K, "a_tutar")
 
 
-                        CARI_DKN.V11_Dovid = 0
-                        CARI_DKN.V12_Dovkur = 1
-                        CARI_DKN.V13_Dovtut = NULD(KAPAT_DT, K, "a_tutar")
-                        CARI_DKN.V08_IslemYeri = "KASA"
-                        CARI_DKN.V09_YerTur = 0
-                        CARI_DKN.V10_YerId = 0
-                        CARI_DKN.V14_MasMer = 0
-                        CARI_DKN.V14_MasYer = 0
-                        CARI_DKN.V15_SubeId = NULN(KAPAT_DT, K, "a_sube_id")
-                        ODEME_ID = CARI_DKN.Dekont_Ekle(30)
+                        KASA_DKN.V11_Dovid = 0
+                        KASA_DKN.V12_Dovkur = 1
+                        KASA_DKN.V13_Dovtut = NULD(KAPAT_DT, K, "a_tutar")
+                        KASA_DKN.V08_IslemYeri = "KASA"
+                        KASA_DKN.V09_YerTur = 0
+                        KASA_DKN.V10_YerId = 0
+                        KASA_DKN.V14_MasMer = 0
+                        KASA_DKN.V14_MasYer = 0
+                        KASA_DKN.V15_SubeId = NULN(KAPAT_DT, K, "a_sube_id")
+                        ODEME_ID = KASA_DKN.Dekont_Ekle(ODEME_TUR)
 
                     Else
 
@@ -391,8 +390,7 @@ Public Class Iade
                         myQuery_ = "Select MAX(a_sira) As EB"
                         myQuery_ &= " FROM " & KUL.tper & "faturakapat"
                         myQuery_ &= " WHERE(a_ftur = " & YENI_TUR & ") And (a_fid = " & YENI_ID & ")"
-                        Dim SRDT As DataTable = SQL_TABLO(myQuery_, "T", False, False, False)
-                        Dim SRNO As Integer = NULN(SRDT, 0, "EB") + 1
+                        Dim SRNO As Integer = NULN(SQL_TABLO(myQuery_, "T", False, False, False), 0, "EB") + 1
 
                         ' Links the new voucher to the return invoice with the same amount as the
                         ' original payment.

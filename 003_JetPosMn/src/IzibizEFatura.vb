@@ -69,13 +69,12 @@ Class IzibizEFatura
         loginRequest.PASSWORD = password
         loginRequest.REQUEST_HEADER = DirectCast(requestHeaderAuthentication, izibiz_login.REQUEST_HEADERType)
         loginService = New izibiz_login.AuthenticationWS()
-        Dim resultor = New izibiz_login.LoginResponse()
-        resultor = loginService.Login(loginRequest)
+        Dim loginResponse = loginService.Login(loginRequest)
 
         'after we login we make sure we mset all sessıon ıd's to the resies session id
-        requestHeader.SESSION_ID = resultor.SESSION_ID
-        requestHeaderArsiv.SESSION_ID = resultor.SESSION_ID
-        requestHeaderAuthentication.SESSION_ID = resultor.SESSION_ID
+        requestHeader.SESSION_ID = loginResponse.SESSION_ID
+        requestHeaderArsiv.SESSION_ID = loginResponse.SESSION_ID
+        requestHeaderAuthentication.SESSION_ID = loginResponse.SESSION_ID
 
     End Sub
     Public Sub logout()
@@ -153,15 +152,15 @@ Class IzibizEFatura
     Public Sub getInvoice_ReceivedHeaderOnlyList()
         Dim request = New izibiz_efatura.GetInvoiceRequest()
 
-        Dim invoice_Search_Key_Sent_HeaderOnly = New izibiz_efatura.GetInvoiceRequestINVOICE_SEARCH_KEY()
-        invoice_Search_Key_Sent_HeaderOnly.LIMIT = 100
-        invoice_Search_Key_Sent_HeaderOnly.LIMITSpecified = True
-        invoice_Search_Key_Sent_HeaderOnly.READ_INCLUDED = True
-        invoice_Search_Key_Sent_HeaderOnly.READ_INCLUDEDSpecified = True
-        invoice_Search_Key_Sent_HeaderOnly.DIRECTION = "IN"
+        Dim invoice_Search_Key_Received_HeaderOnly = New izibiz_efatura.GetInvoiceRequestINVOICE_SEARCH_KEY()
+        invoice_Search_Key_Received_HeaderOnly.LIMIT = 100
+        invoice_Search_Key_Received_HeaderOnly.LIMITSpecified = True
+        invoice_Search_Key_Received_HeaderOnly.READ_INCLUDED = True
+        invoice_Search_Key_Received_HeaderOnly.READ_INCLUDEDSpecified = True
+        invoice_Search_Key_Received_HeaderOnly.DIRECTION = "IN"
 
         request.HEADER_ONLY = "Y"
-        request.INVOICE_SEARCH_KEY = invoice_Search_Key_Sent_HeaderOnly
+        request.INVOICE_SEARCH_KEY = invoice_Search_Key_Received_HeaderOnly
         request.REQUEST_HEADER = requestHeader
         'only header 
         Dim response As izibiz_efatura.INVOICE() = service.GetInvoice(request)
@@ -176,7 +175,7 @@ Class IzibizEFatura
         'Gelen Faturaları Xml formatında belirtilen dosya yerine kaydeder
         Dim logfile = New StreamWriter(Application.StartupPath & "\logGelenFaturalar.txt")
         Dim SqlStrg As String = ""
-        Dim TMP As New DataTable
+        Dim MevcutKayit As DataTable
         Dim HataVar As Integer = 0
         Dim OkunduBilgHataVAr As Integer = 0
         Dim fatSayac As Integer = 0
@@ -195,7 +194,7 @@ Class IzibizEFatura
         request.REQUEST_HEADER = requestHeader
         Dim response As izibiz_efatura.INVOICE() = service.GetInvoice(request)
         Dim contentVal As String
-        logfile.WriteLine(String.Format(response.Length.ToString()))
+        logfile.WriteLine(response.Length.ToString())
         Dim receivedList As New List(Of String)
         Dim logfile2 As New StreamWriter(Application.StartupPath & "\markedInvoices.txt", True)
 
@@ -280,8 +279,8 @@ Class IzibizEFatura
             SqlStrg = "SELECT a_gc, a_tur, a_uid"
             SqlStrg = SqlStrg & " FROM " & KUL.tfrm & "efaturalar"
             SqlStrg = SqlStrg & " WHERE a_gc='G' AND a_uid ='" & Replace(invoice.UUID, "'", "''") & "'"
-            TMP = SQL_TABLO(SqlStrg, "F", False, False, False)
-            If TMP.Rows.Count = 0 Then
+            MevcutKayit = SQL_TABLO(SqlStrg, "F", False, False, False)
+            If MevcutKayit.Rows.Count = 0 Then
                 SqlStrg = ""
                 SqlStrg = "INSERT INTO " & KUL.tfrm & "efaturalar"
                 SqlStrg = SqlStrg & " (a_gc, a_uid, a_bno, a_unvan, a_tarih, a_ack, a_tuttop, a_kdvtop, a_isktop, a_durum)"
@@ -353,16 +352,16 @@ Class IzibizEFatura
         Next
     End Sub
     Public Sub markInvoiceManual(ByVal ID As String, ByVal UUID As String)
-        Dim InvoiecR(0) As izibiz_efatura.INVOICE
+        Dim invoiceArray(0) As izibiz_efatura.INVOICE
         Dim InvoiceC = New izibiz_efatura.INVOICE()
         InvoiceC.ID = ID
         InvoiceC.UUID = UUID
-        InvoiecR(0) = InvoiceC
+        invoiceArray(0) = InvoiceC
 
 
         Dim requestMark = New izibiz_efatura.MarkInvoiceRequest()
         Dim requestMarkContent = New izibiz_efatura.MarkInvoiceRequestMARK() With {
-            .INVOICE = InvoiecR,
+            .INVOICE = invoiceArray,
             .value = izibiz_efatura.MarkInvoiceRequestMARKValue.UNREAD,
             .valueSpecified = True
         }
@@ -422,7 +421,7 @@ Class IzibizEFatura
         End Using
     End Sub
 
-    Public Sub sendInvoice(ByVal fromVkn As String, ByVal fromAlias As String, ByVal toVkn As String, ByVal toAlias As String, ByVal fileName As String, FatTur As Integer, FatID As Long)
+    Public Sub sendInvoice(ByVal fromVkn As String, ByVal fromAlias As String, ByVal toVkn As String, ByVal toAlias As String, ByVal invoiceXml As String, FatTur As Integer, FatID As Long)
         'send the invoice
         Dim InvoiceID As String = ""
         Dim request = New izibiz_efatura.SendInvoiceRequest()
@@ -437,20 +436,16 @@ Class IzibizEFatura
         request.REQUEST_HEADER = requestHeader
         request.REQUEST_HEADER.COMPRESSED = "Y"
         'we need to couple the settings of the invoice that we're about to send that's why we pass
-        'the whole object to the function that would be fileName
+        'the whole object to the function that would be invoiceXml
         Dim newInvoiceList = New List(Of izibiz_efatura.INVOICE)()
         Dim newInvoice = New izibiz_efatura.INVOICE()
         'generate base64 down here
         Dim invoiceBinary = New izibiz_efatura.base64Binary()
         Dim bytes1 As Byte()
-        Dim originalStr As String
-        Dim inputStr As String
-        inputStr = fileName
-        originalStr = inputStr
         'İf file is to be zipped
-        bytes1 = Encoding.UTF8.GetBytes(originalStr)
+        bytes1 = Encoding.UTF8.GetBytes(invoiceXml)
         Dim zip1 = New ZipFile()
-        Dim e1 = zip1.AddEntry("x.xml", bytes1)
+        zip1.AddEntry("x.xml", bytes1)
         zip1.Save("temp.zip")
         Dim fs = New FileStream("temp.zip", FileMode.Open, FileAccess.Read)
         Dim zipbytes1 = New Byte(CInt(fs.Length) - 1) {}
@@ -469,14 +464,14 @@ Class IzibizEFatura
 
     End Sub
 
-    Public Function SendEarchive(ByVal fileName As String, ByVal email As String) As String
+    Public Function SendEarchive(ByVal invoiceXml As String, ByVal email As String) As String
         'earsiv connection
         ArchiveClient = New izibiz_earsiv.EFaturaArchive()
         Dim archiveRequest = New izibiz_earsiv.ArchiveInvoiceExtendedRequest()
-        Dim archiveRes(0) As izibiz_earsiv.ArchiveInvoiceExtendedContentINVOICE_PROPERTIES
-        Dim archiveReq = New izibiz_earsiv.ArchiveInvoiceExtendedContentINVOICE_PROPERTIES()
+        Dim archiveContents(0) As izibiz_earsiv.ArchiveInvoiceExtendedContentINVOICE_PROPERTIES
+        Dim archiveContent = New izibiz_earsiv.ArchiveInvoiceExtendedContentINVOICE_PROPERTIES()
         archiveRequest.REQUEST_HEADER = requestHeaderArsiv
-        archiveReq.EARSIV_FLAG = izibiz_earsiv.FLAG_VALUE.Y
+        archiveContent.EARSIV_FLAG = izibiz_earsiv.FLAG_VALUE.Y
         Dim earsiv_properties = New izibiz_earsiv.EARSIV_PROPERTIES()
         earsiv_properties.EARSIV_TYPE = izibiz_earsiv.EARSIV_TYPE_VALUE.NORMAL
         earsiv_properties.SUB_STATUS = izibiz_earsiv.SUB_STATUS_VALUE.NEW
@@ -484,17 +479,13 @@ Class IzibizEFatura
         If earsiv_properties.EARSIV_EMAIL_FLAG = izibiz_earsiv.FLAG_VALUE.Y Then
             earsiv_properties.EARSIV_EMAIL = {email}
         End If
-        archiveReq.EARSIV_PROPERTIES = earsiv_properties
+        archiveContent.EARSIV_PROPERTIES = earsiv_properties
         'contentB for content binary and archiveInvoiceExtendedContent for array with contents
         Dim contentB = New izibiz_earsiv.base64Binary()
         Dim byte1 As Byte()
-        Dim Ostr As String
-        Dim Istr As String
-        Istr = fileName
-        Ostr = Istr
-        byte1 = Encoding.UTF8.GetBytes(Ostr)
+        byte1 = Encoding.UTF8.GetBytes(invoiceXml)
         Dim zip1 = New ZipFile()
-        Dim e1 = zip1.AddEntry("x.xml", byte1)
+        zip1.AddEntry("x.xml", byte1)
         zip1.Save("temp.zip")
         Dim fs = New FileStream("temp.zip", FileMode.Open, FileAccess.Read)
         Dim zipbytes1 = New Byte(CInt(fs.Length) - 1) {}
@@ -502,10 +493,10 @@ Class IzibizEFatura
         fs.Close()
         File.Delete("temp.zip")
         contentB.Value = zipbytes1
-        archiveReq.INVOICE_CONTENT = contentB
-        archiveRes(0) = archiveReq
-        archiveReq.INVOICE_CONTENT.Value = contentB.Value
-        archiveRequest.ArchiveInvoiceExtendedContent = archiveRes
+        archiveContent.INVOICE_CONTENT = contentB
+        archiveContents(0) = archiveContent
+        archiveContent.INVOICE_CONTENT.Value = contentB.Value
+        archiveRequest.ArchiveInvoiceExtendedContent = archiveContents
         Dim archiveResult As izibiz_earsiv.ArchiveInvoiceExtendedResponse = ArchiveClient.WriteToArchiveExtended(archiveRequest)
         If archiveResult.ERROR_TYPE IsNot Nothing Then
             Return archiveResult.ERROR_TYPE.ERROR_SHORT_DES
@@ -518,20 +509,20 @@ Class IzibizEFatura
     Public Function getUserList() As DataTable
         Dim req = New izibiz_login.GetGibUserListRequest()
         req.REQUEST_HEADER = DirectCast(requestHeaderAuthentication, izibiz_login.REQUEST_HEADERType)
-        Dim anaDizin As New DataTable
+        Dim gibUsers As New DataTable
 
-        anaDizin.Columns.Add("a_vn", GetType(String))
-        anaDizin.Columns.Add("a_unvan", GetType(String))
-        anaDizin.Columns.Add("a_eposta", GetType(String))
-        anaDizin.Columns.Add("a_etarih", GetType(Date))
+        gibUsers.Columns.Add("a_vn", GetType(String))
+        gibUsers.Columns.Add("a_unvan", GetType(String))
+        gibUsers.Columns.Add("a_eposta", GetType(String))
+        gibUsers.Columns.Add("a_etarih", GetType(Date))
         Dim res = loginService.GetGibUserList(req)
         Dim sb As New StringBuilder
         Dim strTemp As String = ""
         For Each user As izibiz_login.GIBUSER In res.Item
-            anaDizin.Rows.Add(user.IDENTIFIER, user.TITLE, user.ALIAS, user.REGISTER_TIME)
+            gibUsers.Rows.Add(user.IDENTIFIER, user.TITLE, user.ALIAS, user.REGISTER_TIME)
         Next
 
-        Return anaDizin
+        Return gibUsers
 
     End Function
 
@@ -541,7 +532,7 @@ Class IzibizEFatura
         Dim invoiceC = New izibiz_efatura.INVOICE() With {
             .UUID = UUID
         }
-        Dim Response = New izibiz_efatura.GetInvoiceStatusResponse()
+        Dim Response As izibiz_efatura.GetInvoiceStatusResponse
         Dim Request = New izibiz_efatura.GetInvoiceStatusRequest() With {
             .INVOICE = invoiceC,
             .REQUEST_HEADER = requestHeader
@@ -568,13 +559,13 @@ Class IzibizEFatura
 
     Public Function EarchiveCancel(ByVal UUID As String, ByVal FatTutTop As Decimal, ByRef errorStr As String) As Boolean
         Dim archiveRequestCancel = New izibiz_earsiv.CancelEArchiveInvoiceRequest()
-        Dim archiveResCan(0) As izibiz_earsiv.CancelEArchiveInvoiceRequestCancelEArsivInvoiceContent
-        Dim archiveReqCancel = New izibiz_earsiv.CancelEArchiveInvoiceRequestCancelEArsivInvoiceContent()
+        Dim cancelContents(0) As izibiz_earsiv.CancelEArchiveInvoiceRequestCancelEArsivInvoiceContent
+        Dim cancelContent = New izibiz_earsiv.CancelEArchiveInvoiceRequestCancelEArsivInvoiceContent()
         archiveRequestCancel.REQUEST_HEADER = requestHeaderArsiv
-        archiveReqCancel.FATURA_UUID = UUID
-        archiveReqCancel.UPLOAD_FLAG = izibiz_earsiv.FLAG_VALUE.Y
-        archiveReqCancel.IPTAL_TARIHI = New Date(0)
-        archiveReqCancel.TOPLAM_TUTAR = FatTutTop
+        cancelContent.FATURA_UUID = UUID
+        cancelContent.UPLOAD_FLAG = izibiz_earsiv.FLAG_VALUE.Y
+        cancelContent.IPTAL_TARIHI = New Date(0)
+        cancelContent.TOPLAM_TUTAR = FatTutTop
         'archive control 
         'arsiv kontrol
         Dim UUIDList = New String(0) {}
@@ -590,8 +581,8 @@ Class IzibizEFatura
             Return True
         End If
 
-        archiveResCan(0) = archiveReqCancel
-        archiveRequestCancel.CancelEArsivInvoiceContent = archiveResCan
+        cancelContents(0) = cancelContent
+        archiveRequestCancel.CancelEArsivInvoiceContent = cancelContents
         Dim archiveResultCancel As izibiz_earsiv.CancelEArchiveInvoiceResponse = ArchiveClient.CancelEArchiveInvoice(archiveRequestCancel)
         If archiveResultCancel.ERROR_TYPE Is Nothing Then
             Return True
@@ -601,7 +592,7 @@ Class IzibizEFatura
         End If
     End Function
 
-    Public Sub laodInvoice(ByVal StrXml As String)
+    Public Sub loadInvoice(ByVal StrXml As String)
         Dim Request = New izibiz_efatura.LoadInvoiceRequest() With {
             .REQUEST_HEADER = requestHeader
             }
@@ -616,11 +607,7 @@ Class IzibizEFatura
         'generate base64 down here
         Dim invoiceBinary = New izibiz_efatura.base64Binary()
         Dim bytes1 As Byte()
-        Dim originalStr As String
-        Dim inputStr As String
-        inputStr = StrXml
-        originalStr = inputStr
-        bytes1 = Encoding.UTF8.GetBytes(originalStr)
+        bytes1 = Encoding.UTF8.GetBytes(StrXml)
         'invoiceBinary-ContentB
         invoiceBinary.Value = bytes1
         InvoiceC.CONTENT = invoiceBinary

@@ -34,8 +34,8 @@ Public Class Musteri
             txtAdres.Metin.Font = mFont
 
             Dim Sorgu As String = ""
-            Dim TBL_Sehir As DataTable = New DataTable
-            Dim TBL_Grup As DataTable = New DataTable
+            Dim TBL_Sehir As DataTable
+            Dim TBL_Grup As DataTable
             Sorgu = ""
             ' The city name is used as both value and display. That lets LSEHIR, a name, select an
             ' entry, and save stores cmbSehir.Text. The 217 filter is the same country id written
@@ -69,7 +69,7 @@ Public Class Musteri
 
             ' Checking rbKurumsal here raises CheckedChanged. ControlAyarla then shows the tax
             ' office field and rebinds the field order before the values are filled in.
-            If Val(CID) <> 0 Then
+            If CID <> 0 Then
 
                 Dim Cari As New XCari.Cari_Kartlar
                 Cari.Kayit_Bul_ID(CID)
@@ -115,7 +115,7 @@ Public Class Musteri
     ''' </summary>
     Private Sub txtKimlik_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles txtKimlik.xEYAZ_LostFocus
         Dim Sorgu As String
-        Dim TBL As DataTable = New DataTable
+        Dim TBL As DataTable
 
         Sorgu = "SELECT a_id, a_adi, a_fadres1, a_fgsm, a_fsehir, a_femail, a_tckimlik, a_vd, a_vn"
         Sorgu += " From " & KUL.tfrm & "cari"
@@ -161,11 +161,11 @@ Public Class Musteri
             MKUTU("Adres Boş Bırakılamaz", "T", "Uyarı")
             txtAdres.Metin.Focus()
         Else
-            Dim s As String = txtAdi.Metin.Text
+            Dim AdSoyad As String = txtAdi.Metin.Text
             ' At least one space is required, and it may not come first or last. "Ali Veli"
             ' passes. "Ali" fails (-1), " Ali" fails (0), and "Ali " fails (last position). This
             ' applies to company titles too.
-            If s.IndexOf(" ") <= 0 Or s.IndexOf(" ") = s.Length - 1 Then
+            If AdSoyad.IndexOf(" ") <= 0 Or AdSoyad.IndexOf(" ") = AdSoyad.Length - 1 Then
                 MKUTU("Ad ve Soyad girilmelidir.", "T", "Uyarı")
                 txtAdi.Metin.Focus()
             Else
@@ -191,10 +191,10 @@ Public Class Musteri
                     Try
                         ' A found address overwrites whatever e-mail was typed. A failed lookup
                         ' stops the save with a message, as a failed login does.
-                        Dim xmlResonse As String = iB.CheckUserByIdentifierToMail(txtKimlik.Metin.Text)
-                        If xmlResonse <> "" Then
+                        Dim Etiket As String = iB.CheckUserByIdentifierToMail(txtKimlik.Metin.Text)
+                        If Etiket <> "" Then
                             EFaturaKontrol = 1
-                            txtEmail.Metin.Text = xmlResonse
+                            txtEmail.Metin.Text = Etiket
                         Else
                             ' The second lookup runs only when the first returns nothing and
                             ' EFYSKontrol is set.
@@ -258,12 +258,12 @@ Public Class Musteri
                 Dim ID As Long
                 ' A new record returns its id. When that id is 0, the form stays open with the
                 ' entered data.
-                If Val(CID) = 0 Then
+                If CID = 0 Then
                     ID = CRT.Kayit_Ekle(False, True)
                 Else
                     CRT.Kayit_Guncelle(CID)
                     ' An update is taken as succeeded, and the id passed in is returned.
-                    ID = Val(CID)
+                    ID = CID
                 End If
                 If ID <> 0 Then
                     Label1.Text = txtAdi.Metin.Text
@@ -293,7 +293,7 @@ Public Class Musteri
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim Sorgu As String = ""
-        Dim TBL As DataTable = New DataTable
+        Dim TBL As DataTable
         Sorgu = ""
         Sorgu = "SELECT a_id, a_kod, a_adi,"
         Sorgu += " a_bakiye , a_bakiyetur"

@@ -72,9 +72,9 @@ Partial Public Class Tahsilat
                 Dim KdvTutarlari As New X_EFatura.Veri_KdvBilgisi
                 Dim EFCevap As String = ""
                 Call Xml_Hazirla(Tur, Id, EFATURA, Butunler, Kdvleri, KdvTutarlari, "E-ARŞİV", 0, 0)
-                EFsonuc = EFATURA.Fatura_XLM_Olustur(1, "E-ARŞİV", EFCevap, "", "")
+                EFsonuc = EFATURA.Fatura_XML_Olustur(1, "E-ARŞİV", EFCevap, "", "")
                 If EFsonuc = "" Then
-                    ' An empty result from Fatura_XLM_Olustur means failure, so only then is the
+                    ' An empty result from Fatura_XML_Olustur means failure, so only then is the
                     ' archive number it took given back and the service response shown.
                     Call ArsivIDOlustur(Date.Now.ToShortDateString(), True)
                     Call MKUTU(EFCevap, "T", "Bilgi")
@@ -85,7 +85,7 @@ Partial Public Class Tahsilat
                 EFsonuc = ""
             End Try
         End If
-        ' A non-empty result from Fatura_XLM_Olustur is passed back to the caller unchanged.
+        ' A non-empty result from Fatura_XML_Olustur is passed back to the caller unchanged.
         Return EFsonuc
 CIK:
     End Function
@@ -104,7 +104,7 @@ CIK:
                 Dim KdvTutarlari As New X_EFatura.Veri_KdvBilgisi
                 Dim EFCevap As String = ""
                 Call Xml_Hazirla(Tur, Id, EFATURA, Butunler, Kdvleri, KdvTutarlari, "E-FATURA", 0, 0)
-                EFaturaGonder = EFATURA.Fatura_XLM_Olustur(1, "E-FATURA", EFCevap, "", "")
+                EFaturaGonder = EFATURA.Fatura_XML_Olustur(1, "E-FATURA", EFCevap, "", "")
                 If EFaturaGonder = "" Then
                     ' The invoice number is given back here only when the EFYS path is off.
                     If EFYSKontrol = False Then

@@ -5,7 +5,7 @@ Imports System.Globalization
 
 ''' <summary>
 ''' The e-invoice / e-archive document of a sale: Xml_Hazirla fills the header, the lines and the tax rows,
-''' Fatura_XLM_Olustur turns them into UBL-TR, keeps the file, sends it through the integrator and records it.
+''' Fatura_XML_Olustur turns them into UBL-TR, keeps the file, sends it through the integrator and records it.
 ''' </summary>
 Public Class X_EFatura
 
@@ -142,7 +142,7 @@ Public Class X_EFatura
     ''' Entegrasyon_XmlYol, sends it as an e-archive or e-invoice document and records it in efaturalar.
     ''' Returns the document's name (its ETTN, the file name without .xml), or "" with the reason in Cevap.
     ''' </summary>
-    Public Function Fatura_XLM_Olustur(ByVal Islem As Integer, ByVal GonderimTuru As String, ByRef Cevap As String, ByVal Ek1 As String, ByVal Ek2 As String) As String
+    Public Function Fatura_XML_Olustur(ByVal Islem As Integer, ByVal GonderimTuru As String, ByRef Cevap As String, ByVal Ek1 As String, ByVal Ek2 As String) As String
         Dim B = Fatura_Baslik
         Try
             If B.Fatura_BelgeNo = "" Then

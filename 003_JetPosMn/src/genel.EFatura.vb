@@ -346,7 +346,7 @@ Module genel
     ''' e-archive, ozelfatura.xslt otherwise) when there is one, else the default one below, which shows the
     ''' supplier, the customer, the lines, the taxes and the totals of a UBL-TR invoice.
     ''' </summary>
-    Sub EFaturaXLST_Olustur(ByVal FaturaTur As String, ByVal Tur As String)
+    Sub EFaturaXSLT_Olustur(ByVal FaturaTur As String, ByVal Tur As String)
         Dim Ozel As String = tempPath & If(FaturaTur = "E-ARŞİV", "\ozelarsiv.xslt", "\ozelfatura.xslt")
         If IO.File.Exists(Ozel) Then
             IO.File.Copy(Ozel, tempPath & "\general.xslt", True)

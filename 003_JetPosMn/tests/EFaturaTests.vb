@@ -68,7 +68,7 @@ Public Class EFaturaTests
     Public Sub Iki_satir_iki_KDV_oranli_faturanin_UBL_belgesi()
         Dim FT = Satis(1)
         Dim cevap As String = ""
-        Dim ad = FT.Fatura_XLM_Olustur(1, "E-ARŞİV", cevap, "", "")
+        Dim ad = FT.Fatura_XML_Olustur(1, "E-ARŞİV", cevap, "", "")
         Assert.Equal(FT.Fatura_Baslik.Fatura_ETTN, ad)
         Dim ubl = XDocument.Load(FT.Fatura_Baslik.Entegrasyon_XmlYol & ad & ".xml").Root
         Assert.Equal("EARSIVFATURA", ubl.<cbc:ProfileID>.Value)
@@ -92,7 +92,7 @@ Public Class EFaturaTests
         Dim sayac = NULN(SQL_TABLO("SELECT a_arsivno FROM tbl_efirma WHERE a_id = " & KUL.FIRMA), 0, "a_arsivno")
         Dim FT = Satis(1)
         Dim cevap As String = ""
-        Dim ad = FT.Fatura_XLM_Olustur(1, "E-ARŞİV", cevap, "", "")
+        Dim ad = FT.Fatura_XML_Olustur(1, "E-ARŞİV", cevap, "", "")
         Assert.Equal("Yükleme Başarılı", cevap)
         Assert.Equal("JPA2025" & (sayac + 1).ToString("000000000"), FT.Fatura_Baslik.Fatura_BelgeNo)
         Dim kayit = Kayit_Bul(FT)
@@ -123,7 +123,7 @@ Public Class EFaturaTests
 
         Dim FT = Satis(2)
         Dim cevap As String = ""
-        Dim ad = FT.Fatura_XLM_Olustur(1, "E-FATURA", cevap, "", "")
+        Dim ad = FT.Fatura_XML_Olustur(1, "E-FATURA", cevap, "", "")
         Assert.Equal(FT.Fatura_Baslik.Fatura_ETTN, ad)
         Assert.StartsWith("JPF2025", FT.Fatura_Baslik.Fatura_BelgeNo)
         Assert.Equal("TEMELFATURA", XDocument.Load(FT.Fatura_Baslik.Entegrasyon_XmlYol & ad & ".xml").Root.<cbc:ProfileID>.Value)
@@ -137,12 +137,12 @@ Public Class EFaturaTests
     Public Sub Reddedilen_giris_ve_EFatura_kullanicisi_olmayan_alici_bos_doner()
         Dim FT = Satis(1, "yanlis")
         Dim cevap As String = ""
-        Assert.Equal("", FT.Fatura_XLM_Olustur(1, "E-ARŞİV", cevap, "", ""))
+        Assert.Equal("", FT.Fatura_XML_Olustur(1, "E-ARŞİV", cevap, "", ""))
         Assert.Contains("şifre hatalı", cevap)
         Assert.Equal(0, Kayit_Bul(FT).Rows.Count)
 
         FT = Satis(1)
-        Assert.Equal("", FT.Fatura_XLM_Olustur(1, "E-FATURA", cevap, "", ""))
+        Assert.Equal("", FT.Fatura_XML_Olustur(1, "E-FATURA", cevap, "", ""))
         Assert.Equal("10000000146 e-Fatura kullanıcısı değil", cevap)
         Assert.Equal(0, Kayit_Bul(FT).Rows.Count)
     End Sub
@@ -150,7 +150,7 @@ Public Class EFaturaTests
     Public Sub EFaturaGoster_kayitli_belgeyi_HTML_olarak_gosterir()
         Dim FT = Satis(1)
         Dim cevap As String = ""
-        Dim ad = FT.Fatura_XLM_Olustur(1, "E-ARŞİV", cevap, "", "")
+        Dim ad = FT.Fatura_XML_Olustur(1, "E-ARŞİV", cevap, "", "")
         ' Without the file in the XML folder the viewer takes the document recorded with the sale (efatura_dokuman_getir).
         IO.File.Delete(FT.Fatura_Baslik.Entegrasyon_XmlYol & ad & ".xml")
         IO.Directory.CreateDirectory(tempPath)
