@@ -38,8 +38,7 @@ Public Class Rapor_Liste
         sSQL += " ORDER BY MAS.a_tarih, MAS.a_ctime, MAS.a_id"
         Call FARE(Me, 0)
         ' Raporlar's queries run on L_SQL.
-        Dim sTB As DataTable = SQL_Param(L_SQL, sSQL, FIS_IADE, SDATE & " " & STIME, EDATE & " " & ETIME, SUBE_LOCAL)
-        XGrid1.DataSource = sTB
+        XGrid1.DataSource = SQL_Param(L_SQL, sSQL, FIS_IADE, SDATE & " " & STIME, EDATE & " " & ETIME, SUBE_LOCAL)
         Call FARE(Me, 0)
     End Sub
 End Class

@@ -84,11 +84,11 @@ Public Class Raporlar
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Bul.Click
         Dim sSQL As String = ""
-        Dim sTB As DataTable = New DataTable
+        Dim sTB As DataTable
         Dim sTBt As DataTable = New DataTable
-        Dim sTBb As DataTable = New DataTable
+        Dim sTBb As DataTable
         Dim sIDler As String = ""
-        Dim sTB3 As DataTable = New DataTable
+        Dim sTB3 As DataTable
         Dim sTB4 As DataTable = New DataTable
 
         Dim sKullaniciIDler As String = ""
@@ -364,11 +364,11 @@ Public Class Raporlar
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         Dim sSQL As String = ""
-        Dim sTB As DataTable = New DataTable
-        Dim sTB1 As DataTable = New DataTable
-        Dim sTB11 As DataTable = New DataTable
-        Dim sTB2 As DataTable = New DataTable
-        Dim sTB21 As DataTable = New DataTable
+        Dim sTB As DataTable
+        Dim sTB1 As DataTable
+        Dim sTB11 As DataTable
+        Dim sTB2 As DataTable
+        Dim sTB21 As DataTable
         Dim Tahil As DataTable = New DataTable
         Tahil.Columns.Add("a_tur", GetType(Integer))
         Tahil.Columns.Add("a_id", GetType(Integer))
@@ -475,7 +475,7 @@ Public Class Raporlar
     Private Sub ToplamHesapla()
         Dim sSQL As String = ""
         Dim sap As String = ""
-        Dim sTB As DataTable = New DataTable
+        Dim sTB As DataTable
         Dim ab As Integer = 0
         Dim ToplamTutar As Double = 0
         Dim AcikHesap As Double = 0

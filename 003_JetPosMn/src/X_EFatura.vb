@@ -244,7 +244,7 @@ Public Class X_EFatura
                         <cac:TaxCategory><cac:TaxScheme><cbc:Name><%= k.Kdv_Adlari %></cbc:Name><cbc:TaxTypeCode><%= k.Kdv_VergiKodlari %></cbc:TaxTypeCode></cac:TaxScheme></cac:TaxCategory>
                     </cac:TaxSubtotal> %>
             </>
-        Dim Musteri As String = If(B.Musteri_TCKN <> "", B.Musteri_TCKN, B.Musteri_VergiNo)
+        Dim MusteriNo As String = If(B.Musteri_TCKN <> "", B.Musteri_TCKN, B.Musteri_VergiNo)
         Dim Ad As String = Trim(B.Musteri_Adi)
 
         Dim Fatura =
@@ -280,12 +280,12 @@ Public Class X_EFatura
                 <cac:AccountingCustomerParty>
                     <cac:Party>
                         <cbc:WebsiteURI><%= B.Musteri_WebSite %></cbc:WebsiteURI>
-                        <%= Vkn(Musteri) %>
+                        <%= Vkn(MusteriNo) %>
                         <cac:PartyName><cbc:Name><%= B.Musteri_Adi %></cbc:Name></cac:PartyName>
                         <%= Adres(B.Musteri_Adres, B.Musteri_KapiNo, B.Musteri_Ilce, B.Musteri_Sehir, B.Musteri_PostaKod, B.Musteri_Ulke) %>
                         <cac:PartyTaxScheme><cac:TaxScheme><cbc:Name><%= B.Musteri_VergiDairesi %></cbc:Name></cac:TaxScheme></cac:PartyTaxScheme>
                         <%= Iletisim(B.Musteri_Tel, B.Musteri_Fax, B.Musteri_Eposta) %>
-                        <%= If(Musteri.Length = 11,
+                        <%= If(MusteriNo.Length = 11,
                             <cac:Person>
                                 <cbc:FirstName><%= If(Ad.Contains(" "), Ad.Substring(0, Ad.LastIndexOf(" ")), Ad) %></cbc:FirstName>
                                 <cbc:FamilyName><%= If(Ad.Contains(" "), Ad.Substring(Ad.LastIndexOf(" ") + 1), "") %></cbc:FamilyName>
